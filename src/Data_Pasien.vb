@@ -1,0 +1,108 @@
+Partial Class Data_Pasien
+    Inherits System.Windows.Forms.Form
+
+    Private Sub LoadAutoCompleteNama()
+
+        Dim coll As IList = New AutoCompleteStringCollection
+        Try
+            Using conn = Db.f7B244
+                Dim query As String = ""
+                Using cmd As Object = New Object
+                    Using rd = cmd.ExecuteReader
+                        Do While rd.Read = True
+                            coll.Add(rd("Nama").ToString)
+                        Loop
+                    End Using
+                End Using
+            End Using
+            ' This is reached only when loading succeeded, so after an error the box keeps its
+            ' earlier suggestions.
+            txtCariNama.AutoCompleteMode = AutoCompleteMode.SuggestAppend
+            txtCariNama.AutoCompleteSource = AutoCompleteSource.CustomSource
+            txtCariNama.AutoCompleteCustomSource = TryCast(coll, AutoCompleteStringCollection)
+        Catch ex As Exception
+            MessageBox.Show("error auto" & ex.Message)
+        End Try
+    End Sub
+    Private Sub AturUkuranFont()
+        ' Me.Controls holds only top-level controls, so controls inside panels or group boxes keep
+        ' their font.
+        For Each ctrl As Control In Me.Controls
+
+            If TypeOf ctrl Is TextBox Then
+                TryCast(ctrl, Control).Font = New Font("Tahoma", 14, FontStyle.Regular, GraphicsUnit.Point, 0)
+            End If
+        Next
+        For Each ctrl As Control In Controls
+
+
+            If TypeOf ctrl Is Label Then
+                TryCast(ctrl, Control).Font = New Font("Tahoma", 14, FontStyle.Regular, GraphicsUnit.Point, 0)
+            End If
+        Next
+        For Each ctrl As Control In Controls
+
+            If TypeOf ctrl Is Button Then
+                TryCast(ctrl, Control).Font = New Font("Tahoma", 14, FontStyle.Regular, GraphicsUnit.Point, 0)
+            End If
+        Next
+    End Sub
+
+    Private Sub btnTutup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+
+
+    Public Sub SimpanFoto()
+        ' The folder must exist before Image.Save writes into it.
+        If Not System.IO.Directory.Exists(Application.StartupPath & "\hasil_foto") Then
+            System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\hasil_foto")
+        End If
+
+        If Not picTTD.Image Is Nothing Then
+            picTTD.Image.Save(Application.StartupPath & "\hasil_foto\" & txtNama.Text.Trim & ".jpg")
+
+        End If
+        If Not PictureBox2.Image Is Nothing Then
+            PictureBox2.Image.Save(Application.StartupPath & "\hasil_foto\" & txtNama.Text.Trim & ".png")
+
+        End If
+    End Sub
+
+    Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' The button text selects the mode: "Save" inserts, any other text updates.
+        If btnSimpan.Text = "Save" Then
+            If Db.E7B433("CallSistem.Cek_data('" & txtNama.Text.Trim.Trim.Replace("'", "''") & "')") = 1 Then
+                MsgBox("Data pasien sudah ada", vbCritical, "Peringatan")
+                txtNama.Focus()
+
+            Else
+
+                SimpanData()
+
+            End If
+        Else
+            Dim znsisst As String = txtNama.Text.Trim.Trim.ToUpper.Replace("'", "''")
+            ' LIKE with % on both sides matches any name containing the text, not only exact
+            ' names.
+            Dim queryJumlah As String = "SELECT COUNT() From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
+            Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
+            Dim cki, pgsl As Integer
+            cki = Db.a23(queryJumlah)
+            pgsl = Db.a23(queryMax)
+            ' Update is blocked if more than one name matches, or if the highest matching ID is
+            ' not this patient's. For example, when editing ID 5, matches on IDs 5 and 9 give a
+            ' count of 2 and are rejected, while a lone match on ID 5 passes. A result of 0 means
+            ' no match.
+            If cki > 1 OrElse (pgsl <> 0 AndAlso pgsl <> Val(txtIdPasien.Text)) Then
+                MsgBox("Nama pasien sudah terdaftar", vbCritical, "Peringatan")
+                txtNama.Focus()
+            Else
+
+                UbahData()
+            End If
+        End If
+    End Sub
+
+End Class
