@@ -1,0 +1,138 @@
+Imports System.Configuration
+Imports System.IO
+Imports Npgsql
+
+''' <summary>
+''' The program's one data class, against PostgreSQL through Npgsql. Its members are Shared, so the
+''' screens reach them as Db.X(...) and late-bound through an instance handed to them.
+''' </summary>
+Public Class Db
+    Implements IDisposable
+
+    Public Shared ReadOnly Property ConnectionString As String
+        Get
+            Return ConfigurationManager.ConnectionStrings("Evvaren").ConnectionString
+        End Get
+    End Property
+
+    ''' <summary>Creates the tables the screens use, from schema.sql beside the program.</summary>
+    Public Shared Sub ApplySchema()
+        Using conn = f7B244(), cmd As New NpgsqlCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")), conn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>An open connection.</summary>
+    Public Shared Function f7B244() As NpgsqlConnection
+        Dim conn As New NpgsqlConnection(ConnectionString)
+        conn.Open()
+        Return conn
+    End Function
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>The rows a query returns.</summary>
+    Public Shared Function ႼႥ(ByVal sql As String) As Integer
+        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn), rd = cmd.ExecuteReader()
+            Dim n = 0
+            While rd.Read()
+                n += 1
+            End While
+            Return n
+        End Using
+    End Function
+
+    ''' <summary>A scalar integer; 0 when the query gives none.</summary>
+    Public Shared Function ႼႳ(ByVal sql As String) As Integer
+        Dim v = Scalar(sql)
+        Return If(v Is Nothing OrElse IsDBNull(v), 0, CInt(v))
+    End Function
+
+    Public Shared Function a23(ByVal sql As String) As Integer
+        Return ႼႳ(sql)
+    End Function
+
+    ''' <summary>A scalar text; empty when the query gives none.</summary>
+    Public Shared Function ႤႳ(ByVal sql As String) As String
+        Dim v = Scalar(sql)
+        Return If(v Is Nothing OrElse IsDBNull(v), "", v.ToString())
+    End Function
+
+    ''' <summary>The value of SELECT expression.</summary>
+    Public Shared Function E7B433(ByVal expression As String) As Object
+        Return Scalar("SELECT " & expression)
+    End Function
+
+    ''' <summary>Executes a statement; the rows it touched.</summary>
+    Public Shared Function ႼႭ(ByVal sql As String) As Integer
+        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn)
+            Return cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    ' The helper set's session (g1WR.Pg04.ႷႳ): Ă.Ǉ() drops the pooled connections, so the next
+    ' read opens a fresh one; ႷႨ() does the same when a screen closes.
+    Public ReadOnly Property Ă As Db
+        Get
+            Return Me
+        End Get
+    End Property
+
+    Public Sub Ǉ()
+        NpgsqlConnection.ClearAllPools()
+    End Sub
+
+    Public Sub ႷႨ()
+        Ǉ()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
+
+    ' ---- q0GF ----
+
+    ' ---- end q0GF ----
+
+
+
+    ' ---- w8N7FiB ----
+
+    ' ---- end w8N7FiB ----
+
+
+
+    ' ---- LedgerForm ----
+
+    ' ---- end LedgerForm ----
+
+
+
+    ' ---- Data_Pasien ----
+
+    ' ---- end Data_Pasien ----
+
+End Class
+
+''' <summary>The expense list's data calls (smSduOR.vb).</summary>
+Public Module M1
+
+    Public Function Execute(ByVal sql As String) As DataTable
+        Dim dt As New DataTable()
+        Using conn = Db.f7B244(), da As New NpgsqlDataAdapter(sql, conn)
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>A typed date as dd/MMM/yyyy; text that is no date is given back as it is.</summary>
+    Public Function AStart_Date(ByVal text As String) As String
+        Dim d As Date
+        If Date.TryParse(text, d) Then Return d.ToString("dd/MMM/yyyy")
+        Return text
+    End Function
+
+End Module

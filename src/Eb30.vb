@@ -1,0 +1,42 @@
+Imports System.IO
+Imports System.Xml
+
+''' <summary>
+''' The program's hidden-string module. d3Y5 decodes nothing: it returns the text it is given,
+''' Nothing where a call gives none.
+''' </summary>
+Public Module Eb30
+
+    Public Function d3Y5(ByVal text As String, ByVal a As Integer, ByVal b As Integer, ByVal c As Integer) As String
+        Return text
+    End Function
+
+    ''' <summary>
+    ''' Answers an AssemblyResolve request from the assemblies already loaded; Nothing when none fits.
+    ''' </summary>
+    Public Function g1M0(ByVal key As String, ByVal state As Object, ByVal a As Integer, ByVal e As ResolveEventArgs, ByVal b As Integer) As Object
+        Dim wanted = New Reflection.AssemblyName(e.Name).Name
+        For Each asm In AppDomain.CurrentDomain.GetAssemblies()
+            If asm.GetName().Name = wanted Then Return asm
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Yw1j's ledger: the XML document (ႤႳ) kept in a file beside the program (ႤႰ). A missing
+    ''' file starts as an empty LinkedList.
+    ''' </summary>
+    Public Class a5N0
+        Public ႤႳ As New XmlDocument()
+        Public ႤႰ As String = Path.Combine(Application.StartupPath, "ledger.xml")
+
+        Public Sub New()
+            If File.Exists(ႤႰ) Then
+                ႤႳ.Load(ႤႰ)
+            Else
+                ႤႳ.LoadXml("<LinkedList/>")
+            End If
+        End Sub
+    End Class
+
+End Module

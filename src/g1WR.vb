@@ -1,0 +1,95 @@
+''' <summary>
+''' The main window: one button for each screen, and the function buttons that a screen marks as
+''' the current one.
+''' </summary>
+Public Class g1WR
+
+    ''' <summary>The main window that is open; screens keep it in their helper set.</summary>
+    Friend Shared Current As g1WR
+
+    Private Shared ႹႹ As Boolean
+
+    ''' <summary>The helper set a screen keeps.</summary>
+    Public Structure Pg04
+        Public ႥႥ As String
+        Public ႥႷ As Integer
+        Public ႥႤ As AjustFenetre
+        Public ႥႼ As g1WR
+        Public ႷႭ As String
+        Public ႷႰ As Integer
+        Public ႷႠ As Db
+        Public ႷႳ As Db
+    End Structure
+
+    Public Sub New()
+        InitializeComponent()
+        Current = Me
+        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message)
+        Db.ApplySchema()
+    End Sub
+
+    ''' <summary>Marks one function button as the current one.</summary>
+    Public Sub ႳႥ(ByVal item As Button)
+        For Each b In {ႩႼ, ႭႩ, ႰႩ, ႭႳ, ႩႥ, ႥႩ, ႥႭ}
+            b.BackColor = If(b Is item, SystemColors.Highlight, SystemColors.Control)
+        Next
+    End Sub
+
+    ''' <summary>Registers Yw1j.ResolveAssembly on AssemblyResolve, once.</summary>
+    Public Shared Sub k2D6()
+        If ႹႹ Then Exit Sub
+        ႹႹ = True
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf Yw1j.ResolveAssembly
+    End Sub
+
+    ' The shared handlers of the screens' text boxes: no single quote, focus colours, Enter as Tab.
+    Public Shared Sub Txt_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+        If e.KeyChar = Chr(39) Then e.Handled = True
+    End Sub
+
+    Public Shared Sub Txt_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+        Dim K As TextBox = sender
+        K.BackColor = Color.PaleTurquoise
+        K.ForeColor = Color.Maroon
+        K.SelectAll()
+    End Sub
+
+    Public Shared Sub Txt_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
+        Dim K As TextBox = sender
+        K.BackColor = Color.FromArgb(247, 220, 111)
+        K.ForeColor = Color.Black
+    End Sub
+
+    Public Shared Sub Ctrl_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True : SendKeys.Send("{TAB}")
+    End Sub
+
+    Private Sub Screen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles q0GFButton.Click, w8N7FiBButton.Click, Yw1jButton.Click, LedgerFormButton.Click, Data_PasienButton.Click, DocumentationTouteCompilationButton.Click
+        Dim f As Form
+        If sender Is q0GFButton Then
+            f = New q0GF() With {.Ⴍ = New Db()}
+        ElseIf sender Is w8N7FiBButton Then
+            f = New w8N7FiB() With {.Ⴍ = New Db(), .Database = New Db()}
+        ElseIf sender Is Yw1jButton Then
+            f = New Yw1j()
+        ElseIf sender Is LedgerFormButton Then
+            f = New LedgerForm()
+        ElseIf sender Is Data_PasienButton Then
+            f = New Data_Pasien()
+        Else
+            f = New DocumentationTouteCompilation() With {.pParentForm = Me}
+        End If
+        f.Show()
+    End Sub
+
+End Class
+
+''' <summary>The window-fit helper: ႥႰ keeps a form inside the working area of its screen.</summary>
+Public Class AjustFenetre
+    Public Sub ႥႰ(ByVal f As Form)
+        If f.WindowState <> FormWindowState.Normal Then Exit Sub
+        Dim area = Screen.FromControl(f).WorkingArea
+        f.Size = New Size(Math.Min(f.Width, area.Width), Math.Min(f.Height, area.Height))
+        f.Location = New Point(Math.Max(area.Left, Math.Min(f.Left, area.Right - f.Width)), Math.Max(area.Top, Math.Min(f.Top, area.Bottom - f.Height)))
+    End Sub
+End Class
