@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class DocumentationTouteCompilation
-    Private oAjustFenetre As Object = New Object()
+    Private oAjustFenetre As Object = New AjustFenetre()
     ''' <summary>
     ''' Starting folder for the scan. PopulateListInfoFile replaces it with txtDirInfo unless the
     ''' text matches one of its two fixed values.
@@ -13,7 +13,7 @@ Public Class DocumentationTouteCompilation
     ''' run-time binding.
     ''' </summary>
     Private mParentForm As Object
-    Private oSettings As Object
+    Private oSettings As Object = My.MySettings.Default
 
     Public Sub New()
         InitializeComponent()
