@@ -6,8 +6,8 @@ Partial Class Data_Pasien
         Dim coll As IList = New AutoCompleteStringCollection
         Try
             Using conn = Db.f7B244
-                Dim query As String = ""
-                Using cmd As Object = New Object
+                Dim query As String = "SELECT Nama FROM DBPASIEN"
+                Using cmd As Object = New Npgsql.NpgsqlCommand(query, conn)
                     Using rd = cmd.ExecuteReader
                         Do While rd.Read = True
                             coll.Add(rd("Nama").ToString)
@@ -24,6 +24,11 @@ Partial Class Data_Pasien
             MessageBox.Show("error auto" & ex.Message)
         End Try
     End Sub
+    Private Sub Data_Pasien_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        AturUkuranFont()
+        LoadAutoCompleteNama()
+    End Sub
+
     Private Sub AturUkuranFont()
         ' Me.Controls holds only top-level controls, so controls inside panels or group boxes keep
         ' their font.
@@ -86,7 +91,7 @@ Partial Class Data_Pasien
             Dim znsisst As String = txtNama.Text.Trim.Trim.ToUpper.Replace("'", "''")
             ' LIKE with % on both sides matches any name containing the text, not only exact
             ' names.
-            Dim queryJumlah As String = "SELECT COUNT() From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
+            Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
             Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
             Dim cki, pgsl As Integer
             cki = Db.a23(queryJumlah)
@@ -103,6 +108,26 @@ Partial Class Data_Pasien
                 UbahData()
             End If
         End If
+    End Sub
+
+    ' Names are kept in upper case: the update check compares NAMA with the upper-cased text.
+    Private Sub SimpanData()
+        Using conn = Db.f7B244, cmd As New Npgsql.NpgsqlCommand("INSERT INTO DBPASIEN (NAMA) VALUES (@nama) RETURNING ID_PASIEN", conn)
+            cmd.Parameters.AddWithValue("nama", txtNama.Text.Trim.ToUpper)
+            txtIdPasien.Text = cmd.ExecuteScalar().ToString
+        End Using
+        SimpanFoto()
+        ' The saved patient stays on the screen: the next click updates it.
+        btnSimpan.Text = "Update"
+    End Sub
+
+    Private Sub UbahData()
+        Using conn = Db.f7B244, cmd As New Npgsql.NpgsqlCommand("UPDATE DBPASIEN SET NAMA = @nama WHERE ID_PASIEN = @id", conn)
+            cmd.Parameters.AddWithValue("nama", txtNama.Text.Trim.ToUpper)
+            cmd.Parameters.AddWithValue("id", CInt(Val(txtIdPasien.Text)))
+            cmd.ExecuteNonQuery()
+        End Using
+        SimpanFoto()
     End Sub
 
 End Class

@@ -21,5 +21,14 @@ CREATE SCHEMA IF NOT EXISTS CallSistem;
 
 
 -- Data_Pasien
+CREATE TABLE IF NOT EXISTS DBPASIEN (
+    ID_PASIEN SERIAL PRIMARY KEY,
+    NAMA VARCHAR(100) NOT NULL
+);
+
+-- 1 when a patient of that name exists, else 0; case is ignored, as under SQL Server's default collation.
+CREATE OR REPLACE FUNCTION CallSistem.Cek_data(p_nama VARCHAR) RETURNS INTEGER AS $$
+    SELECT CASE WHEN EXISTS (SELECT 1 FROM DBPASIEN WHERE UPPER(NAMA) = UPPER(p_nama)) THEN 1 ELSE 0 END
+$$ LANGUAGE sql;
 
 -- end Data_Pasien
