@@ -6,6 +6,7 @@ Public Class Data_PasienTests
     Const A = "ZZTEST ANI", B = "ZZTEST BUDI"
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToList() : f.Close() : Next
         Db.ႼႭ("DELETE FROM DBPASIEN WHERE NAMA LIKE 'ZZTEST%'")
     End Sub
 
@@ -30,7 +31,6 @@ Public Class Data_PasienTests
         Assert.Equal(14.0F, f.txtNama.Font.Size)
         Assert.Equal(14.0F, f.btnSimpan.Font.Size)
         Assert.Contains(A, f.txtCariNama.AutoCompleteCustomSource.Cast(Of String))
-        f.Close()
     End Sub
 
     <Fact>
@@ -46,7 +46,6 @@ Public Class Data_PasienTests
         Assert.Contains("Data pasien sudah ada", Save(h, A))
         Assert.Equal(1, Db.a23("SELECT COUNT(*) FROM DBPASIEN WHERE NAMA = '" & A & "'"))
         Assert.Equal("", h.txtIdPasien.Text)
-        f.Close() : g.Close() : h.Close()
     End Sub
 
     <Fact>
@@ -62,7 +61,6 @@ Public Class Data_PasienTests
         Assert.NotEqual(0, IdOf(B))
         Assert.Equal("", Save(g, B & " SANTOSO"))
         Assert.NotEqual(0, IdOf(B & " SANTOSO"))
-        f.Close() : g.Close()
     End Sub
 
     ' Deletes a file by its literal name (System.IO maps backslashes to folders under MONO_IOMAP).
@@ -85,7 +83,6 @@ Public Class Data_PasienTests
         Finally
             unlink(stem & ".jpg") : unlink(stem & ".png")
             Directory.Delete(Application.StartupPath & "\hasil_foto")
-            f.Close()
         End Try
     End Sub
 
