@@ -101,6 +101,73 @@ Public Class Db
 
     ' ---- w8N7FiB ----
 
+    ''' <summary>The highest value of the table's first column; 0 when it has no rows.</summary>
+    Public Shared Function MaxValue(ByVal table As String) As Integer
+        Dim first = M1.Execute("SELECT * FROM " & table & " LIMIT 0").Columns(0).ColumnName
+        Return ႼႳ("SELECT MAX(" & first & ") FROM " & table)
+    End Function
+
+    Public Shared Function GetTable(ByVal sql As String) As DataTable
+        Return M1.Execute(sql)
+    End Function
+
+    Public Shared Function dabekData(ByVal sql As String) As Integer
+        Return ႼႭ(sql)
+    End Function
+
+    Public Shared Function dabekJurnal(ByVal sql As String) As Integer
+        Return ႼႭ(sql)
+    End Function
+
+    Public Shared Function Execute(ByVal sql As String) As Integer
+        Return ႼႭ(sql)
+    End Function
+
+    ''' <summary>Fills a combo box with a table's value and display columns, the given value selected.</summary>
+    Public Shared Sub LoadComboBox(ByVal cmb As ComboBox, ByVal table As String, ByVal valueMember As String, ByVal displayMember As String, ByVal selected As Object)
+        cmb.DataSource = Nothing
+        cmb.ValueMember = valueMember
+        cmb.DisplayMember = displayMember
+        cmb.DataSource = M1.Execute("SELECT " & valueMember & ", " & displayMember & " FROM " & table & " ORDER BY " & displayMember)
+        cmb.SelectedValue = CInt(selected)
+    End Sub
+
+    ''' <summary>The history keeps the last input transaction: the old entry goes, the new one is written.</summary>
+    Public Shared Sub DeleteHistoryInputTransaction()
+        ႼႭ("DELETE FROM tblhistory")
+    End Sub
+
+    Public Shared Sub updateHistoryTransaksi(ByVal text As String)
+        Using conn = f7B244(), cmd As New NpgsqlCommand("INSERT INTO tblhistory(keterangan) VALUES (@k)", conn)
+            cmd.Parameters.AddWithValue("k", text)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Each statement commits on its own; ending (or rolling back) the session drops the pooled connections.</summary>
+    Public Shared Sub EndTransactions()
+        NpgsqlConnection.ClearAllPools()
+    End Sub
+
+    Public Shared Sub ROLLBACK()
+        NpgsqlConnection.ClearAllPools()
+    End Sub
+
+    ''' <summary>A setting's value by its name.</summary>
+    Public Shared Function GetValue(ByVal name As String) As String
+        Using conn = f7B244(), cmd As New NpgsqlCommand("SELECT nilai FROM tblsetting WHERE nama = @n", conn)
+            cmd.Parameters.AddWithValue("n", name)
+            Return Convert.ToString(cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ''' <summary>A typed date as dd/MM/yyyy; text that is no date is given back as it is.</summary>
+    Public Shared Function FormatDate(ByVal text As String) As String
+        Dim d As Date
+        If Date.TryParse(text, d) Then Return d.ToString("dd/MM/yyyy")
+        Return text
+    End Function
+
     ' ---- end w8N7FiB ----
 
 

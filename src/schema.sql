@@ -9,6 +9,22 @@ CREATE SCHEMA IF NOT EXISTS CallSistem;
 
 
 -- w8N7FiB
+CREATE TABLE IF NOT EXISTS ÁrvoreDoPrograma (IDNIVEL serial PRIMARY KEY, TITULO text, TITULO_MODULO text, IDMOD integer, CÓDIGO text);
+CREATE TABLE IF NOT EXISTS Exercicios (IDEXERCICIO serial PRIMARY KEY, TITULO text, DATA date);
+CREATE TABLE IF NOT EXISTS tblBKK (wkt text, kode_jurnal text, kode_akun text, kode_customer text, ket text, tgl text, tgl_post text, journal_type text,
+  kurs text, debet text, kredit text, kurs_debet text, kurs_kredit text, bg text, posisi text);
+CREATE TABLE IF NOT EXISTS tbljurnalumum (bulan date, year text, tgl date, kode_jurnal text, kode_akun text, kode_customer text, keterangan text,
+  kurs numeric, debet numeric, kredit numeric, no_ref text);
+CREATE TABLE IF NOT EXISTS t_data_machine (Kode_Transaksi text, Jenis_Transaksi text, Nama_Pengirim text, Tanggal_Pengiriman text, Nama_Mesin text, Bunga text,
+  Posisi text, No_Fax text, No_Handphone text, Tanggal_Tiba text, Alamat text, Keterangan text, id_mitra text, Kode_Mitra integer);
+CREATE TABLE IF NOT EXISTS Akun (kode_akun integer PRIMARY KEY, nama_akun text);
+CREATE TABLE IF NOT EXISTS tblhistory (waktu timestamp DEFAULT now(), keterangan text);
+CREATE TABLE IF NOT EXISTS tblsetting (nama text PRIMARY KEY, nilai text);
+CREATE TABLE IF NOT EXISTS tblcustomer (id_customer serial PRIMARY KEY, nama_customer text, alamat text);
+CREATE TABLE IF NOT EXISTS tblbarang (id_barang serial PRIMARY KEY, nama_barang text, harga numeric, stok numeric);
+CREATE TABLE IF NOT EXISTS ExpMaster (exp_uid serial PRIMARY KEY, exp_date date, exp_vcno text, exp_vctype text, exp_leduid integer, exp_gross numeric, exp_net numeric,
+  exp_saluid integer, exp_packing text, exp_servattax numeric, exp_vattax numeric, exp_vatratetype text, exp_discount numeric, exp_addless numeric,
+  exp_truno text, exp_trudate date, exp_trutime text, exp_curuid integer, exp_masterac text);
 
 -- end w8N7FiB
 

@@ -134,19 +134,19 @@ Partial Public Class w8N7FiB
     End Sub
 
     Private Sub y0PN(ByVal sender As Object, ByVal e As EventArgs)
-        Call Fz4k()
+        Call loadDgVModules()
         ' Brings Qa2o to the front so it draws above the other controls.
         Qa2o.BringToFront()
     End Sub
 
     Private Sub o8C0(ByVal sender As Object, ByVal e As KeyEventArgs)
-        Call Fz4k()
+        Call loadDgVModules()
 
         ' Searches only on non-blank trimmed text. Each single quote is doubled before the text
         ' goes between the two fixed parts, so O'Neil is sent as O''Neil.
         If Ey1w.Text.Trim <> Eb30.d3Y5(Nothing, 439019159, 0, 6) Then
             Qa2o.Visible = True
-            z6KR(Eb30.d3Y5(Nothing, 439082693, 9, 5) & Ey1w.Text.Trim.Replace("'", "''") & Eb30.d3Y5(Nothing, 439082528, 1, 7))
+            loadListModule(Eb30.d3Y5(Nothing, 439082693, 9, 5) & Ey1w.Text.Trim.Replace("'", "''") & Eb30.d3Y5(Nothing, 439082528, 1, 7))
         End If
 
         ' Checked after the search, so Escape hides Qa2o even when this same keystroke made it
@@ -155,7 +155,7 @@ Partial Public Class w8N7FiB
     End Sub
 
     Private Sub d2N1(ByVal sender As Object, ByVal e As KeyPressEventArgs)
-        Call Fz4k()
+        Call loadDgVModules()
         Qa2o.BringToFront()
         Qa2o.Visible = True
     End Sub

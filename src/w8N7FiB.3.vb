@@ -18,7 +18,7 @@ Partial Public Class w8N7FiB
 
             Dim cmd As Object
             Try
-                cmd = New Object()
+                cmd = New Npgsql.NpgsqlCommand()
 
 
                 If Me.CmbBox_Status.SelectedIndex = 0 Then

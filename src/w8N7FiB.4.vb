@@ -177,7 +177,7 @@ Partial Public Class w8N7FiB
 
     Private Sub Wf65_Click(sender As Object, e As EventArgs)
         If Wf65.Text = "SIMPAN" Then
-            r2QA()
+            Bg7i()
         Else
             UpdateTransaksi()
         End If

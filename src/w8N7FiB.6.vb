@@ -77,7 +77,7 @@ Partial Public Class w8N7FiB
                 Ja2j()
 
                 MsgBox("Ebfidl0i9tC was saHv0eednP!", MsgBoxStyle.OkOnly, "MySetEttingYs")
-                Fs06()
+                ResetInput()
             End If
 
         Catch ex As Exception

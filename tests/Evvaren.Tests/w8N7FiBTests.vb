@@ -1,0 +1,182 @@
+Imports System.Reflection
+
+''' <summary>The transaction screen, opened from the main window and used as a user does.</summary>
+Public Class w8N7FiBTests
+    Implements IDisposable
+
+    Private ReadOnly f As w8N7FiB
+
+    Public Sub New()
+        ' The screen writes and reads its dates day first (dd/MM/yyyy), as on its users' machines.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Db.ApplySchema()
+        Cleanup()
+        Db.ႼႭ("INSERT INTO ÁrvoreDoPrograma(IDNIVEL, TITULO, TITULO_MODULO) VALUES (9001, 'Modul A', 'ZZ A'), (9002, 'Modul B', 'ZZ B')")
+        f = Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        f.Close()
+        Db.ApplySchema()
+        Cleanup()
+    End Sub
+
+    Private Shared Sub Cleanup()
+        Db.ႼႭ("DELETE FROM ÁrvoreDoPrograma WHERE IDNIVEL >= 9000; DELETE FROM Exercicios WHERE IDEXERCICIO >= 9000; DELETE FROM tblBKK WHERE bg = 'ZZtest';" &
+              "DELETE FROM tblcustomer WHERE id_customer >= 9000; DELETE FROM tblbarang WHERE id_barang >= 9000; DELETE FROM Akun WHERE kode_akun >= 9000")
+    End Sub
+
+    Private Shared Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    <Fact>
+    Public Sub OpensWithTodayTheTypesTheGridAndTheNextCounter()
+        Dim today = Date.Today.ToString("dd/MM/yyyy")
+        Assert.Equal({today, today}, {f.q2Z0.Text, f.m0SR.Text})
+        Assert.Equal(0, f.Jr7o2H0.SelectedIndex)
+        Assert.Equal(11, f.Hb29.ColumnCount)
+        Assert.Equal((Db.ႼႳ("SELECT MAX(IDNIVEL) FROM ÁrvoreDoPrograma") + 1).ToString(), f.txtCounter.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PicksAModuleAndAnExerciseFromTheirLists()
+        Db.ႼႭ("INSERT INTO Exercicios VALUES (9001, 'ZZ Latihan', '2026-01-02')")
+        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
+        Dim row = f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002")
+        row.Selected = True
+        Raise(f.Qa2o, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row.Index))
+        Assert.Equal({"9002", "Modul B"}, {f.txtModuleId.Text, f.Ey1w.Text})
+        Assert.False(f.Qa2o.Visible)
+
+        Raise(f.txtExercise, "OnGotFocus", EventArgs.Empty)
+        Assert.True(f.d5Q1.Visible)
+        f.d5Q1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9001").Selected = True
+        Raise(f.d5Q1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"9001", "ZZ Latihan"}, {f.p6TH.Text, f.Yj42.Text})
+        Assert.False(f.d5Q1.Visible)
+
+        ' Typing a search text stops at the hidden WHERE clause around it (w8N7FiB.2.vb:149).
+        f.Ey1w.Text = "Modul"
+        Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.Ey1w, "OnKeyUp", New KeyEventArgs(Keys.M)))
+    End Sub
+
+    <Fact>
+    Public Sub ComputesTheBalanceAndTakesOnlyDigits()
+        f.w2P0Wmo.Text = "1000"
+        f.x6YA.Text = "250"
+        Assert.Equal(Format(750, "###,###,###,###.00"), f.n6DH.Text)
+        Dim letter As New KeyPressEventArgs("a"c), digit As New KeyPressEventArgs("5"c)
+        Raise(f.x6YA, "OnKeyPress", letter)
+        Raise(f.x6YA, "OnKeyPress", digit)
+        Assert.True(letter.Handled)
+        Assert.False(digit.Handled)
+    End Sub
+
+    <Fact>
+    Public Sub ShowsTheDueFieldsByTransactionType()
+        For Each pair In {(3, False), (2, True), (0, False), (5, True)}
+            f.Jr7o2H0.SelectedIndex = pair.Item1
+            Raise(f.Jr7o2H0, "OnSelectionChangeCommitted", EventArgs.Empty)
+            Assert.Equal(pair.Item2, f.n1K2MgH.Visible)
+            Assert.Equal(pair.Item2, f.m0SR.Visible)
+        Next
+    End Sub
+
+    ''' <summary>A record opened from the expense grid (Aa0o) turns the save button to the update path.</summary>
+    Private Sub OpenForUpdate()
+        f.Da3Q.Rows.Add(9001)
+        f.Da3Q.Rows(0).Selected = True
+        ' Aa0o stops at a hidden member (w8N7FiB.2.vb:201), after it has set the button.
+        Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.Da3Q, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
+        Assert.NotEqual("SIMPAN", f.Wf65.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SavesCashAndBankTransactionsOnTheUpdatePath()
+        OpenForUpdate()
+        f.Text = "ZZtest"
+        For Each t In {(0, "701", "kas"), (1, "702", "bank_masuk")}
+            f.Jr7o2H0.SelectedIndex = t.Item1
+            f.n9GC.Text = t.Item2 : f.w2P0Wmo.Text = "500" : f.x6YA.Text = "100" : f.Wf65.Text = ""
+            Dim texts = Ui.Answer(Sub() f.Wf65.PerformClick())
+            Assert.Contains("Sukses menambah data kas", texts(0))
+            ' The totals stop at the journal insert: 11 columns, 5 values (w8N7FiB.4.vb:25).
+            Assert.Contains("INSERT", texts(1).ToUpper())
+            Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "'"))
+            Assert.Equal(" menambahkan data transaksi kas No Bukti : " & t.Item2, Db.ႤႳ("SELECT keterangan FROM tblhistory"))
+        Next
+        Assert.True(f.Hb29.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "702"))
+
+        ' The mistakes the update path checks.
+        f.Wf65.Text = "" : f.n6DH.Text = "NaN"
+        Assert.Contains("Tidak ada saldo...", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
+        Assert.Equal(2, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest'"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveOnTheNewPathStopsAtAHiddenMember()
+        ' w8N7FiB.5.vb:38: the statement runs through a hidden member of the data object.
+        f.n6DH.Text = "5"
+        Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick()))
+        Assert.Equal("SIMPAN", f.Wf65.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksFirst()
+        Dim texts = Ui.Answer(Sub() f.e2P7.PerformClick())
+        Assert.Contains("Ep1c date?", Assert.Single(texts))
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseListStopsAtSqlServerOnlyText()
+        ' smSduOR.vb:9: convert(Varchar, ..., 106) runs on SQL Server only.
+        Assert.ThrowsAny(Of Exception)(Sub() f.dcDate.Value = New Date(2026, 3, 4))
+        Assert.Equal("04/Mar/2026", f.d2Z0.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PicksTheSaleCustomerAndItem()
+        Db.ႼႭ("INSERT INTO tblcustomer VALUES (9001, 'ZZ Budi', 'Jl. Mawar 1'); INSERT INTO tblbarang VALUES (9001, 'ZZ Gula', 12500, 40)")
+        Raise(f.dgv_cust, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"9001", "ZZ Budi", "Jl. Mawar 1"}, {f.txt_id.Text, f.txt_custname.Text, f.txt_info.Text})
+
+        Raise(f.dgv_barang, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"9001", "ZZ Gula", "12500", "40"}, {f.txt_nama_barang.Text, f.txt_nama.Text, f.txt_price.Text, f.txt_sisa.Text})
+
+        ' The sale's own statement is hidden: saving stops at it (w8N7FiB.3.vb:21), and without a price it is refused.
+        f.txt_nota.Text = "5"
+        Assert.Single(Ui.Answer(Sub() f.btnAdd.PerformClick()))
+        f.txt_price.Clear()
+        Assert.Single(Ui.Answer(Sub() f.btnAdd.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub OpensTheAccountDialogWithF3AndF1()
+        Db.ႼႭ("INSERT INTO Akun VALUES (9001, 'ZZ Kas'), (9002, 'ZZ Bank')")
+        Dim shown As New List(Of String)
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each d In Application.OpenForms.OfType(Of w8N7FiB.AkunDialog).Where(Function(x) x.Visible).ToList()
+                                        shown.Add(d.InputcomboboxAkun.Text) : d.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        f.Activate() : f.Ey1w.Focus()
+        Raise(f, "OnKeyUp", New KeyEventArgs(Keys.F3))
+        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
+        f.Activate() : f.Ey1w.Focus()
+        f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
+        Raise(f, "OnKeyUp", New KeyEventArgs(Keys.F1))
+        closer.Stop()
+        Assert.True(2 = shown.Count, String.Join(";", shown))
+        Assert.Equal("ZZ Bank", shown(1))
+    End Sub
+
+    <Fact>
+    Public Sub EscapeCloses()
+        Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.False(f.Visible)
+    End Sub
+
+End Class
