@@ -44,7 +44,7 @@ Partial Public Class w8N7FiB
                     ႳႭ = 1
                     Ja2j()
                 End If
-                Fs06()
+                ResetInput()
                 CallByName(Ⴍ, Eb30.d3Y5("ROLLBACK", 439082921, 11, 6), CallType.Method)
             Catch ex As Exception
                 MsgBox(ex.Message)
