@@ -144,7 +144,7 @@ Public Class w8N7FiBTests
         Raise(f.dgv_barang, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"9001", "ZZ Gula", "12500", "40"}, {f.txt_nama_barang.Text, f.txt_nama.Text, f.txt_price.Text, f.txt_sisa.Text})
 
-        ' The sale's own statement is hidden: saving stops at it (w8N7FiB.3.vb:21), and without a price it is refused.
+        ' The sale's own statement is hidden: saving stops at the first hidden parameter name (w8N7FiB.3.vb:50), and without a price it is refused.
         f.txt_nota.Text = "5"
         Assert.Single(Ui.Answer(Sub() f.btnAdd.PerformClick()))
         f.txt_price.Clear()
