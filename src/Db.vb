@@ -168,6 +168,15 @@ Public Class Db
         Return text
     End Function
 
+    ''' <summary>Adds a row with the fields' title, number and code in the given columns; nothing when no fields were entered.</summary>
+    Public Shared Sub Add(ByVal fields As Object(), ByVal table As String, ByVal titleColumn As String, ByVal idColumn As String, ByVal codeColumn As String)
+        If fields Is Nothing Then Exit Sub
+        Using conn = f7B244(), cmd As New NpgsqlCommand("INSERT INTO " & table & "(" & titleColumn & ", " & idColumn & ", " & codeColumn & ") VALUES (@t, @i, @c)", conn)
+            cmd.Parameters.AddWithValue("t", fields(0)) : cmd.Parameters.AddWithValue("i", fields(1)) : cmd.Parameters.AddWithValue("c", fields(2))
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     ' ---- end w8N7FiB ----
 
 

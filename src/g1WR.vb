@@ -69,7 +69,7 @@ Public Class g1WR
         If sender Is q0GFButton Then
             f = New q0GF() With {.Ⴍ = New Db()}
         ElseIf sender Is w8N7FiBButton Then
-            f = New w8N7FiB() With {.Ⴍ = New Db(), .Database = New Db()}
+            f = New w8N7FiB() With {.Ⴍ = New Db(), .Database = New Db(), .Record = New w8N7FiB.ModuleRecord()}
         ElseIf sender Is Yw1jButton Then
             f = New Yw1j()
         ElseIf sender Is LedgerFormButton Then

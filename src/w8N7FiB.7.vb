@@ -42,6 +42,64 @@ Partial Public Class w8N7FiB
         End Sub
     End Class
 
+    ''' <summary>A module of ÁrvoreDoPrograma, entered through a small dialog: F3 in the module grid adds one, F1 edits the selected one.</summary>
+    Friend Class ModuleRecord
+        ''' <summary>The module's title, number and code, as the dialog last confirmed them (or Find read them).</summary>
+        Public Values As Object
+        Private Dialog As Form
+        Private Editing As Boolean
+
+        Public Sub AddNew()
+            Editing = False
+            Ask({"", "", ""})
+        End Sub
+
+        Public Sub Edit()
+            Editing = True
+        End Sub
+
+        ''' <summary>Reads the module; in Edit mode the user changes it in the dialog and it is saved.</summary>
+        Public Sub Find(ByVal id As Integer)
+            Using conn = Db.f7B244(), cmd As New NpgsqlCommand("SELECT TITULO_MODULO, IDMOD, CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = @id", conn)
+                cmd.Parameters.AddWithValue("id", id)
+                Using rd = cmd.ExecuteReader()
+                    If Not rd.Read() Then Exit Sub
+                    Values = New Object() {rd(0), rd(1), rd(2)}
+                End Using
+                If Not Editing OrElse Not Ask(Values) Then Exit Sub
+                cmd.CommandText = "UPDATE ÁrvoreDoPrograma SET TITULO_MODULO = @t, IDMOD = @i, CÓDIGO = @c WHERE IDNIVEL = @id"
+                cmd.Parameters.AddWithValue("t", Values(0)) : cmd.Parameters.AddWithValue("i", Values(1)) : cmd.Parameters.AddWithValue("c", Values(2))
+                cmd.ExecuteNonQuery()
+            End Using
+        End Sub
+
+        ''' <summary>The confirmed values for Database.Add; Nothing when the dialog was closed without OK.</summary>
+        Public ReadOnly Property Fields As Object()
+            Get
+                Return TryCast(Values, Object())
+            End Get
+        End Property
+
+        Private Function Ask(ByVal v As Object()) As Boolean
+            Dialog = New Form With {.Text = "Módulo", .ClientSize = New Size(290, 112), .FormBorderStyle = FormBorderStyle.FixedDialog}
+            Dim boxes = {New TextBox, New TextBox, New TextBox}
+            For i = 0 To 2
+                Dialog.Controls.Add(New Label With {.Text = {"Título", "Módulo nº", "Código"}(i), .Location = New Point(10, 13 + i * 26), .Size = New Size(70, 20)})
+                boxes(i).SetBounds(85, 10 + i * 26, 195, 22) : boxes(i).Text = Convert.ToString(v(i))
+                Dialog.Controls.Add(boxes(i))
+            Next
+            Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(205, 86)}
+            Dialog.Controls.Add(ok) : Dialog.AcceptButton = ok
+            If Dialog.ShowDialog() <> DialogResult.OK Then Return False
+            Values = New Object() {boxes(0).Text, CInt(Val(boxes(1).Text)), boxes(2).Text}
+            Return True
+        End Function
+
+        Public Sub Dispose()
+            If Dialog IsNot Nothing Then Dialog.Dispose()
+        End Sub
+    End Class
+
     ''' <summary>Fills the transaction grid that y9J3 lays out.</summary>
     Private Sub b8S7()
         Hb29.Rows.Clear()

@@ -22,7 +22,7 @@ Public Class w8N7FiBTests
     End Sub
 
     Private Shared Sub Cleanup()
-        Db.ႼႭ("DELETE FROM ÁrvoreDoPrograma WHERE IDNIVEL >= 9000; DELETE FROM Exercicios WHERE IDEXERCICIO >= 9000; DELETE FROM tblBKK WHERE bg = 'ZZtest';" &
+        Db.ႼႭ("DELETE FROM ÁrvoreDoPrograma WHERE IDNIVEL >= 9000 OR TITULO_MODULO LIKE 'ZZ%'; DELETE FROM Exercicios WHERE IDEXERCICIO >= 9000; DELETE FROM tblBKK WHERE bg = 'ZZtest';" &
               "DELETE FROM tblcustomer WHERE id_customer >= 9000; DELETE FROM tblbarang WHERE id_barang >= 9000; DELETE FROM Akun WHERE kode_akun >= 9000")
     End Sub
 
@@ -171,6 +171,42 @@ Public Class w8N7FiBTests
         closer.Stop()
         Assert.True(2 = shown.Count, String.Join(";", shown))
         Assert.Equal("ZZ Bank", shown(1))
+    End Sub
+
+    ''' <summary>Runs an action; the module dialog it shows is read, filled with the texts and confirmed. Returns what it showed.</summary>
+    Private Shared Function AnswerModule(ByVal action As Action, ByVal ParamArray texts() As String) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Text = "Módulo" AndAlso x.Visible).ToList()
+                                   Dim boxes = d.Controls.OfType(Of TextBox).ToList()
+                                   shown.AddRange(boxes.Select(Function(b) b.Text))
+                                   For i = 0 To 2 : boxes(i).Text = texts(i) : Next
+                                   d.AcceptButton.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        action()
+        t.Stop()
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub F3InTheModuleListAddsAModule()
+        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
+        Dim shown = AnswerModule(Sub() Raise(f.Qa2o, "OnKeyDown", New KeyEventArgs(Keys.F3)), "ZZ Novo", "7", "M07")
+        Assert.Equal({"", "", ""}, shown)
+        Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM ÁrvoreDoPrograma WHERE TITULO_MODULO = 'ZZ Novo' AND IDMOD = 7 AND CÓDIGO = 'M07'"))
+    End Sub
+
+    <Fact>
+    Public Sub F1InTheModuleListEditsTheSelectedModule()
+        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
+        f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
+        Dim shown = AnswerModule(Sub() Raise(f.Qa2o, "OnKeyDown", New KeyEventArgs(Keys.F1)), "ZZ B2", "8", "M08")
+        Assert.Equal({"ZZ B", "", ""}, shown)
+        Assert.Equal("ZZ B2|8|M08", Db.ႤႳ("SELECT TITULO_MODULO || '|' || IDMOD || '|' || CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9002"))
+        Assert.Equal("ZZ A", Db.ႤႳ("SELECT TITULO_MODULO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9001"))
     End Sub
 
     <Fact>
