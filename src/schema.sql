@@ -9,7 +9,7 @@ CREATE SCHEMA IF NOT EXISTS CallSistem;
 
 
 -- w8N7FiB
-CREATE TABLE IF NOT EXISTS ÁrvoreDoPrograma (IDNIVEL serial PRIMARY KEY, TITULO text, TITULO_MODULO text, IDMOD integer, CÓDIGO text);
+CREATE TABLE IF NOT EXISTS ÁrvoreDoPrograma (IDNIVEL serial PRIMARY KEY, TITULO_MODULO text, IDMOD integer, CÓDIGO text);
 CREATE TABLE IF NOT EXISTS Exercicios (IDEXERCICIO serial PRIMARY KEY, TITULO text, DATA date);
 CREATE TABLE IF NOT EXISTS tblBKK (wkt text, kode_jurnal text, kode_akun text, kode_customer text, ket text, tgl text, tgl_post text, journal_type text,
   kurs text, debet text, kredit text, kurs_debet text, kurs_kredit text, bg text, posisi text);

@@ -94,7 +94,7 @@ Partial Public Class w8N7FiB
                         ' The hidden first cell holds the IDNIVEL key as text; the double-click
                         ' and F1 handlers read it back from cell 0.
                         .Cells(0).Value = QueryResults.Rows(i).Item("IDNIVEL").ToString
-                        .Cells(1).Value = QueryResults.Rows(i).Item("TITULO").ToString
+                        .Cells(1).Value = QueryResults.Rows(i).Item("TITULO_MODULO").ToString
                     End With
                 Next
             End If

@@ -11,7 +11,7 @@ Public Class w8N7FiBTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Db.ApplySchema()
         Cleanup()
-        Db.ႼႭ("INSERT INTO ÁrvoreDoPrograma(IDNIVEL, TITULO, TITULO_MODULO) VALUES (9001, 'Modul A', 'ZZ A'), (9002, 'Modul B', 'ZZ B')")
+        Db.ႼႭ("INSERT INTO ÁrvoreDoPrograma(IDNIVEL, TITULO_MODULO) VALUES (9001, 'ZZ A'), (9002, 'ZZ B')")
         f = Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton)
     End Sub
 
@@ -46,7 +46,7 @@ Public Class w8N7FiBTests
         Dim row = f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002")
         row.Selected = True
         Raise(f.Qa2o, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row.Index))
-        Assert.Equal({"9002", "Modul B"}, {f.txtModuleId.Text, f.Ey1w.Text})
+        Assert.Equal({"9002", "ZZ B"}, {f.txtModuleId.Text, f.Ey1w.Text})
         Assert.False(f.Qa2o.Visible)
 
         Raise(f.txtExercise, "OnGotFocus", EventArgs.Empty)
