@@ -231,6 +231,10 @@ Partial Public Class Yw1j
         Yk6j().Focus()
     End Sub
 
+    Private Sub Yw1j_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        LoadCategories()
+    End Sub
+
     ''' <summary>
     ''' The list holds one fixed first item, then one item per category node. Index 0 selects the
     ''' fixed item.

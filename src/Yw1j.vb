@@ -5,7 +5,7 @@ Partial Public Class Yw1j
 
     Private ႭႼ As Boolean
 
-    Private ႤႭ As Eb30.a5N0
+    Private ႤႭ As New Eb30.a5N0
 
 #Region "Methods: Add"
 
@@ -442,5 +442,10 @@ Partial Public Class Yw1j
         End If
     End Sub
 #End Region
+
+    ''' <summary>The usage each save compares with the subscription's limit: the entries in the ledger.</summary>
+    Private Function w5D9(ByVal product As String) As Double
+        Return ႤႭ.ႤႳ.SelectNodes("//LinkedList/nde").Count
+    End Function
 
 End Class

@@ -1,0 +1,157 @@
+Imports System.IO
+Imports System.Xml.XPath
+
+''' <summary>
+''' Yw1j keeps its entries in ledger.xml beside the program. Each test starts from two entries and
+''' puts the file back as it was. Opening stops at the hidden categories path, so the tests fill the
+''' office list as LoadCategories would.
+''' </summary>
+Public Class Yw1jTests
+    Implements IDisposable
+
+    Private ReadOnly ledger As String = New Eb30.a5N0().ႤႰ
+    Private ReadOnly saved As String
+    Private Const TwoEntries = "<LinkedList><nde><SNo>1</SNo><Date /><LastMod /><Bfro>Cairo</Bfro><fbr>North</fbr><mdny>500</mdny></nde>" &
+        "<nde><SNo>2</SNo><Date /><LastMod /><Bfro>Alex</Bfro><fbr>South</fbr><mdny>-200</mdny></nde></LinkedList>"
+    Private f As Yw1j
+    Private opening As List(Of String)
+
+    Public Sub New()
+        If File.Exists(ledger) Then saved = File.ReadAllText(ledger)
+        File.WriteAllText(ledger, TwoEntries)
+        ' As Ui.OpenScreen, keeping the message that opening shows.
+        Dim main As New g1WR()
+        main.Show()
+        opening = Ui.Answer(Sub() main.Yw1jButton.PerformClick())
+        f = Application.OpenForms.OfType(Of Yw1j)().Last()
+        f.Yk6j.Items.AddRange({"-", "Cairo", "Alex"})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        f.Close()
+        g1WR.Current.Close()
+        If saved Is Nothing Then File.Delete(ledger) Else File.WriteAllText(ledger, saved)
+    End Sub
+
+    ''' <summary>Runs a click; each input box it opens gets the next answer, each message box is closed.</summary>
+    Private Function Click(ByVal button As Button, ParamArray answers() As String) As List(Of String)
+        Dim queue As New Queue(Of String)(answers)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each box In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType() Is GetType(Form)).ToList()
+                                       box.Controls.OfType(Of TextBox).First().Text = queue.Dequeue()
+                                       box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            Return Ui.Answer(Sub() button.PerformClick())
+        Finally
+            timer.Dispose()
+        End Try
+    End Function
+
+    Private Sub Fill(ByVal office As Integer, ByVal branch As String, ByVal value As String, ByVal opening As String)
+        f.Yk6j.SelectedIndex = office : f.g5E7.Text = branch : f.Wj27.Text = value : f.m2G6.Text = opening
+    End Sub
+
+    Private Function Entries() As Integer
+        Return File.ReadAllText(ledger).Split({"<nde>"}, StringSplitOptions.None).Length - 1
+    End Function
+
+    <Fact>
+    Public Sub OpeningStopsAtTheHiddenCategoriesPath()
+        ' Each main window made so far adds its ThreadException handler, so the message can show more than once.
+        Assert.NotEmpty(opening)
+        Assert.All(opening, Sub(t) Assert.Contains("invalid expression", t))
+        Assert.Equal(3, f.Yk6j.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AddStopsAtTheHiddenSubscriptionPath()
+        Fill(1, "North", "300", "")
+        Assert.Throws(Of XPathException)(Sub() Click(f.He41))
+        Assert.Equal(TwoEntries, File.ReadAllText(ledger))
+    End Sub
+
+    <Fact>
+    Public Sub AddRefusesEachMistake()
+        For Each c In {(0, "North", "300", "", "اسم المكتب"), (1, " ", "300", "", "فرع"), (1, "North", "", "", "وصف"),
+                       (1, "North", "300", "100", "اكثر من وصف"), (1, "North", "abc", "", "الرقم الحسابي"), (1, "North", "", "100", "الرقم الحسابي")}
+            Fill(c.Item1, c.Item2, c.Item3, c.Item4)
+            Assert.Contains(c.Item5, Assert.Single(Click(f.He41)))
+        Next
+        Assert.Equal(TwoEntries, File.ReadAllText(ledger))
+    End Sub
+
+    <Fact>
+    Public Sub EditLoadsTheEntryThenSavingStopsAtTheHiddenSubscriptionPath()
+        f.Pi3n.Text = "2"
+        Assert.Empty(Click(f.EditButton, "تعديل"))
+        Assert.Equal("يتم الآن تعديل بيانات رقم 2", f.Dx98.Text)
+        Assert.Equal({"Alex", "South", "-200", ""}, {f.Yk6j.SelectedItem, f.g5E7.Text, f.Wj27.Text, f.m2G6.Text})
+        Assert.False(f.Pi3n.Enabled Or f.He41.Enabled Or f.o5S1.Enabled Or f.n9PF.Enabled)
+        f.g5E7.Text = "East"
+        Assert.Throws(Of XPathException)(Sub() Click(f.EditButton))
+        Assert.Equal(TwoEntries, File.ReadAllText(ledger))
+    End Sub
+
+    <Fact>
+    Public Sub EditRefusesABadNumberOrAnotherWord()
+        f.Pi3n.Text = "x"
+        Assert.Contains("رقم القيد", Assert.Single(Click(f.EditButton)))
+        f.Pi3n.Text = "1"
+        Assert.Contains("لم يتم تأكيد عملية التعديل", Assert.Single(Click(f.EditButton, "لا")))
+        Assert.True(f.Pi3n.Enabled)
+        Assert.Equal("", f.g5E7.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteStopsAtTheHiddenSubscriptionPath()
+        f.Pi3n.Text = "1"
+        Assert.Throws(Of XPathException)(Sub() Click(f.o5S1, "حذف"))
+        Assert.Equal(2, Entries())
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRefusesABadNumberOrAnotherWord()
+        f.Pi3n.Text = "x"
+        Assert.Contains("رقم القيد", Assert.Single(Click(f.o5S1)))
+        f.Pi3n.Text = "1"
+        Assert.Contains("لم يتم تأكيد حذف القيد", Assert.Single(Click(f.o5S1, "لا")))
+        Assert.Equal(2, Entries())
+    End Sub
+
+    <Fact>
+    Public Sub SetBudgetStopsAtTheHiddenBudgetPathAndRefusesText()
+        Assert.Single(Click(f.b9ZQ, "abc"))
+        Assert.Throws(Of XPathException)(Sub() Click(f.b9ZQ, "100"))
+        Assert.Equal(TwoEntries, File.ReadAllText(ledger))
+    End Sub
+
+    <Fact>
+    Public Sub SortSearchAndShowAllStopAtTheHiddenEntriesPath()
+        For Each b In {f.Ns4x, f.r8RD, f.o3GE}
+            Assert.Throws(Of XPathException)(Sub() Click(b))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FilterStopsAtTheHiddenEntriesPathAndRefusesBadFilters()
+        Assert.Single(Click(f.n9PF, "abc"))
+        Assert.Single(Click(f.n9PF, "-5"))
+        Assert.Throws(Of XPathException)(Sub() Click(f.n9PF, "5"))
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheFields()
+        Fill(2, "South", "1", "2")
+        f.Pi3n.Text = "1"
+        f.b8GN.Items.Add("x")
+        Assert.Empty(Click(f.o5B8))
+        Assert.Equal(0, f.Yk6j.SelectedIndex)
+        Assert.Equal("", f.g5E7.Text & f.Wj27.Text & f.m2G6.Text & f.Pi3n.Text)
+        Assert.Empty(f.b8GN.Items)
+    End Sub
+
+End Class
