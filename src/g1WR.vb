@@ -21,10 +21,13 @@ Public Class g1WR
         Public ႷႳ As Db
     End Structure
 
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message)
+    End Sub
+
     Public Sub New()
         InitializeComponent()
         Current = Me
-        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message)
         Db.ApplySchema()
     End Sub
 
