@@ -61,9 +61,7 @@ Public Class Yw1jTests
 
     <Fact>
     Public Sub OpeningStopsAtTheHiddenCategoriesPath()
-        ' Each main window made so far adds its ThreadException handler, so the message can show more than once.
-        Assert.NotEmpty(opening)
-        Assert.All(opening, Sub(t) Assert.Contains("invalid expression", t))
+        Assert.Contains("invalid expression", Assert.Single(opening))
         Assert.Equal(3, f.Yk6j.Items.Count)
     End Sub
 
