@@ -215,4 +215,17 @@ Partial Public Class LedgerForm
     Private Sub PictureBox2_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
         PictureBox2.Image() = Nothing
     End Sub
+    Private Sub RefreshForm()
+        For Each t In Controls.OfType(Of TextBox)()
+            t.Clear()
+        Next
+        PictureBox1.Image = Nothing
+        PictureBox2.Image = Nothing
+        ImagePath = Nothing
+    End Sub
+    Private Sub FillGrid(ByVal query As String, ByVal source As DataTable)
+        source.Clear()
+        source.Merge(M1.Execute(query))
+        Customer_Grid.DataSource = source
+    End Sub
 End Class
