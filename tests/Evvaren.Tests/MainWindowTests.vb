@@ -1,26 +1,32 @@
 Public Class MainWindowTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToList() : f.Close() : Next
+    End Sub
 
     <Fact>
     Public Sub EachButtonOpensItsScreen()
+        Ui.OpenScreen(Of q0GF)(Function(m) m.q0GFButton)
+        Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton)
+        Ui.OpenScreen(Of Yw1j)(Function(m) m.Yw1jButton)
+        Ui.OpenScreen(Of LedgerForm)(Function(m) m.LedgerFormButton)
+        Ui.OpenScreen(Of Data_Pasien)(Function(m) m.Data_PasienButton)
+        ' Its constructor stops at a hidden name (DocumentationTouteCompilation.vb, the Resize
+        ' handler that the designer's ClientSize raises), so the screen is never made.
         Dim main As New g1WR()
         main.Show()
-        Try
-            For Each pair In {(main.q0GFButton, GetType(q0GF)), (main.w8N7FiBButton, GetType(w8N7FiB)), (main.Yw1jButton, GetType(Yw1j)),
-                              (main.LedgerFormButton, GetType(LedgerForm)), (main.Data_PasienButton, GetType(Data_Pasien)),
-                              (main.DocumentationTouteCompilationButton, GetType(DocumentationTouteCompilation))}
-                Try
-                    pair.Item1.PerformClick()
-                Catch ex As Exception
-                    ' A screen whose Load stops at a hidden string still opens (the program's
-                    ' ThreadException handler shows the message).
-                End Try
-                Dim screen = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType() Is pair.Item2)
-                Assert.NotNull(screen)
-                screen.Close()
-            Next
-        Finally
-            main.Close()
-        End Try
+        Assert.Throws(Of MissingMemberException)(Sub() main.DocumentationTouteCompilationButton.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub AScreenThatStopsAtAHiddenStringShowsTheMessageAndStaysOpen()
+        Dim main As New g1WR()
+        main.Show()
+        Dim shown = Ui.Answer(Sub() main.Yw1jButton.PerformClick())
+        Assert.Contains("invalid expression", Assert.Single(shown))
+        Assert.True(Application.OpenForms.OfType(Of Yw1j).Single().Visible)
+        Assert.True(main.Visible)
     End Sub
 
 End Class
