@@ -95,6 +95,45 @@ Public Class Db
 
     ' ---- q0GF ----
 
+    ' q0GF's own connection: By36 closes it (ɧѺ) when open, then opens it again (ᕧܜ.Ά()). Those two
+    ' are spelled in lower case: Mono's case-insensitive lookup, which the late binder uses, finds
+    ' non-ASCII names only in lower case.
+    Public Shared ReadOnly ᔐᵍ As New NpgsqlConnection(ConnectionString)
+
+    Public Shared Sub ɧѻ()
+        ᔐᵍ.Close()
+    End Sub
+
+    Public ReadOnly Property ᕧܜ As Db
+        Get
+            Return Me
+        End Get
+    End Property
+
+    Public Sub ά()
+        ᔐᵍ.Open()
+    End Sub
+
+    ''' <summary>The rows a query returns (ႼႥ).</summary>
+    Public Shared Function ʖਯ(ByVal sql As String) As Integer
+        Return ႼႥ(sql)
+    End Function
+
+    ''' <summary>Inserts a member into TBRM from the value list q0GF.p2A4 builds, in its order; the rows saved.</summary>
+    Public Shared Function ѝपᄓ(ByVal values As String) As Integer
+        Return ႼႭ("INSERT INTO TBRM (NO_KTP, NO_SIMPEL, NO_AKUN, NO_HP, NO_AGEN, NO_KASIR, EMAIL, PIN_EACCOUNT_EWALLET, NO_PWD, SISA_MAX_TRX, NO_VERTUAL, NO_PIN, NO_PRODUK, SALDO, TTL_TRX_DAY, TTL_TRX_DAY_UN, CURRENCY_NAME, KURS_BELI, KURS_JUAL, COMMISION, COMISION_UN, SLD_DEPOSIT, NO_REF, KASIR_ID, MIN_TRX_TANPA_PIN, MAX_TRX_TANPA_PIN, MIN_TRX_NON_TUNAI, BI_PPN, VOUCHER, SALDO_TTR_RPH, DETIL_COMMISSION, RM_NAME) VALUES (" & values & ")")
+    End Function
+
+    ''' <summary>
+    ''' Fills ds on the open ᔐᵍ with the nine result sets By36 reads (tables 0 to 8, the first named
+    ''' CHANGE), each the rows of the statement.
+    ''' </summary>
+    Public Shared Sub DOTRANSA(ByVal ds As DataSet, ByVal sql As String)
+        Using da As New NpgsqlDataAdapter(String.Join(";", Enumerable.Repeat(sql, 9)), ᔐᵍ)
+            da.Fill(ds, "CHANGE")
+        End Using
+    End Sub
+
     ' ---- end q0GF ----
 
 

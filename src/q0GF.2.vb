@@ -1,5 +1,5 @@
 Imports System.Runtime.CompilerServices
-Imports g1WR
+Imports Evvaren.g1WR
 Partial Public Class q0GF
     Inherits System.Windows.Forms.Form
 

@@ -2,7 +2,7 @@ Partial Public Class q0GF
     Inherits System.Windows.Forms.Form
 
     Public Sub Es41(ByVal command As String, ByVal value As Object)
-        Dim target As Object
+        Dim target As Object = ႰႭႷ
         target.n(command, value)
     End Sub
 
@@ -55,16 +55,16 @@ Partial Public Class q0GF
         z2T9.Text = "COMMAND02"
         Dim voucherFlag As String = String.Empty
         If Ⴍ.ᔐᵍ.State = ConnectionState.Open Then Ⴍ.ɧѺ()
-        query = "SELECT * FROM TBRM WHERE RM_NAME LIKE ''" & roomNumber
+        query = "SELECT * FROM TBRM WHERE RM_NAME LIKE '" & roomNumber & "'"
         Ⴍ.ᕧܜ.Ά()
-        Dim dataAccess As Object = New Object()
+        Dim dataAccess As Object = Ⴍ
         Dim ds = New DataSet()
-        dataAccess.DOTRANSA(ds, "GETROOMS_BYNAME")
+        dataAccess.DOTRANSA(ds, query)
         ' Fills the form only when the "CHANGE" table has rows. After that it reads row 0 of
         ' tables 0 through 8, so an empty table throws.
         If ds.Tables("CHANGE").Rows.Count > 0 Then
             Me.l.ႥႷ = roomNumber
-            Me.a7M8.Text = ds.Tables(0).Rows(0)("KD_ROOM").ToString().Trim()
+            Me.a7M8.Text = ds.Tables(0).Rows(0)("NO_KTP").ToString().Trim()
             Me.Fn7p.Text = ds.Tables(1).Rows(0)("NO_SIMPEL").ToString()
             x5N1.Text = ds.Tables(2).Rows(0)("NO_AKUN").ToString()
             ' Val drops leading zeros and stops at the first non-digit. With the fixed "+628"
@@ -145,7 +145,7 @@ Partial Public Class q0GF
         Else
             voucherFlag = "NO_VC"
         End If
-        If Ⴍ.ʖਯ("SELECT * FROM TBRM WHERE NO_KTP='" & SqlText(a7M8.Text.Trim()) & "'") > 1 Then
+        If Ⴍ.ʖਯ("SELECT * FROM TBRM WHERE NO_KTP='" & SqlText(a7M8.Text.Trim()) & "'") > 0 Then
             MsgBox("ID CARD HAS RECORDING...!!!", MsgBoxStyle.DefaultButton1, "SORRY")
             a7M8.Focus()
             Return

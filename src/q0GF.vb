@@ -63,12 +63,13 @@ Partial Class q0GF
         l.ႥႥ = String.Empty
         ႰႰႥ = String.Empty
         l.ႥႷ = 0
-        l.ႥႤ = New Object()
+        l.ႥႤ = New AjustFenetre()
         ႰႭႨ = Eb30.d3Y5(Nothing, 439019154, 10, 3)
         ႰႭႰ = Eb30.d3Y5(Nothing, 439019158, 5, 7)
         ႰႭႭ = False
-        l.ႥႼ = New Object()
+        l.ႥႼ = g1WR.Current
         l.ႷႭ = String.Empty
+        l.ႷႳ = New Db()
 
 
         InitializeComponent()

@@ -1,0 +1,40 @@
+Partial Public Class q0GF
+
+    Private Sub q0GF_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+        l.ႥႤ.ႥႰ(Me)
+    End Sub
+
+    ''' <summary>Hides what By36 shows for a loaded room.</summary>
+    Private Sub Ej9c()
+        z2T9.Visible = False
+        s3J5.Visible = False
+        w4B2.Visible = False
+    End Sub
+
+    ''' <summary>The number of the new room: one past the highest saved.</summary>
+    Private Sub Fj32()
+        Ga3i.Text = CStr(Db.ႼႳ("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM"))
+    End Sub
+
+    ''' <summary>Keeps the member's photo where By36 looks for it.</summary>
+    Private Sub Gg8o()
+        If r0MQ.Image Is Nothing Then Exit Sub
+        System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\PICTURES\")
+        r0MQ.Image.Save(System.Windows.Forms.Application.StartupPath & "\PICTURES\" & a7M8.Text.Trim() & ".JPG", Imaging.ImageFormat.Jpeg)
+    End Sub
+
+    Private Sub txt_Gram_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        txt_camQeymet.Text = CStr(Val(txt_Gram.Text) * Val(txt_VahidQeymeti.Text))
+    End Sub
+
+    Private Sub txt_Gram_Leave(ByVal sender As Object, ByVal e As EventArgs)
+        txt_Gram.Text = CStr(Val(txt_Gram.Text))
+    End Sub
+
+End Class
+
+''' <summary>Holds the controls q0GF.2.vb's properties expose.</summary>
+Public Class clsFaktura_Edit
+    Public lbl_camCarat, lbl_camQey, lbl_carateDaxil, Label6, lbl_Count, lbl_vah, lbl_camWeig As Label
+    Public txt_camCarate, txt_Gram, txt_camQeymet, txt_Count, txt_Code, txt_VahidQeymeti As TextBox
+End Class

@@ -1,0 +1,45 @@
+Partial Class q0GF
+
+    Friend WithEvents a7M8, q4FX, Gc6p, Qa3e, Fw73, i7L3, g4EX, Rg5n, Tt4q, q6W2, Kg06, s7C2, Lw28, d2T0, Hx2j, Re93, e1YB, Mn3f, r5F7, Bz37, z7K3, x9JK, a5L8, Ti38, Cf7t, Dy0e, f5DG, Lm43, s3J5, d0EL, Ga3i As TextBox
+    Friend WithEvents Fn7p, x5N1 As ComboBox
+    Friend WithEvents d3T8, z2T9, Bi4f, m5N2, LoadButton As Button
+    Friend WithEvents w4B2 As Label
+    Friend WithEvents i0J4 As CheckBox
+    Friend WithEvents r0MQ, g0S8 As PictureBox
+
+    Private Sub InitializeComponent()
+        _myclass = New clsFaktura_Edit()
+        Dim boxes = New TextBox(30) {}
+        For i = 0 To 30
+            boxes(i) = Place(Of TextBox)("", i)
+        Next
+        a7M8 = boxes(0) : q4FX = boxes(1) : Gc6p = boxes(2) : Qa3e = boxes(3) : Fw73 = boxes(4) : i7L3 = boxes(5) : g4EX = boxes(6) : Rg5n = boxes(7)
+        Tt4q = boxes(8) : q6W2 = boxes(9) : Kg06 = boxes(10) : s7C2 = boxes(11) : Lw28 = boxes(12) : d2T0 = boxes(13) : Hx2j = boxes(14) : Re93 = boxes(15)
+        e1YB = boxes(16) : Mn3f = boxes(17) : r5F7 = boxes(18) : Bz37 = boxes(19) : z7K3 = boxes(20) : x9JK = boxes(21) : a5L8 = boxes(22) : Ti38 = boxes(23)
+        Cf7t = boxes(24) : Dy0e = boxes(25) : f5DG = boxes(26) : Lm43 = boxes(27) : s3J5 = boxes(28) : d0EL = boxes(29) : Ga3i = boxes(30)
+        Fn7p = Place(Of ComboBox)("", 31) : x5N1 = Place(Of ComboBox)("", 32)
+        w4B2 = Place(Of Label)("Commission", 33) : i0J4 = Place(Of CheckBox)("Voucher", 34)
+        r0MQ = Place(Of PictureBox)("", 35) : g0S8 = Place(Of PictureBox)("", 36)
+        d3T8 = Place(Of Button)("Save", 40) : z2T9 = Place(Of Button)("Save", 41) : Bi4f = Place(Of Button)("New room", 42)
+        LoadButton = Place(Of Button)("Load room", 43) : m5N2 = Place(Of Button)("Close", 44)
+        lbl_camCarat = Place(Of Label)("Carat", 48) : txt_camCarate = Place(Of TextBox)("", 49) : lbl_camWeig = Place(Of Label)("Weight", 50) : txt_Gram = Place(Of TextBox)("", 51)
+        lbl_vah = Place(Of Label)("Unit price", 52) : txt_VahidQeymeti = Place(Of TextBox)("", 53) : lbl_camQey = Place(Of Label)("Price", 54) : txt_camQeymet = Place(Of TextBox)("", 55)
+        lbl_Count = Place(Of Label)("Count", 56) : txt_Count = Place(Of TextBox)("", 57) : Label6 = Place(Of Label)("Code", 58) : txt_Code = Place(Of TextBox)("", 59)
+        lbl_carateDaxil = Place(Of Label)("", 60)
+        AddHandler d3T8.Click, AddressOf p2A4
+        AddHandler z2T9.Click, AddressOf b8P1
+        AddHandler Bi4f.Click, AddressOf k8F2
+        AddHandler LoadButton.Click, Sub() By36(CInt(Val(Ga3i.Text)))
+        AddHandler m5N2.Click, Sub() Close()
+        KeyPreview = True
+        ClientSize = New Size(652, 480)
+        Text = "Member and room"
+    End Sub
+
+    Private Function Place(Of T As {Control, New})(ByVal text As String, ByVal i As Integer) As T
+        Dim c As New T With {.Text = text, .Location = New Point(12 + (i Mod 4) * 160, 12 + (i \ 4) * 28), .Size = New Size(150, 24)}
+        Controls.Add(c)
+        Return c
+    End Function
+
+End Class

@@ -1,0 +1,126 @@
+Imports System.Reflection
+
+Public Class q0GFTests
+    Implements IDisposable
+
+    Private ReadOnly f As q0GF
+
+    Public Sub New()
+        Db.ApplySchema()
+        Db.ႼႭ("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
+        f = Ui.OpenScreen(Of q0GF)(Function(m) m.q0GFButton)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not f.IsDisposed Then Ui.Answer(Sub() f.Close())
+        g1WR.Current.Close()
+        Db.ႼႭ("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
+    End Sub
+
+    Private Shared Function Rows(ByVal ktp As String) As Integer
+        Return Db.ႼႳ("SELECT COUNT(*) FROM TBRM WHERE NO_KTP = '" & ktp & "'")
+    End Function
+
+    Private Function Save(ByVal ktp As String, ByVal room As String) As List(Of String)
+        f.a7M8.Text = ktp : f.q4FX.Text = "12345" : f.Gc6p.Text = " a@b.c " : f.Lm43.Text = "0" : f.Ga3i.Text = room
+        Return Ui.Answer(Sub() f.d3T8.PerformClick())
+    End Function
+
+    Private Sub Key(ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(k)})
+    End Sub
+
+    <Fact>
+    Public Sub OpeningSetsPositionAndColourAndStaysOpen()
+        Assert.Equal(0, f.Top)
+        Assert.Equal(Color.FromArgb(247, 220, 111).ToArgb(), f.BackColor.ToArgb())
+        Assert.Equal(FormBorderStyle.None, f.FormBorderStyle)
+        Assert.Contains(f, Application.OpenForms.Cast(Of Form))
+    End Sub
+
+    <Fact>
+    Public Sub SavingTwoMembersInsertsAndResets()
+        Save("T3ST-001", "90001")
+        Save("T3ST-002", "90002")
+        Assert.Equal(1, Rows("T3ST-001"))
+        Assert.Equal(1, Rows("T3ST-002"))
+        Assert.Equal("a@b.c", Db.ႤႳ("SELECT EMAIL FROM TBRM WHERE NO_KTP = 'T3ST-002'"))
+        Assert.Equal("NEW_MEMBER", f.a7M8.Text)
+        Assert.Equal("NEW Room", f.Bi4f.Text)
+        Assert.Equal("90003", f.Ga3i.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateIdCardAndTrainingUserAreRefused()
+        Save("T3ST-003", "90001")
+        Dim texts = Save("T3ST-003", "90002")
+        Assert.Contains(texts, Function(t) t.Contains("ID CARD HAS RECORDING"))
+        Assert.Equal(1, Rows("T3ST-003"))
+        Assert.Equal("T3ST-003", f.a7M8.Text)
+        texts = Save("TRAININGUSER", "90003")
+        Assert.Contains(texts, Function(t) t.Contains("Mode Latihan"))
+        Assert.Equal(0, Rows("TRAININGUSER"))
+    End Sub
+
+    <Fact>
+    Public Sub LoadingARoomFillsItsMember()
+        Save("T3ST-004", "90004")
+        f.i0J4.Checked = True
+        Save("T3ST-005", "90005")
+        f.Ga3i.Text = "90004"
+        f.LoadButton.PerformClick()
+        Assert.Equal("T3ST-004", f.a7M8.Text)
+        Assert.Equal("+62812345", f.q4FX.Text)
+        Assert.False(f.i0J4.Checked)
+        f.Ga3i.Text = "90005"
+        f.LoadButton.PerformClick()
+        Assert.Equal("T3ST-005", f.a7M8.Text)
+        Assert.True(f.i0J4.Checked)
+        f.a7M8.Text = "kept"
+        f.Ga3i.Text = "99999"
+        f.LoadButton.PerformClick()
+        Assert.Equal("kept", f.a7M8.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewRoomResetsTheFields()
+        f.a7M8.Text = "x" : f.Rg5n.Text = "y" : f.Lm43.Text = "5" : f.Ga3i.Text = ""
+        f.Bi4f.PerformClick()
+        Assert.Equal("NEW_MEMBER", f.a7M8.Text)
+        Assert.Equal("CONFIRMED", f.Rg5n.Text)
+        Assert.Equal("0", f.Lm43.Text)
+        Assert.Equal(CStr(Db.ႼႳ("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM")), f.Ga3i.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EscapeCloses()
+        Key(Keys.Escape)
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub FunctionKeysStopAtHiddenNames()
+        For Each k In {Keys.F1, Keys.F2, Keys.F3, Keys.F4, Keys.F5, Keys.F6, Keys.F7, Keys.F8}
+            Dim ex = Assert.Throws(Of TargetInvocationException)(Sub() Key(k))
+            Assert.IsType(Of MissingMemberException)(ex.InnerException)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ClosingCallsBackIntoTheCallerWhenAsked()
+        f.ႰႭႭ = True
+        f.ႰႭႷ = g1WR.Current
+        Dim texts = Ui.Answer(Sub() f.Close())
+        f.ႰႭႭ = False
+        ' The first call back (a hidden name) stops with the program's exception message.
+        Assert.Contains(texts, Function(t) t.Contains("No default member found for type 'g1WR'"))
+    End Sub
+
+    <Fact>
+    Public Sub ResizingFitsTheWindowOnItsScreen()
+        f.Size = New Size(100000, 100000)
+        Dim area = Screen.FromControl(f).WorkingArea
+        Assert.True(f.Width <= area.Width AndAlso f.Height <= area.Height)
+    End Sub
+
+End Class
