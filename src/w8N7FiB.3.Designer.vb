@@ -26,28 +26,52 @@ Partial Class w8N7FiB
 
     Public Sub New()
         InitializeComponent()
-        ClientSize = New Size(1196, 900)
         txtExercise = New TextBox : TextBox1 = New TextBox : txtModuleId = New TextBox : txtCounter = New TextBox : btnAdd = New Button
-        Dim x = 10, y = 660
-        For Each c As Control In {q2Z0, m0SR, Jr7o2H0, n9GC, Ce3r, Ey1w, txtModuleId, Ep1c, Kf5y7BL, Yj42, p6TH, w2P0Wmo, x6YA, n6DH, n1K2MgH, j9CHp1q, Me0j2D9, Wf65, e2P7, txtExercise, txtCounter,
-                                  txt_custname, txt_id, txt_nama, txt_nama_barang, txt_price, txt_nota, txt_qty, dtp_buy, dtp_duedate, CmbBox_Status, mkt_duaduit, txt_remark, txt_info, txt_sisa, btnAdd,
-                                  dcDate, d2Z0, Date3T, TextBox1, tB2, tb3, c2F4, Hb52}
-            If x > 1100 Then x = 10 : y += 26
-            c.Location = New Point(x, y) : c.Size = New Size(105, 22)
-            Controls.Add(c)
-            x += 110
+        ' Below the designer's own controls, as Mono's scaling has sized them: each field with a label saying
+        ' what the code does with it (a tblBKK column where UpdateTransaksi's INSERT is the only clue), in
+        ' three groups: the transaction, the sale, the expense list. The code's own labels j9CHp1q and
+        ' Me0j2D9 name the two fields they are shown and hidden with.
+        Dim y = Controls.Cast(Of Control).Max(Function(c) c.Bottom) + 8
+        Dim groups = {
+            New (Control, String)() {(q2Z0, "Tanggal"), (Jr7o2H0, "Jenis"), (n9GC, "No bukti"), (Ce3r, "wkt"), (Ep1c, "kode_customer"), (Ey1w, "Modul"), (txtModuleId, "ID modul"), (txtCounter, "No urut modul"),
+             (Kf5y7BL, "kurs_kredit"), (txtExercise, "Pilih latihan"), (Yj42, "Latihan"), (p6TH, "ID latihan"), (w2P0Wmo, "Debet"), (x6YA, "Kredit"), (n6DH, "Saldo"),
+             (m0SR, "Tgl tiba"), (n1K2MgH, "kurs_debet"), (Wf65, ""), (e2P7, ""), (Hb52, ""), (c2F4, "")},
+            New (Control, String)() {(txt_custname, "Pelanggan"), (txt_id, "ID pelanggan"), (txt_info, "Alamat"), (txt_nama, "Barang"), (txt_nama_barang, "ID barang"), (txt_price, "Harga"), (txt_sisa, "Sisa stok"),
+             (txt_qty, "Qty"), (txt_nota, "No nota"), (CmbBox_Status, "Status"), (dtp_buy, "Tgl beli"), (dtp_duedate, "Jatuh tempo"), (mkt_duaduit, "Uang"), (txt_remark, "Catatan"), (btnAdd, "")},
+            New (Control, String)() {(dcDate, "Tgl biaya"), (d2Z0, "Biaya sejak"), (Date3T, "Tgl mulai"), (TextBox1, "Total bruto"), (tB2, "Total neto"), (tb3, "Total saluid")}}
+        For Each group In groups
+            Dim x = 10
+            For Each field In group
+                If x > 900 Then x = 10 : y += 28
+                Dim c = field.Item1
+                If field.Item2 = "" Then
+                    c.SetBounds(x, y, 205, 24)
+                Else
+                    Dim caption = If(c Is m0SR, Me0j2D9, If(c Is n1K2MgH, j9CHp1q, New Label))
+                    caption.Text = field.Item2 : caption.SetBounds(x, y + 3, 92, 20)
+                    c.SetBounds(x + 95, y, 110, 24)
+                    Controls.Add(caption)
+                End If
+                Controls.Add(c)
+                x += 220
+            Next
+            y += 36
         Next
         Wf65.Text = "SIMPAN" : e2P7.Text = "Hapus" : btnAdd.Text = "Simpan jual"
         Jr7o2H0.Items.AddRange({"kas", "bank_masuk", "bank_keluar", "pemb_pribadi", "bank_keluar", "jurnal"})
         Da3Q.ColumnCount = 11
-        y = 760
-        For Each g In {Hb29, Da3Q, Qa2o, d5Q1, dgv_cust, dgv_barang}
+        ' Two grids a row, each in its own place; the form scrolls to what its screen can't show.
+        Dim grids = {Hb29, Da3Q, Qa2o, d5Q1, dgv_cust, dgv_barang}
+        For i = 0 To grids.Length - 1
+            Dim g = grids(i)
             g.AllowUserToAddRows = False : g.ReadOnly = True : g.MultiSelect = False
             g.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-            g.Location = New Point(If(y > 760, 600, 10), If(y > 760, y - 140, y)) : g.Size = New Size(580, 135)
-            Controls.Add(g) : g.BringToFront()
-            y += 70
+            g.SetBounds(10 + (i Mod 2) * 590, y + (i \ 2) * 145, 580, 135)
+            Controls.Add(g)
         Next
+        ClientSize = New Size(Controls.Cast(Of Control).Max(Function(c) c.Right), y + 3 * 145)
+        AutoScroll = True
+        Call New AjustFenetre().ႥႰ(Me)
         Qa2o.Visible = False : d5Q1.Visible = False
 
         AddHandler Qa2o.CellDoubleClick, AddressOf cellDoubleClick
