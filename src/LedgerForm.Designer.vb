@@ -20,20 +20,27 @@ Partial Public Class LedgerForm
         Name_Txt = New TextBox With {.Location = New Point(110, 38), .Size = New Size(250, 20)}
         Alias_Txt = New TextBox With {.Location = New Point(110, 64), .Size = New Size(250, 20)}
         ComboBox1 = New ComboBox With {.Location = New Point(110, 90), .Size = New Size(250, 21)}
-        Vat_G_Cr = New TextBox With {.Location = New Point(370, 90), .Size = New Size(100, 20)}
-        Customer_Txt = New TextBox With {.Location = New Point(110, 116), .Size = New Size(200, 20)}
-        CustomerCode_Txt = New TextBox With {.Location = New Point(320, 116), .Size = New Size(60, 20)}
-        CustomerSelectCmd = New Button With {.Text = "...", .Location = New Point(390, 115), .Size = New Size(30, 22)}
-        Customer_Grid = New DataGridView With {.Location = New Point(110, 140), .Size = New Size(360, 100), .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
-        CreditLimit_Txt = New TextBox With {.Location = New Point(110, 246), .Size = New Size(100, 20)}
-        Cr_Days_Txt = New TextBox With {.Location = New Point(110, 272), .Size = New Size(100, 20)}
-        Phone_Txt = New TextBox With {.Location = New Point(110, 298), .Size = New Size(150, 20)}
-        Email_Txt = New TextBox With {.Location = New Point(110, 324), .Size = New Size(250, 20)}
-        NextField_Txt = New TextBox With {.Location = New Point(110, 350), .Size = New Size(250, 20)}
-        PictureBox1 = New PictureBox With {.Location = New Point(480, 12), .Size = New Size(120, 120)}
-        PictureBox2 = New PictureBox With {.Location = New Point(480, 140), .Size = New Size(120, 120)}
-        Save_Btn = New Button With {.Text = "Save", .Location = New Point(110, 380), .Size = New Size(90, 28)}
-        Action_Btn = New Button With {.Text = "Delete", .Location = New Point(210, 380), .Size = New Size(90, 28)}
+        Vat_G_Cr = New TextBox With {.Location = New Point(110, 116), .Size = New Size(100, 20)}
+        Customer_Txt = New TextBox With {.Location = New Point(110, 142), .Size = New Size(160, 20)}
+        CustomerCode_Txt = New TextBox With {.Location = New Point(320, 142), .Size = New Size(60, 20)}
+        CustomerSelectCmd = New Button With {.Text = "...", .Location = New Point(390, 141), .Size = New Size(30, 22)}
+        Customer_Grid = New DataGridView With {.Location = New Point(110, 168), .Size = New Size(360, 100), .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+        CreditLimit_Txt = New TextBox With {.Location = New Point(110, 274), .Size = New Size(100, 20)}
+        Cr_Days_Txt = New TextBox With {.Location = New Point(110, 300), .Size = New Size(100, 20)}
+        Phone_Txt = New TextBox With {.Location = New Point(110, 326), .Size = New Size(150, 20)}
+        Email_Txt = New TextBox With {.Location = New Point(110, 352), .Size = New Size(250, 20)}
+        NextField_Txt = New TextBox With {.Location = New Point(110, 378), .Size = New Size(250, 20)}
+        PictureBox1 = New PictureBox With {.Location = New Point(480, 32), .Size = New Size(120, 120), .BorderStyle = BorderStyle.FixedSingle}
+        PictureBox2 = New PictureBox With {.Location = New Point(480, 180), .Size = New Size(120, 120), .BorderStyle = BorderStyle.FixedSingle}
+        ' A label before each field, and above each picture (a click picks it, a double-click clears it).
+        For Each c In {(Code_Txt, "Code"), (Name_Txt, "Name"), (Alias_Txt, "Alias"), (ComboBox1, "Group"), (Vat_G_Cr, "VAT"), (Customer_Txt, "Customer"), (CustomerCode_Txt, "Code"),
+                       (CreditLimit_Txt, "Credit limit"), (Cr_Days_Txt, "Credit days"), (Phone_Txt, "Phone"), (Email_Txt, "E-mail"), (NextField_Txt, "Next field")}
+            Controls.Add(New Label With {.Text = c.Item2, .Location = New Point(c.Item1.Left - If(c.Item1 Is CustomerCode_Txt, 44, 98), c.Item1.Top + 3), .Size = New Size(If(c.Item1 Is CustomerCode_Txt, 40, 94), 17)})
+        Next
+        Controls.Add(New Label With {.Text = "Picture 1", .Location = New Point(480, 12), .Size = New Size(120, 17)})
+        Controls.Add(New Label With {.Text = "Picture 2", .Location = New Point(480, 160), .Size = New Size(120, 17)})
+        Save_Btn = New Button With {.Text = "Save", .Location = New Point(110, 408), .Size = New Size(90, 28)}
+        Action_Btn = New Button With {.Text = "Delete", .Location = New Point(210, 408), .Size = New Size(90, 28)}
         OpenFileDialog1 = New OpenFileDialog()
         Controls.AddRange({Code_Txt, Name_Txt, Alias_Txt, ComboBox1, Vat_G_Cr, Customer_Txt, CustomerCode_Txt, CustomerSelectCmd, Customer_Grid, CreditLimit_Txt, Cr_Days_Txt, Phone_Txt, Email_Txt, NextField_Txt, PictureBox1, PictureBox2, Save_Btn, Action_Btn})
         For Each t In {Code_Txt, Name_Txt, Alias_Txt, Customer_Txt, CustomerCode_Txt, CreditLimit_Txt, Cr_Days_Txt, Phone_Txt, Email_Txt, NextField_Txt}
@@ -64,7 +71,7 @@ Partial Public Class LedgerForm
         AddHandler Load, AddressOf Form_Load
         AddHandler FormClosing, AddressOf Form_FormClosing
         KeyPreview = True
-        ClientSize = New Size(620, 420)
+        ClientSize = New Size(620, 448)
         Text = "Ledger account"
     End Sub
 

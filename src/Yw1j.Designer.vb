@@ -12,10 +12,14 @@ Partial Class Yw1j
 
     Private Sub InitializeComponent()
         Dx98 = New Label With {.Text = "صفحة الإضافة", .Location = New Point(12, 9), .Size = New Size(460, 20)}
-        Yk6j = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(12, 35), .Size = New Size(220, 21)}
-        g5E7 = New TextBox With {.Location = New Point(252, 35), .Size = New Size(220, 20)}
-        Wj27 = New TextBox With {.Location = New Point(12, 62), .Size = New Size(220, 20)}
-        m2G6 = New TextBox With {.Location = New Point(252, 62), .Size = New Size(220, 20)}
+        Yk6j = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(100, 35), .Size = New Size(132, 21)}
+        g5E7 = New TextBox With {.Location = New Point(340, 35), .Size = New Size(132, 20)}
+        Wj27 = New TextBox With {.Location = New Point(100, 62), .Size = New Size(132, 20)}
+        m2G6 = New TextBox With {.Location = New Point(340, 62), .Size = New Size(132, 20)}
+        ' Office, branch, value, opening: the label before each field, as i7L1 is before Pi3n.
+        For Each c In {(12, 38, "المكتب"), (252, 38, "الفرع"), (12, 65, "القيمة"), (252, 65, "الفتح")}
+            Controls.Add(New Label With {.Text = c.Item3, .Location = New Point(c.Item1, c.Item2), .Size = New Size(80, 20)})
+        Next
         i7L1 = New Label With {.Text = "رقم القيد", .Location = New Point(12, 92), .Size = New Size(80, 20)}
         Pi3n = New TextBox With {.Location = New Point(100, 89), .Size = New Size(132, 20)}
         He41 = New Button With {.Text = "إضافة", .Location = New Point(12, 118), .Size = New Size(86, 26)}

@@ -6,12 +6,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub EachButtonOpensItsScreen()
-        Ui.OpenScreen(Of q0GF)(Function(m) m.q0GFButton)
-        Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton)
-        Ui.OpenScreen(Of Yw1j)(Function(m) m.Yw1jButton)
-        Ui.OpenScreen(Of LedgerForm)(Function(m) m.LedgerFormButton)
-        Ui.OpenScreen(Of Data_Pasien)(Function(m) m.Data_PasienButton)
+    Public Sub EachButtonOpensItsScreenWithItsFieldsLabelledAndNoControlCoveringAnother()
+        Dim screens As Form() = {Ui.OpenScreen(Of q0GF)(Function(m) m.q0GFButton), Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton), Ui.OpenScreen(Of Yw1j)(Function(m) m.Yw1jButton),
+                                 Ui.OpenScreen(Of LedgerForm)(Function(m) m.LedgerFormButton), Ui.OpenScreen(Of Data_Pasien)(Function(m) m.Data_PasienButton)}
+        For Each f In screens
+            Assert.True(Screen.FromControl(f).WorkingArea.Contains(f.Bounds), f.Text)
+            ' What the designer parts place (w8N7FiB's own product layout names its controls).
+            Dim placed = f.Controls.Cast(Of Control).Where(Function(c) c.Visible AndAlso c.Name = "").ToList()
+            For Each c In placed
+                Assert.Empty(placed.Where(Function(o) o IsNot c AndAlso o.Bounds.IntersectsWith(c.Bounds)))
+                If TypeOf c Is TextBoxBase OrElse TypeOf c Is ComboBox OrElse TypeOf c Is DateTimePicker Then
+                    Assert.True(placed.OfType(Of Label).Any(Function(l) l.Text <> "" AndAlso l.Right <= c.Left AndAlso c.Left - l.Right <= 12 AndAlso Math.Abs(l.Top - c.Top) < 8), f.Text & ": no label before the field at " & c.Location.ToString)
+                End If
+            Next
+        Next
         ' Its constructor stops at a hidden name (DocumentationTouteCompilation.vb, the Resize
         ' handler that the designer's ClientSize raises), so the screen is never made.
         Dim main As New g1WR()
