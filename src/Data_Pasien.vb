@@ -60,18 +60,25 @@ Partial Class Data_Pasien
 
     Public Sub SimpanFoto()
         ' The folder must exist before Image.Save writes into it.
-        If Not System.IO.Directory.Exists(Application.StartupPath & "\hasil_foto") Then
-            System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\hasil_foto")
+        If Not System.IO.Directory.Exists(System.IO.Path.Combine(Application.StartupPath, "hasil_foto")) Then
+            System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "hasil_foto"))
         End If
 
         If Not picTTD.Image Is Nothing Then
-            picTTD.Image.Save(Application.StartupPath & "\hasil_foto\" & txtNama.Text.Trim & ".jpg")
+            picTTD.Image.Save(System.IO.Path.Combine(Application.StartupPath, "hasil_foto", txtNama.Text.Trim & ".jpg"))
 
         End If
         If Not PictureBox2.Image Is Nothing Then
-            PictureBox2.Image.Save(Application.StartupPath & "\hasil_foto\" & txtNama.Text.Trim & ".png")
+            PictureBox2.Image.Save(System.IO.Path.Combine(Application.StartupPath, "hasil_foto", txtNama.Text.Trim & ".png"))
 
         End If
+    End Sub
+
+    ' A click on either picture box picks the picture that SimpanFoto saves, as LedgerForm's picture boxes do.
+    Private Sub Gambar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles picTTD.Click, PictureBox2.Click
+        Using dialog As New OpenFileDialog With {.Filter = "Gambar|*.jpg;*.jpeg;*.png;*.bmp;*.gif"}
+            If dialog.ShowDialog() = DialogResult.OK Then CType(sender, PictureBox).Image = Image.FromFile(dialog.FileName)
+        End Using
     End Sub
 
     Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

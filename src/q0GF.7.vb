@@ -114,17 +114,17 @@ Partial Public Class q0GF
             End If
             ' Carries the room number into the last value of the insert.
             Ga3i.Text = CStr(Val(l.ႥႷ))
-            If Not System.IO.Directory.Exists(System.Windows.Forms.Application.StartupPath & "\PICTURES\") Then
-                System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\PICTURES\")
+            If Not System.IO.Directory.Exists(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES")) Then
+                System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES"))
             End If
             ' The media files are named after the trimmed a7M8 text. If a file is missing, the
             ' control keeps whatever it showed before.
-            If (System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\PICTURES\" & a7M8.Text.Trim() & ".JPG")) Then
-                r0MQ.Load(System.Windows.Forms.Application.StartupPath & "\PICTURES\" & a7M8.Text.Trim() & ".JPG")
+            If (System.IO.File.Exists(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", a7M8.Text.Trim() & ".JPG"))) Then
+                r0MQ.Load(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", a7M8.Text.Trim() & ".JPG"))
                 r0MQ.Update()
             End If
-            If (System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\PICTURES\" & a7M8.Text.Trim() & ".MP3")) Then
-                g0S8.Load(System.Windows.Forms.Application.StartupPath & "\PICTURES\" & a7M8.Text.Trim() & ".MP3")
+            If (System.IO.File.Exists(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", a7M8.Text.Trim() & ".MP3"))) Then
+                g0S8.Load(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", a7M8.Text.Trim() & ".MP3"))
             End If
         End If
     End Sub

@@ -19,8 +19,8 @@ Partial Public Class q0GF
     ''' <summary>Keeps the member's photo where By36 looks for it.</summary>
     Private Sub Gg8o()
         If r0MQ.Image Is Nothing Then Exit Sub
-        System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\PICTURES\")
-        r0MQ.Image.Save(System.Windows.Forms.Application.StartupPath & "\PICTURES\" & a7M8.Text.Trim() & ".JPG", Imaging.ImageFormat.Jpeg)
+        System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES"))
+        r0MQ.Image.Save(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", a7M8.Text.Trim() & ".JPG"), Imaging.ImageFormat.Jpeg)
     End Sub
 
     Private Sub txt_Gram_TextChanged(ByVal sender As Object, ByVal e As EventArgs)

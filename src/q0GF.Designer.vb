@@ -25,10 +25,11 @@ Partial Class q0GF
         e1YB = boxes(16) : Mn3f = boxes(17) : r5F7 = boxes(18) : Bz37 = boxes(19) : z7K3 = boxes(20) : x9JK = boxes(21) : a5L8 = boxes(22) : Ti38 = boxes(23)
         Cf7t = boxes(24) : Dy0e = boxes(25) : f5DG = boxes(26) : Lm43 = boxes(27) : s3J5 = boxes(28) : d0EL = boxes(29) : Ga3i = boxes(30)
         Place(Of Label)("NO_SIMPEL", 62) : Fn7p = Place(Of ComboBox)("", 63) : Place(Of Label)("NO_AKUN", 64) : x5N1 = Place(Of ComboBox)("", 65)
-        i0J4 = Place(Of CheckBox)("Voucher", 66)
-        r0MQ = Place(Of PictureBox)("", 68) : g0S8 = Place(Of PictureBox)("", 69)
-        d3T8 = Place(Of Button)("Save", 72) : z2T9 = Place(Of Button)("Save", 73) : Bi4f = Place(Of Button)("New room", 74)
-        LoadButton = Place(Of Button)("Load room", 75) : m5N2 = Place(Of Button)("Close", 76)
+        i0J4 = Place(Of CheckBox)("Voucher", 66) : g0S8 = Place(Of PictureBox)("", 67)
+        ' The member's photo (By36 loads it, Gg8o saves it) takes three rows of its column.
+        r0MQ = Place(Of PictureBox)("", 68) : r0MQ.Height = 80 : r0MQ.BorderStyle = BorderStyle.FixedSingle : r0MQ.SizeMode = PictureBoxSizeMode.Zoom
+        d3T8 = Place(Of Button)("Save", 69) : z2T9 = Place(Of Button)("Save", 70) : Bi4f = Place(Of Button)("New room", 71)
+        LoadButton = Place(Of Button)("Load room", 73) : m5N2 = Place(Of Button)("Close", 74)
         lbl_camCarat = Place(Of Label)("Carat", 80) : txt_camCarate = Place(Of TextBox)("", 81) : lbl_camWeig = Place(Of Label)("Weight", 82) : txt_Gram = Place(Of TextBox)("", 83)
         lbl_vah = Place(Of Label)("Unit price", 84) : txt_VahidQeymeti = Place(Of TextBox)("", 85) : lbl_camQey = Place(Of Label)("Price", 86) : txt_camQeymet = Place(Of TextBox)("", 87)
         lbl_Count = Place(Of Label)("Count", 88) : txt_Count = Place(Of TextBox)("", 89) : Label6 = Place(Of Label)("Code", 90) : txt_Code = Place(Of TextBox)("", 91)

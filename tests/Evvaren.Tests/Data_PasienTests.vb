@@ -63,26 +63,18 @@ Public Class Data_PasienTests
         Assert.NotEqual(0, IdOf(B & " SANTOSO"))
     End Sub
 
-    ' Deletes a file by its literal name (System.IO maps backslashes to folders under MONO_IOMAP).
-    Private Declare Function unlink Lib "libc" (ByVal path As String) As Integer
-
     <Fact>
-    Public Sub SaveWritesBothPhotos()
-        ' Image.Save (libgdiplus) takes SimpanFoto's backslashes as part of the file name, with or
-        ' without MONO_IOMAP: the photos land beside the program's folder, their names led by it.
-        Dim stem = Application.StartupPath & "\hasil_foto\" & B
-        unlink(stem & ".jpg") : unlink(stem & ".png")
+    Public Sub SaveWritesBothPhotosIntoHasilFotoUnderThePatientsName()
+        Dim folder = Path.Combine(Application.StartupPath, "hasil_foto")
         Dim f = Open()
         f.picTTD.Image = New Bitmap(4, 4)
         f.PictureBox2.Image = New Bitmap(4, 4)
         Save(f, B)
-        Dim saved = Directory.GetFiles(Path.GetDirectoryName(Application.StartupPath))
         Try
-            Assert.Contains(stem & ".jpg", saved)
-            Assert.Contains(stem & ".png", saved)
+            Assert.True(File.Exists(Path.Combine(folder, B & ".jpg")))
+            Assert.True(File.Exists(Path.Combine(folder, B & ".png")))
         Finally
-            unlink(stem & ".jpg") : unlink(stem & ".png")
-            Directory.Delete(Application.StartupPath & "\hasil_foto")
+            Directory.Delete(folder, True)
         End Try
     End Sub
 

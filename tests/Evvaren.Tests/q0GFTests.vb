@@ -83,6 +83,25 @@ Public Class q0GFTests
     End Sub
 
     <Fact>
+    Public Sub LoadingARoomShowsItsMembersPhotoAndSavingKeepsTheShownPhoto()
+        Save("T3ST-006", "90006")
+        Dim folder = IO.Path.Combine(Application.StartupPath, "PICTURES")
+        IO.Directory.CreateDirectory(folder)
+        Using photo As New Bitmap(8, 6)
+            photo.Save(IO.Path.Combine(folder, "T3ST-006.JPG"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Try
+            f.Ga3i.Text = "90006"
+            Assert.Empty(Ui.Answer(Sub() f.LoadButton.PerformClick()))
+            Assert.Equal(New Size(8, 6), f.r0MQ.Image.Size)
+            Save("T3ST-007", "90007")
+            Assert.True(IO.File.Exists(IO.Path.Combine(folder, "T3ST-007.JPG")))
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NewRoomResetsTheFields()
         f.a7M8.Text = "x" : f.Rg5n.Text = "y" : f.Lm43.Text = "5" : f.Ga3i.Text = ""
         f.Bi4f.PerformClick()
