@@ -91,7 +91,7 @@ Partial Public Class LedgerForm
         End With
     End Sub
     Private Sub Form_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        If e.KeyCode = Keys.Enter Then If Customer_Txt.Focused Then If Customer_Txt.Text.Trim <> Nothing Then CustomerCode_Txt.Text = Val(Customer_Grid.SelectedRows(0).Cells(0).Value) : Customer_Txt.Text = Customer_Grid.SelectedRows(0).Cells(1).Value : Customer_Grid.Visible = False : NextField_Txt.Focus() : Exit Sub Else CustomerCode_Txt.Text = 0 : Customer_Grid.Visible = False
+        If e.KeyCode = Keys.Enter Then If Customer_Txt.Focused Then If Customer_Txt.Text.Trim <> Nothing AndAlso Customer_Grid.SelectedRows.Count > 0 Then CustomerCode_Txt.Text = Val(Customer_Grid.SelectedRows(0).Cells(0).Value) : Customer_Txt.Text = Customer_Grid.SelectedRows(0).Cells(1).Value : Customer_Grid.Visible = False : NextField_Txt.Focus() : Exit Sub Else CustomerCode_Txt.Text = 0 : Customer_Grid.Visible = False
         If e.KeyCode = Keys.Down Then If Customer_Txt.Focused = True Then Customer_Grid.Focus()
         ' Enter behaves like Tab. SuppressKeyPress stops the key from reaching the focused
         ' control.
@@ -132,6 +132,7 @@ Partial Public Class LedgerForm
         If OpenFileDialog1.FileName <> Ⴌ.Ⴎ.ႹႭ Then
             FStrm = File.OpenRead(OpenFileDialog1.FileName)
             PictureBox1.Image() = Image.FromFile(OpenFileDialog1.FileName)
+            FStrm.Close()
             ' Both picture boxes write ImagePath, so it holds the last file picked in either.
             ImagePath = OpenFileDialog1.FileName
         End If
@@ -146,6 +147,7 @@ Partial Public Class LedgerForm
         If OpenFileDialog1.FileName <> Ⴌ.Ⴎ.ႷႰ Then
             FStrm = File.OpenRead(OpenFileDialog1.FileName)
             PictureBox2.Image() = Image.FromFile(OpenFileDialog1.FileName)
+            FStrm.Close()
             ImagePath = OpenFileDialog1.FileName
         End If
     End Sub
@@ -186,7 +188,7 @@ Partial Public Class LedgerForm
     Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
     Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As EventArgs)
-        Helper.ႷႳ.ႷႨ()
+        Helper.ႷႳ?.ႷႨ()
         If Helper.ႷႳ IsNot Nothing Then
             Helper.ႷႳ.Dispose()
         End If

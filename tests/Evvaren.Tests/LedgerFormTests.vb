@@ -97,6 +97,13 @@ Public Class LedgerFormTests
             Raise(f, "OnKeyDown", enter)
             Assert.Equal("0", f.CustomerCode_Txt.Text)
             Assert.True(enter.SuppressKeyPress)
+            ' A customer that matches no row: nothing is selected, so the code is 0 too.
+            table.Clear()
+            f.Customer_Txt.Focus()
+            f.Customer_Txt.Text = "zulu"
+            Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("0", f.CustomerCode_Txt.Text)
+            Assert.False(f.Customer_Grid.Visible)
         Finally
             Done(f)
         End Try
@@ -138,6 +145,8 @@ Public Class LedgerFormTests
                 pick = png
                 Raise(p, "OnClick", EventArgs.Empty)
                 Assert.NotNull(p.Image)
+                ' The picked file is not kept open: it can be opened for writing, unshared.
+                Using New IO.FileStream(png, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None) : End Using
                 Raise(p, "OnDoubleClick", EventArgs.Empty)
                 Assert.Null(p.Image)
             Next
