@@ -96,10 +96,10 @@ Partial Class Data_Pasien
             End If
         Else
             Dim znsisst As String = txtNama.Text.Trim.Trim.ToUpper.Replace("'", "''")
-            ' LIKE with % on both sides matches any name containing the text, not only exact
-            ' names.
-            Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
-            Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'%" & znsisst & "%'"
+            ' LIKE with no % matches the exact name only, so a name that is part of another
+            ' patient's name is no duplicate.
+            Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"
+            Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"
             Dim cki, pgsl As Integer
             cki = Db.a23(queryJumlah)
             pgsl = Db.a23(queryMax)

@@ -61,6 +61,10 @@ Public Class Data_PasienTests
         Assert.NotEqual(0, IdOf(B))
         Assert.Equal("", Save(g, B & " SANTOSO"))
         Assert.NotEqual(0, IdOf(B & " SANTOSO"))
+        ' A name that is part of another patient's name is no duplicate: A is part of A RAHAYU.
+        Dim h = Open()
+        Save(h, A)
+        Assert.Equal("", Save(h, A))
     End Sub
 
     <Fact>
