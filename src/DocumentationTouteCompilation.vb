@@ -14,6 +14,10 @@ Public Class DocumentationTouteCompilation
     ''' </summary>
     Private mParentForm As Object
     Private oSettings As Object = My.MySettings.Default
+    ''' <summary>
+    ''' Counts the scans started. A scan that sees a newer one begun during its DoEvents stops.
+    ''' </summary>
+    Private iNumeroScan As Integer
 
     Public Sub New()
         InitializeComponent()
@@ -78,6 +82,10 @@ Public Class DocumentationTouteCompilation
     ''' </summary>
     Public Sub PopulateListInfoFile()
         Dim pathProjetEnCours As String = String.Empty
+        iNumeroScan = iNumeroScan + 1
+        Dim iCeScan As Integer = iNumeroScan
+        ' A file below two matching directories is listed once.
+        Dim filesVus As New HashSet(Of String)
 
         ' Clearing first keeps the row index in step with count below.
         DataGridViewCompilation.Rows.Clear()
@@ -95,11 +103,15 @@ Public Class DocumentationTouteCompilation
         For Each dirContainSousDossier As String In Directory.GetDirectories(mInfoFile, Eb30.d3Y5(Nothing, 439018030, 13, 0), SearchOption.AllDirectories)
 
             ' AllDirectories is used at both levels, so files in nested subfolders of each
-            ' matching directory are included.
+            ' matching directory are included; filesVus skips those already listed through a
+            ' matching ancestor.
             For Each files As String In Directory.GetFiles(dirContainSousDossier, Eb30.d3Y5(Nothing, 439018019, 1, 6), SearchOption.AllDirectories)
+                If Not filesVus.Add(files) Then Continue For
                 ' DoEvents lets clicks, key presses and resizes run while the scan is still going,
-                ' so those handlers can see a grid that is only partly filled.
+                ' so those handlers can see a grid that is only partly filled. A refresh or a folder
+                ' chosen meanwhile has cleared and refilled the grid: this scan ends there.
                 System.Windows.Forms.Application.DoEvents()
+                If iCeScan <> iNumeroScan Then Exit Sub
                 Dim fInfo As New FileInfo(files)
                 Dim dtEnregistrementInfo As Object = New DataTable
                 Dim sRecupInfoFile As Object = Eb30.d3Y5(Nothing, 439017991, 8, 0)
@@ -134,11 +146,10 @@ Public Class DocumentationTouteCompilation
                         .Cells(2).Value = dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439018840, 0, 7)).ToString()
                         .Cells(3).Value = dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439018158, 1, 7)).ToString()
                         .Cells(6).Value = dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439018485, 2, 0)).ToString()
-                        ' CDate throws when the stored value is null or not a date. Nothing in
-                        ' this method catches it, so one bad record ends the scan. Both date cells
-                        ' use the same format string.
-                        .Cells(4).Value = CDate(dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439018354, 10, 3))).ToString(Eb30.d3Y5(Nothing, 439018332, 2, 1))
-                        .Cells(5).Value = CDate(dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439017607, 5, 0))).ToString(Eb30.d3Y5(Nothing, 439018332, 2, 1))
+                        ' A date that is null or not a date leaves its cell empty (CDate would
+                        ' throw and end the scan). Both date cells use the same format string.
+                        .Cells(4).Value = If(IsDate(dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439018354, 10, 3))), CDate(dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439018354, 10, 3))).ToString(Eb30.d3Y5(Nothing, 439018332, 2, 1)), String.Empty)
+                        .Cells(5).Value = If(IsDate(dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439017607, 5, 0))), CDate(dtEnregistrementInfo.Rows(0)(Eb30.d3Y5(Nothing, 439017607, 5, 0))).ToString(Eb30.d3Y5(Nothing, 439018332, 2, 1)), String.Empty)
                         ' Cell 7 keeps the full file path, which the selection handler copies into
                         ' txtInfoFile.
                         .Cells(7).Value = files.ToString
@@ -348,6 +359,9 @@ Public Class DocumentationTouteCompilation
         ' and ReglageIcone come first, and paramULTFILE comes last. A step that depends on
         ' another's result has to hold in both orders.
         If e.KeyCode = Keys.Enter Then
+            ' recuperationVariableinfoFile reads SelectedRows(0), so leaving here protects that read,
+            ' as in the double-click handler.
+            If DataGridViewCompilation.SelectedRows.Count = 0 Then Exit Sub
             Call Condition_France()
             Call ReglageIcone()
             Call DesactiveBtnModifColnSampleCtrl()
@@ -391,12 +405,12 @@ Public Class DocumentationTouteCompilation
 
     ''' <summary>
     ''' The calls below run only when the folder under the startup path is absent, which means at
-    ''' most once per folder creation.
+    ''' most once per folder creation. They go to the main window, pParentForm.
     ''' </summary>
     Public Sub generationListeInfofile()
         If Not Directory.Exists(Application.StartupPath + Eb30.d3Y5(Nothing, 439003646, 4, 0)) Then
             Directory.CreateDirectory(Application.StartupPath + Eb30.d3Y5(Nothing, 439003646, 8, 0))
-            Dim oInfoFile As Object = Nothing
+            Dim oInfoFile As Object = pParentForm
             CallByName(oInfoFile, Eb30.d3Y5(Nothing, 439018954, 9, 2), CallType.Method, Eb30.d3Y5(Nothing, 439003431, 5, 8))
             CallByName(oInfoFile, Eb30.d3Y5(Nothing, 439018956, 11, 4), CallType.Method, Eb30.d3Y5(Nothing, 439006946, 7, 3))
             CallByName(oInfoFile, Eb30.d3Y5(Nothing, 439018957, 8, 5), CallType.Method, Eb30.d3Y5(Nothing, 439006408, 3, 0))
