@@ -23,7 +23,8 @@ Partial Public Class Yw1j
         Else
             root = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 439001762, 7, 8))
             budgetParent = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998462, 8, 4))
-            budget = CDbl(budgetParent.SelectSingleNode(Eb30.d3Y5(Nothing, 439001780, 5, 6)).InnerText)
+            ' With no budget saved yet this reads 0, and the Catch below creates the budget.
+            budget = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001780, 5, 6))?.InnerText)
             overBudget = False
             ' ShowTotals returns the expense total as a positive number. For example, entry
             ' amounts of -200 and -50 give 250.
@@ -38,16 +39,16 @@ Partial Public Class Yw1j
                 budgetParent.RemoveChild(budgetParent.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 0, 4)))
                 Dim newBudget As XmlElement = ႤႭ.ႤႳ.CreateElement(Eb30.d3Y5(Nothing, 439001780, 14, 6))
                 ' The text is stored as typed, after lower-casing. Readers turn it back into a
-                ' number with CDbl or Val.
+                ' number with CDbl.
                 newBudget.InnerText = input
                 budgetParent.AppendChild(newBudget)
                 ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
                 ShowTotals(Eb30.d3Y5(Nothing, 439001844, 8, 7))
                 ' A message appears only when the status changes: from within budget to over the
                 ' new budget, or the reverse. A new budget of 0 shows neither message.
-                If Not overBudget And expenses > Val(input) And Not Val(input) = 0 Then
+                If Not overBudget And expenses > CDbl(input) And Not CDbl(input) = 0 Then
                     MessageBox.Show(Eb30.d3Y5(Nothing, 439000493, 7, 2), Eb30.d3Y5(Nothing, 439017702, 10, 5))
-                ElseIf overBudget And expenses <= Val(input) And Not Val(input) = 0 Then
+                ElseIf overBudget And expenses <= CDbl(input) And Not CDbl(input) = 0 Then
                     MessageBox.Show(Eb30.d3Y5(Nothing, 439000460, 5, 4), Eb30.d3Y5(Nothing, 439017697, 5, 2))
                 End If
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438977431, 6, 5), Eb30.d3Y5(Nothing, 439017698, 9, 1))
@@ -59,9 +60,9 @@ Partial Public Class Yw1j
                 root.AppendChild(budgetNode)
                 ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
                 ShowTotals(Eb30.d3Y5(Nothing, 439001842, 3, 1))
-                If Not overBudget And expenses > Val(input) And Not Val(input) = 0 Then
+                If Not overBudget And expenses > CDbl(input) And Not CDbl(input) = 0 Then
                     MessageBox.Show(Eb30.d3Y5(Nothing, 439000487, 4, 8), Eb30.d3Y5(Nothing, 439017698, 9, 1))
-                ElseIf overBudget And expenses <= Val(input) And Not Val(input) = 0 Then
+                ElseIf overBudget And expenses <= CDbl(input) And Not CDbl(input) = 0 Then
                     MessageBox.Show(Eb30.d3Y5(Nothing, 439000463, 8, 7), Eb30.d3Y5(Nothing, 439017702, 15, 5))
                 End If
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438977428, 12, 6), Eb30.d3Y5(Nothing, 439017702, 9, 5))
@@ -70,7 +71,8 @@ Partial Public Class Yw1j
     End Sub
 
     Private Sub SortList_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' This must run first because it resets ႭႠ, which sizes the values array on the next line.
+        ' This must run first because it resets ႭႠ, which sizes the values array on the next line;
+        ' the array is sized again to every entry once the entries are read.
         ShowEntries()
         Dim values(ႭႠ - 1) As Integer
         Dim index As Integer = 0
@@ -89,6 +91,7 @@ Partial Public Class Yw1j
                 MessageBox.Show(Eb30.d3Y5(Nothing, 439003593, 9, 3), Eb30.d3Y5(Nothing, 439022293, 0, 5))
             Else
                 Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003911, 9, 0))
+                ReDim values(nodes.Count - 1)
                 For Each node As XmlNode In nodes
                     Dim fieldNode As XmlNode = node.SelectSingleNode(field)
                     ' CInt rounds the parsed value, so a field of "12.7" is stored as 13.
@@ -107,7 +110,7 @@ Partial Public Class Yw1j
                     Dim smallestIndex As Integer = 0
                     For j = i + 1 To last
                         If values(j) < values(current) Then
-                            If smallest = 0 Then
+                            If smallestIndex = 0 Then
                                 smallest = values(j)
                                 smallestIndex = j
                             ElseIf values(j) < smallest Then
@@ -116,7 +119,7 @@ Partial Public Class Yw1j
                             End If
                         End If
                     Next
-                    If Not smallest = 0 Then
+                    If Not smallestIndex = 0 Then
                         values(smallestIndex) = values(current)
                         values(current) = smallest
                     End If
@@ -125,12 +128,13 @@ Partial Public Class Yw1j
                 ' other non-blank answer keeps ascending order.
                 If order = Eb30.d3Y5(Nothing, 439003647, 8, 5) Then Array.Reverse(values)
                 b8GN().Items.Clear()
-                ' The list is rebuilt by matching each sorted value back to the nodes with that
-                ' field value, so the output follows the order of values. This checks every node
-                ' once per value.
+                ' The list is rebuilt by matching each sorted value back to the nodes whose field
+                ' rounds to it, so the output follows the order of values. This checks every node
+                ' once per distinct value.
                 For k As Integer = 0 To values.Length - 1
+                    If k > 0 AndAlso values(k) = values(k - 1) Then Continue For
                     For Each node As XmlNode In nodes
-                        If CDbl(node.SelectSingleNode(field).InnerText) = values(k) Then
+                        If CInt(Val(node.SelectSingleNode(field).InnerText)) = values(k) Then
                             b8GN().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 15, 6)).InnerText & Eb30.d3Y5(Nothing, 438969696, 2, 0) & _
                                              node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004897, 7, 4)).InnerText & Eb30.d3Y5(Nothing, 438969696, 0, 0) & _
                                              FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000789, 12, 7)).InnerText))
@@ -162,13 +166,14 @@ Partial Public Class Yw1j
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438975111, 15, 5), Eb30.d3Y5(Nothing, 439024500, 9, 3))
             Else
                 Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003906, 1, 5))
+                ReDim values(nodes.Count - 1)
                 For Each node As XmlNode In nodes
                     Dim fieldNode As XmlNode = node.SelectSingleNode(field)
                     values(index) = CInt(Val(fieldNode.InnerText))
                     index = index + 1
                 Next
                 Dim found As Boolean = False
-                Dim atEnd As Boolean = False
+                Dim atEnd As Boolean = values.Length = 0
                 Dim position As Integer = 0
                 Dim last As Integer = 0
                 last = values.Length - 1
@@ -185,9 +190,8 @@ Partial Public Class Yw1j
                 If found Then
                     b8GN().Items.Clear()
                     For Each node As XmlNode In nodes
-                        ' Listing compares the raw text with the lower-cased input, not the
-                        ' rounded numbers in values.
-                        If node.SelectSingleNode(field).InnerText = searchValue Then
+                        ' Listing compares the input with the rounded number, as the search did.
+                        If CInt(Val(node.SelectSingleNode(field).InnerText)) = CDbl(searchValue) Then
                             b8GN().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 3, 6)).InnerText & _
                                              Eb30.d3Y5(Nothing, 438969703, 12, 7) & _
                                              node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004909, 15, 8)).InnerText & _
@@ -273,8 +277,8 @@ Partial Public Class Yw1j
         Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003908, 12, 3))
         Dim budgetParent As XmlNode = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998460, 5, 6))
         ' The budget is read again on every call, so a change saved by SetBudget_Click shows
-        ' immediately.
-        Dim budget As Double = CDbl(budgetParent.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 12, 4)).InnerText)
+        ' immediately. With no budget saved yet it reads 0.
+        Dim budget As Double = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 12, 4))?.InnerText)
         b8GN().Items.Clear()
         For Each node As XmlNode In nodes
             Dim filterNode As XmlNode = node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000827, 11, 0))

@@ -54,9 +54,9 @@ Partial Public Class Yw1j
         End Select
 
 
-        ' Whichever description was chosen, including its prefix, must pass IsNumeric or nothing
-        ' is saved.
-        If Not IsNumeric(entryValue) Then
+        ' The number typed in whichever box was chosen, without the opening prefix, must pass
+        ' IsNumeric or nothing is saved.
+        If Not IsNumeric(If(entryValue = valueText, valueText, openingText)) Then
             MessageBox.Show("يجب ادخال الرقم الحسابي للقيد قبل اتمام عملية المحاسبة", "خطأ")
 
             Exit Sub
@@ -117,9 +117,9 @@ Partial Public Class Yw1j
 
 
         Dim newele = ႤႭ.ႤႳ.CreateElement("mdny")
-        ' On add, only the Val of the description is stored, so a number with a prefix is saved as
-        ' the number Val can read from it.
-        newele.InnerText = Val(entryValue)
+        ' On add, a value is stored as the number Val reads from it; an opening is stored as typed,
+        ' with its prefix, as the edit path stores it.
+        newele.InnerText = If(entryValue = valueText, CStr(Val(entryValue)), entryValue)
         newnode.AppendChild(newele)
 
         Dim xnode = ႤႭ.ႤႳ.SelectSingleNode("//LinkedList")
@@ -197,7 +197,7 @@ Partial Public Class Yw1j
                             g5E7.Text = branchNode.InnerText
 
                             If amountNode.InnerText.StartsWith("الفتح ") Then
-                                m2G6.Text = amountNode.InnerText.Substring(1)
+                                m2G6.Text = amountNode.InnerText.Substring("الفتح ".Length)
                             Else
                                 Wj27.Text = amountNode.InnerText
                             End If
@@ -267,7 +267,7 @@ Partial Public Class Yw1j
                     Exit Sub
             End Select
 
-            If Not IsNumeric(entryValue) Then
+            If Not IsNumeric(If(entryValue = valueText, valueText, openingText)) Then
                 MessageBox.Show("يجب ادخال الرقم الحسابي للقيد قبل اتمام عملية المحاسبة", "خطأ")
                 Exit Sub
             End If
@@ -310,8 +310,8 @@ Partial Public Class Yw1j
 
                         item.RemoveChild(item.SelectSingleNode("mdny"))
                         Dim news = ႤႭ.ႤႳ.CreateElement("mdny")
-                        ' Unlike the add path, the description is stored as typed, including any
-                        ' prefix, without passing through Val.
+                        ' Unlike a value on the add path, the description is stored as typed,
+                        ' including any prefix, without passing through Val.
                         news.InnerText = entryValue
                         item.AppendChild(news)
 

@@ -69,13 +69,16 @@ Public Class Yw1jTests
     Public Sub AddStopsAtTheHiddenSubscriptionPath()
         Fill(1, "North", "300", "")
         Assert.Throws(Of XPathException)(Sub() Click(f.He41))
+        ' An opening amount passes the number check as a value does.
+        Fill(1, "North", "", "100")
+        Assert.Throws(Of XPathException)(Sub() Click(f.He41))
         Assert.Equal(TwoEntries, File.ReadAllText(ledger))
     End Sub
 
     <Fact>
     Public Sub AddRefusesEachMistake()
         For Each c In {(0, "North", "300", "", "اسم المكتب"), (1, " ", "300", "", "فرع"), (1, "North", "", "", "وصف"),
-                       (1, "North", "300", "100", "اكثر من وصف"), (1, "North", "abc", "", "الرقم الحسابي"), (1, "North", "", "100", "الرقم الحسابي")}
+                       (1, "North", "300", "100", "اكثر من وصف"), (1, "North", "abc", "", "الرقم الحسابي"), (1, "North", "", "abc", "الرقم الحسابي")}
             Fill(c.Item1, c.Item2, c.Item3, c.Item4)
             Assert.Contains(c.Item5, Assert.Single(Click(f.He41)))
         Next
@@ -90,6 +93,8 @@ Public Class Yw1jTests
         Assert.Equal({"Alex", "South", "-200", ""}, {f.Yk6j.SelectedItem, f.g5E7.Text, f.Wj27.Text, f.m2G6.Text})
         Assert.False(f.Pi3n.Enabled Or f.He41.Enabled Or f.o5S1.Enabled Or f.n9PF.Enabled)
         f.g5E7.Text = "East"
+        Assert.Throws(Of XPathException)(Sub() Click(f.EditButton))
+        f.Wj27.Text = "" : f.m2G6.Text = "100"
         Assert.Throws(Of XPathException)(Sub() Click(f.EditButton))
         Assert.Equal(TwoEntries, File.ReadAllText(ledger))
     End Sub
