@@ -6,7 +6,7 @@ Partial Public Class q0GF
     ''' calls is made.
     ''' </summary>
     Private Sub q0GF_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim target1, target2, target3, target4, target5 As Object
+        Dim target1 As Object = ႰႭႷ, target2, target3, target4, target5 As Object
         If ႰႭႭ Then
             ႰႭႷ.Focus()
             If ႰႭႷ IsNot Nothing Then
@@ -15,7 +15,7 @@ Partial Public Class q0GF
                     ' calling screen fails only when this screen closes, as a
                     ' MissingMemberException.
                     CallByName(CallByName(ႰႭႷ, Eb30.d3Y5(Nothing, 438989744, 3, 6), CallType.Get), Eb30.d3Y5(Nothing, 439066815, 13, 3), CallType.Method)
-                    If ႰႭႨ.Trim() IsNot Nothing Then
+                    If Trim(ႰႭႨ) <> "" Then
                         CallByName(CallByName(target1, Eb30.d3Y5(Nothing, 438989747, 0, 5), CallType.Get), Eb30.d3Y5(Nothing, 439068333, 15, 7), CallType.Let, ႰႭႨ)
                         ' Val reads the leading number and stops at the first character it can't
                         ' parse, so "42 rows" gives 42 and "" gives 0.
@@ -24,7 +24,7 @@ Partial Public Class q0GF
                     End If
                 ElseIf ႰႭႤ = Eb30.d3Y5(Nothing, 439066758, 3, 6) Then
                     CallByName(CallByName(ႰႭႷ, Eb30.d3Y5(Nothing, 439066759, 12, 7), CallType.Get), Eb30.d3Y5(Nothing, 439066804, 15, 8), CallType.Method)
-                    If ႰႭႨ.Trim() IsNot Nothing Then
+                    If Trim(ႰႭႨ) <> "" Then
                         CallByName(CallByName(target1, Eb30.d3Y5(Nothing, 439066759, 9, 7), CallType.Get), Eb30.d3Y5(Nothing, 439068322, 5, 8), CallType.Let, ႰႭႨ)
                         CallByName(CallByName(target1, Eb30.d3Y5(Nothing, 439066781, 9, 3), CallType.Get), Eb30.d3Y5(Nothing, 439068328, 3, 2), CallType.Let, Val(ႰႭႰ))
                         CallByName(CallByName(target1, Eb30.d3Y5(Nothing, 439066752, 15, 0), CallType.Get), Eb30.d3Y5(Nothing, 439066806, 7, 2), CallType.Method)

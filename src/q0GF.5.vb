@@ -38,7 +38,7 @@ Partial Public Class q0GF
 
         Try
 
-            command = New Object
+            command = New Npgsql.NpgsqlCommand()
 
             CallByName(CallByName(command, Eb30.d3Y5(Nothing, 439082364, 11, 6), CallType.Get), Eb30.d3Y5(Nothing, 439082355, 13, 4), CallType.Method, Eb30.d3Y5(Nothing, 439082309, 11, 3), a7M8.Text.Trim.Trim)
 

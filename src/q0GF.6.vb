@@ -27,7 +27,7 @@ Partial Public Class q0GF
         Dim trans As IEnumerable
         trans = Eb30.d3Y5(Nothing, 439069196, 4, 0)
         Try
-            cmd = New Object()
+            cmd = New Npgsql.NpgsqlCommand()
             ' Only this text is trimmed. The other boxes send their text exactly as typed.
             CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082354, 12, 8), CallType.Get), Eb30.d3Y5(Nothing, 439082354, 15, 5), CallType.Method, Eb30.d3Y5(Nothing, 439082308, 10, 2), a7M8.Text.Trim)
             CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082365, 5, 7), CallType.Get), Eb30.d3Y5(Nothing, 439082367, 6, 8), CallType.Method, Eb30.d3Y5(Nothing, 439082322, 5, 7), Val(Fn7p.SelectedValue))
