@@ -150,8 +150,14 @@ Public Class Db
         Return M1.Execute(sql)
     End Function
 
-    Public Shared Function dabekData(ByVal sql As String) As Integer
-        Return ႼႭ(sql)
+    ''' <summary>Executes a statement, the values given after it bound in order to @p0, @p1, and so on; the rows it touched.</summary>
+    Public Shared Function dabekData(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
+        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("p" & i, values(i))
+            Next
+            Return cmd.ExecuteNonQuery()
+        End Using
     End Function
 
     Public Shared Function dabekJurnal(ByVal sql As String) As Integer

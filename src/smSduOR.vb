@@ -30,7 +30,7 @@ Partial Public Class w8N7FiB
                         If CType(Dt, DataTable).Rows(j).Item(11).ToString = "D" Then
                             .Cells(10).Value = "Dissapear"
                         Else
-                            .Cells(10).Value = Format(CType(Dt, DataTable).Rows(j).Item(13), "dd/MMM/yyyy")
+                            .Cells(10).Value = Format(CType(Dt, DataTable).Rows(j).Item(15), "dd/MMM/yyyy")
                         End If
                     End With
                 Next

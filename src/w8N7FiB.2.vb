@@ -56,7 +56,7 @@ Partial Public Class w8N7FiB
     ''' and column 1 to Yj42.
     ''' </summary>
     Private Sub Zs9w(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
-
+        If Me.d5Q1.SelectedRows.Count = 0 Then Return
         Me.Yj42.Clear()
         Me.p6TH.Clear()
 
@@ -110,7 +110,7 @@ Partial Public Class w8N7FiB
 
         'Press enter to select the row.
         If e.KeyCode = Keys.Enter Then
-
+            If Me.d5Q1.SelectedRows.Count = 0 Then Return
             Me.Yj42.Clear()
             Me.p6TH.Clear()
 
@@ -203,7 +203,7 @@ Partial Public Class w8N7FiB
         End If
         CallByName(CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439082898, id, 6), CallType.Get), Eb30.d3Y5(Nothing, 439082989, 10, 7), CallType.Method)
 
-        Dim adapter As Object = New Object()
+        Dim adapter As Object = New Npgsql.NpgsqlDataAdapter()
         Dim p As New DataSet
 
         Dim fillArgs As Object() = {p, Eb30.d3Y5(Nothing, 439083002, id, 0)}

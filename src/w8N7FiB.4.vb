@@ -119,7 +119,7 @@ Partial Public Class w8N7FiB
         If String.IsNullOrEmpty(w2P0Wmo.Text) OrElse String.IsNullOrEmpty(x6YA.Text) Then
             Exit Sub
         End If
-        n6DH.Text = Format(Val(CDbl(w2P0Wmo.Text)) - Val(CDbl(x6YA.Text)), "###,###,###,###.00")
+        n6DH.Text = Format(Val(w2P0Wmo.Text) - Val(x6YA.Text), "0.00")
     End Sub
 
     Private Sub AngkaKeyPress(sender As Object, e As KeyPressEventArgs)
@@ -185,9 +185,9 @@ Partial Public Class w8N7FiB
 
     Private Sub UpdateTransaksi()
         Dim strDate, strDate2 As String
-        If w2P0Wmo.Text = "AG" Then
+        If q2Z0.Text = "" Then
             MsgBox("Tanggal tidak boleh kosong...", 16, "Validasi.")
-            w2P0Wmo.Focus()
+            q2Z0.Focus()
             Exit Sub
         End If
         If n6DH.Text = "NaN" Then
@@ -195,34 +195,34 @@ Partial Public Class w8N7FiB
             n6DH.Focus()
             Exit Sub
         End If
-        strDate = CDate(q2Z0.Text).ToString("yyyy/MM/dd")
-        strDate2 = CDate(m0SR.Text).ToString("yyyy/MM/dd")
-        Dim ad As String
-        ad = String.Empty
-        If Jr7o2H0.SelectedIndex = 0 Then
-            ad = "kas"
-            Jr7o2H0.Text = ad
-        ElseIf Jr7o2H0.SelectedIndex = 1 Then
-            ad = "bank_masuk"
-            Jr7o2H0.Text = CStr(ad)
-        ElseIf Jr7o2H0.SelectedIndex = 2 Then
-            ad = "bank_keluar"
-            Jr7o2H0.Text = ad
-        ElseIf Jr7o2H0.SelectedIndex = 3 Then
-            ad = "pemb_pribadi"
-            Jr7o2H0.Text = ad
-            Jr7o2H0.Text = CStr(ad)
-        ElseIf Jr7o2H0.SelectedIndex = 4 Then
-            ad = "bank_keluar"
-            Jr7o2H0.Text = CStr(ad)
-        ElseIf Jr7o2H0.SelectedIndex = 5 Then
-            ad = "jurnal"
-            Jr7o2H0.Text = ad
-        End If
-        Dim Query As String
-        Query = "INSERT INTO tblBKK(wkt,kode_jurnal,kode_akun,kode_customer,ket,tgl,tgl_post,journal_type,kurs,debet,kredit,kurs_debet,kurs_kredit,bg,posisi) VALUES('" & Ce3r.Text & "','" & ad & "','" & strDate & "','" & CStr(Val(Ep1c.Text)) & "','" & Ey1w.Text & "','" & CStr(Val(p6TH.Text)) & "','" & Yj42.Text & "','" & CStr(Val(w2P0Wmo.Text)) & "','" & CStr(Val(n6DH.Text)) & "','" & CStr(Val(x6YA.Text)) & "','" & strDate2 & "','" & n1K2MgH.Text & "','" & Kf5y7BL.Text & "','" & Me.Text & "','" & n9GC.Text & "')"
         Try
-            If Ⴍ.dabekData(Query) > 0 Then
+            strDate = CDate(q2Z0.Text).ToString("yyyy/MM/dd")
+            strDate2 = CDate(m0SR.Text).ToString("yyyy/MM/dd")
+            Dim ad As String
+            ad = String.Empty
+            If Jr7o2H0.SelectedIndex = 0 Then
+                ad = "kas"
+                Jr7o2H0.Text = ad
+            ElseIf Jr7o2H0.SelectedIndex = 1 Then
+                ad = "bank_masuk"
+                Jr7o2H0.Text = CStr(ad)
+            ElseIf Jr7o2H0.SelectedIndex = 2 Then
+                ad = "bank_keluar"
+                Jr7o2H0.Text = ad
+            ElseIf Jr7o2H0.SelectedIndex = 3 Then
+                ad = "pemb_pribadi"
+                Jr7o2H0.Text = ad
+                Jr7o2H0.Text = CStr(ad)
+            ElseIf Jr7o2H0.SelectedIndex = 4 Then
+                ad = "bank_keluar"
+                Jr7o2H0.Text = CStr(ad)
+            ElseIf Jr7o2H0.SelectedIndex = 5 Then
+                ad = "jurnal"
+                Jr7o2H0.Text = ad
+            End If
+            Dim Query As String
+            Query = "INSERT INTO tblBKK(wkt,kode_jurnal,kode_akun,kode_customer,ket,tgl,tgl_post,journal_type,kurs,debet,kredit,kurs_debet,kurs_kredit,bg,posisi) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14)"
+            If Ⴍ.dabekData(Query, Ce3r.Text, ad, strDate, CStr(Val(Ep1c.Text)), Ey1w.Text, CStr(Val(p6TH.Text)), Yj42.Text, CStr(Val(w2P0Wmo.Text)), CStr(Val(n6DH.Text)), CStr(Val(x6YA.Text)), strDate2, n1K2MgH.Text, Kf5y7BL.Text, Me.Text, n9GC.Text) > 0 Then
                 Ⴍ.DeleteHistoryInputTransaction()
                 Ⴍ.updateHistoryTransaksi(" menambahkan data transaksi kas No Bukti : " & Val(n9GC.Text))
                 b4W7()

@@ -9,32 +9,32 @@ Partial Public Class w8N7FiB
             MsgBox(Eb30.d3Y5("Harap Inputkan Nama", 439082017, 9, 2), MsgBoxStyle.Critical, Eb30.d3Y5("peringatan", 439081989, 11, 3))
             n6DH.Focus()
         Else
-            Dim tanggalKirim = CDate(q2Z0.Text).ToString(Eb30.d3Y5("yyyy-MM-dd", 439082093, 12, 7))
-            Dim jamTiba = CDate(CDate(m0SR.Text).ToString(Eb30.d3Y5("HH:mm:ss", 439082095, 5, 5)))
-            Dim jenisTransaksi = String.Empty
-            If Jr7o2H0.SelectedIndex = 0 Then
-                jenisTransaksi = Eb30.d3Y5("Sales", 439082159, 15, 1)
-                Jr7o2H0.Text = jenisTransaksi
-            ElseIf Jr7o2H0.SelectedIndex = 1 Then
-                jenisTransaksi = Eb30.d3Y5("Configuration", 439082170, 12, 7)
-                Jr7o2H0.Text = TryCast(jenisTransaksi, String)
-            ElseIf Jr7o2H0.SelectedIndex = 2 Then
-                jenisTransaksi = Eb30.d3Y5("Launching", 439018316, 4, 1)
-                Jr7o2H0.Text = TryCast(jenisTransaksi, String)
-            ElseIf Jr7o2H0.SelectedIndex = 3 Then
-                jenisTransaksi = Eb30.d3Y5("Maintenance", 439082124, 5, 7)
-                Jr7o2H0.Text = jenisTransaksi
-                Jr7o2H0.Text = TryCast(jenisTransaksi, String)
-            ElseIf Jr7o2H0.SelectedIndex = 4 Then
-                jenisTransaksi = Eb30.d3Y5("Pengecekkan", 439082138, 7, 0)
-                Jr7o2H0.Text = TryCast(jenisTransaksi, String)
-            ElseIf Jr7o2H0.SelectedIndex = 5 Then
-                jenisTransaksi = Eb30.d3Y5("Service", 439082221, 4, 2)
-                Jr7o2H0.Text = TryCast(jenisTransaksi, String)
-            End If
-            Dim query = If(Eb30.d3Y5("INSERT INTO t_data_machine (Kode_Transaksi,Jenis_Transaksi,Nama_Pengirim,Tanggal_Pengiriman,Nama_Mesin,Bunga,Posisi,No_Fax,No_Handphone,Tanggal_Tiba,Alamat,Keterangan,id_mitra) VALUES ('", 439068341, 0, 0) & Replace(Ce3r.Text, "'", "''") & Eb30.d3Y5("','", 439068311, 0, 2) & TryCast(jenisTransaksi, String) & Eb30.d3Y5("','", 439068385, 14, 4) & CStr(tanggalKirim) & Eb30.d3Y5("','", 439068406, 4, 0) & Val(Ep1c.Text) & Eb30.d3Y5("','", 439068352, 7, 5) & Replace(Ey1w.Text, "'", "''") & Eb30.d3Y5("','", 439068372, 11, 2) & Val(p6TH.Text) & Eb30.d3Y5("','", 439068198, 11, 0) & Replace(Yj42.Text, "'", "''") & Eb30.d3Y5("','", 439068171, 1, 3) & Val(w2P0Wmo.Text) & Eb30.d3Y5("','", 439068189, 9, 4) & Val(n6DH.Text) _
-                          & Eb30.d3Y5("','", 439068258, 4, 8) & Val(x6YA.Text) & Eb30.d3Y5("','", 439068287, 13, 2) & jamTiba & Eb30.d3Y5("','", 439068237, 7, 0) & Replace(n1K2MgH.Text, "'", "''") & Eb30.d3Y5("','", 439068252, 8, 0) & Replace(Kf5y7BL.Text, "'", "''") & Eb30.d3Y5("','", 439068591, 6, 6) & Me.Text & Eb30.d3Y5("')", 439068600, 11, 1) & Replace(n9GC.Text, "'", "''"), Eb30.d3Y5("-", 439019161, 4, 8))
             Try
+                Dim tanggalKirim = CDate(q2Z0.Text).ToString(Eb30.d3Y5("yyyy-MM-dd", 439082093, 12, 7))
+                Dim jamTiba = CDate(CDate(m0SR.Text).ToString(Eb30.d3Y5("HH:mm:ss", 439082095, 5, 5)))
+                Dim jenisTransaksi = String.Empty
+                If Jr7o2H0.SelectedIndex = 0 Then
+                    jenisTransaksi = Eb30.d3Y5("Sales", 439082159, 15, 1)
+                    Jr7o2H0.Text = jenisTransaksi
+                ElseIf Jr7o2H0.SelectedIndex = 1 Then
+                    jenisTransaksi = Eb30.d3Y5("Configuration", 439082170, 12, 7)
+                    Jr7o2H0.Text = TryCast(jenisTransaksi, String)
+                ElseIf Jr7o2H0.SelectedIndex = 2 Then
+                    jenisTransaksi = Eb30.d3Y5("Launching", 439018316, 4, 1)
+                    Jr7o2H0.Text = TryCast(jenisTransaksi, String)
+                ElseIf Jr7o2H0.SelectedIndex = 3 Then
+                    jenisTransaksi = Eb30.d3Y5("Maintenance", 439082124, 5, 7)
+                    Jr7o2H0.Text = jenisTransaksi
+                    Jr7o2H0.Text = TryCast(jenisTransaksi, String)
+                ElseIf Jr7o2H0.SelectedIndex = 4 Then
+                    jenisTransaksi = Eb30.d3Y5("Pengecekkan", 439082138, 7, 0)
+                    Jr7o2H0.Text = TryCast(jenisTransaksi, String)
+                ElseIf Jr7o2H0.SelectedIndex = 5 Then
+                    jenisTransaksi = Eb30.d3Y5("Service", 439082221, 4, 2)
+                    Jr7o2H0.Text = TryCast(jenisTransaksi, String)
+                End If
+                Dim query = If(Eb30.d3Y5("INSERT INTO t_data_machine (Kode_Transaksi,Jenis_Transaksi,Nama_Pengirim,Tanggal_Pengiriman,Nama_Mesin,Bunga,Posisi,No_Fax,No_Handphone,Tanggal_Tiba,Alamat,Keterangan,id_mitra) VALUES ('", 439068341, 0, 0) & Replace(Ce3r.Text, "'", "''") & Eb30.d3Y5("','", 439068311, 0, 2) & TryCast(jenisTransaksi, String) & Eb30.d3Y5("','", 439068385, 14, 4) & CStr(tanggalKirim) & Eb30.d3Y5("','", 439068406, 4, 0) & Val(Ep1c.Text) & Eb30.d3Y5("','", 439068352, 7, 5) & Replace(Ey1w.Text, "'", "''") & Eb30.d3Y5("','", 439068372, 11, 2) & Val(p6TH.Text) & Eb30.d3Y5("','", 439068198, 11, 0) & Replace(Yj42.Text, "'", "''") & Eb30.d3Y5("','", 439068171, 1, 3) & Val(w2P0Wmo.Text) & Eb30.d3Y5("','", 439068189, 9, 4) & Val(n6DH.Text) _
+                              & Eb30.d3Y5("','", 439068258, 4, 8) & Val(x6YA.Text) & Eb30.d3Y5("','", 439068287, 13, 2) & jamTiba & Eb30.d3Y5("','", 439068237, 7, 0) & Replace(n1K2MgH.Text, "'", "''") & Eb30.d3Y5("','", 439068252, 8, 0) & Replace(Kf5y7BL.Text, "'", "''") & Eb30.d3Y5("','", 439068591, 6, 6) & Me.Text & Eb30.d3Y5("')", 439068600, 11, 1) & Replace(n9GC.Text, "'", "''"), Eb30.d3Y5("-", 439019161, 4, 8))
                 If CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439017816, 10, 8), CallType.Get, query) > 0 Then
                     CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439082919, 4, 8), CallType.Method)
                     If CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439017811, 5, 3), CallType.Get, If(Eb30.d3Y5("select Kode_Transaksi from t_data_machine where Kode_Mitra=", 439068598, 14, 1) & Val(n9GC.Text), Eb30.d3Y5("-", 439019159, 5, 6))) > 0 Then

@@ -35,7 +35,7 @@ Partial Public Class w8N7FiB
             End If
             If Val(Ep1c.Text) > 0 Then
                 If Val(w2P0Wmo.Text) > 0 Then
-                    w = w & IIf(w <> "", "Zzwm", "") & Val(n9GC.Text) & "Kpmy" & CDate(q2Z0.Text).ToString("mmyy") & "Xxtsvn" & j.ႣႠ & "Sks" & Val(Ep1c.Text) & "Mhhmp" & Ey1w.Text & "Kpxm" & Val(w2P0Wmo.Text) & "Xkmxklm" & Val(ႳႭ) & "Xkmxxq" & Val(ႳႥ) & "Mxhxx" & q & "Xxtsvn" & Yj42.Text & "Cwws" & p & "Choq"
+                    w = w & IIf(w <> "", "Zzwm", "") & Val(n9GC.Text) & "Kpmy" & CDate(q2Z0.Text).ToString("MMyy") & "Xxtsvn" & j.ႣႠ & "Sks" & Val(Ep1c.Text) & "Mhhmp" & Ey1w.Text & "Kpxm" & Val(w2P0Wmo.Text) & "Xkmxklm" & Val(ႳႭ) & "Xkmxxq" & Val(ႳႥ) & "Mxhxx" & q & "Xxtsvn" & Yj42.Text & "Cwws" & p & "Choq"
                 End If
             End If
             If Val(x6YA.Text) > 0 Then

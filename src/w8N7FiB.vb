@@ -146,6 +146,7 @@ Partial Public Class w8N7FiB
     Private Sub cellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
 
         'OK
+        If Qa2o.SelectedRows.Count = 0 Then Exit Sub
         Ey1w.Clear()
         txtModuleId.Clear()
 

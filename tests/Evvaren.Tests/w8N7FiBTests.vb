@@ -30,6 +30,14 @@ Public Class w8N7FiBTests
         c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
+    ''' <summary>
+    ''' A double-click on a grid's cell that leaves no row selected (its second click with Ctrl): Mono's
+    ''' OnCellDoubleClick selects the row first, so the form's handler is called as the grid calls it.
+    ''' </summary>
+    Private Sub DoubleClicked(ByVal grid As DataGridView, ByVal handler As String)
+        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {grid, New DataGridViewCellEventArgs(1, 0)})
+    End Sub
+
     <Fact>
     Public Sub OpensWithTodayTheTypesTheGridAndTheNextCounter()
         Dim today = Date.Today.ToString("dd/MM/yyyy")
@@ -43,6 +51,9 @@ Public Class w8N7FiBTests
     Public Sub PicksAModuleAndAnExerciseFromTheirLists()
         Db.ႼႭ("INSERT INTO Exercicios VALUES (9001, 'ZZ Latihan', '2026-01-02')")
         Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
+        f.Qa2o.ClearSelection()
+        DoubleClicked(f.Qa2o, "cellDoubleClick")
+        Assert.Equal("", f.txtModuleId.Text)
         Dim row = f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002")
         row.Selected = True
         Raise(f.Qa2o, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row.Index))
@@ -50,6 +61,11 @@ Public Class w8N7FiBTests
         Assert.False(f.Qa2o.Visible)
 
         Raise(f.txtExercise, "OnGotFocus", EventArgs.Empty)
+        Assert.True(f.d5Q1.Visible)
+        ' With no row selected, neither a double-click nor Enter picks one, and the list stays open.
+        f.d5Q1.ClearSelection()
+        DoubleClicked(f.d5Q1, "Zs9w")
+        Raise(f.d5Q1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.True(f.d5Q1.Visible)
         f.d5Q1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9001").Selected = True
         Raise(f.d5Q1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
@@ -65,7 +81,10 @@ Public Class w8N7FiBTests
     Public Sub ComputesTheBalanceAndTakesOnlyDigits()
         f.w2P0Wmo.Text = "1000"
         f.x6YA.Text = "250"
-        Assert.Equal(Format(750, "###,###,###,###.00"), f.n6DH.Text)
+        Assert.Equal("750.00", f.n6DH.Text)
+        ' A minus typed first, as the key filter allows, counts as 0 until its digits follow.
+        f.w2P0Wmo.Text = "-"
+        Assert.Equal("-250.00", f.n6DH.Text)
         Dim letter As New KeyPressEventArgs("a"c), digit As New KeyPressEventArgs("5"c)
         Raise(f.x6YA, "OnKeyPress", letter)
         Raise(f.x6YA, "OnKeyPress", digit)
@@ -98,18 +117,23 @@ Public Class w8N7FiBTests
         f.Text = "ZZtest"
         For Each t In {(0, "701", "kas"), (1, "702", "bank_masuk")}
             f.Jr7o2H0.SelectedIndex = t.Item1
-            f.n9GC.Text = t.Item2 : f.w2P0Wmo.Text = "500" : f.x6YA.Text = "100" : f.Wf65.Text = ""
+            f.n9GC.Text = t.Item2 : f.Ey1w.Text = "Kas O'Neil" : f.w2P0Wmo.Text = "1500" : f.x6YA.Text = "100" : f.Wf65.Text = ""
             Dim texts = Ui.Answer(Sub() f.Wf65.PerformClick())
             Assert.Contains("Sukses menambah data kas", texts(0))
             ' The totals stop at the journal insert: 11 columns, 5 values (w8N7FiB.4.vb:25).
             Assert.Contains("INSERT", texts(1).ToUpper())
-            Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "'"))
+            ' The description keeps its quote; the balance (1,400) is stored whole.
+            Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "' AND ket = 'Kas O''Neil' AND kurs = '1400'"))
             Assert.Equal(" menambahkan data transaksi kas No Bukti : " & t.Item2, Db.ႤႳ("SELECT keterangan FROM tblhistory"))
         Next
         Assert.True(f.Hb29.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "702"))
 
         ' The mistakes the update path checks.
-        f.Wf65.Text = "" : f.n6DH.Text = "NaN"
+        f.Wf65.Text = "" : f.q2Z0.Text = ""
+        Assert.Contains("Tanggal tidak boleh kosong...", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
+        f.q2Z0.Text = "31/02/2026"
+        Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
+        f.q2Z0.Text = "01/02/2026" : f.n6DH.Text = "NaN"
         Assert.Contains("Tidak ada saldo...", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
         Assert.Equal(2, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest'"))
     End Sub
@@ -120,6 +144,9 @@ Public Class w8N7FiBTests
         f.n6DH.Text = "5"
         Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick()))
         Assert.Equal("SIMPAN", f.Wf65.Text)
+        ' A date left empty is reported, as the other failures of the save are.
+        f.q2Z0.Text = ""
+        Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
     End Sub
 
     <Fact>
