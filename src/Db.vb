@@ -74,7 +74,7 @@ Public Class Db
         End Using
     End Function
 
-    ' The helper set's session (g1WR.Pg04.ႷႳ): Ă.Ǉ() drops the pooled connections, so the next
+    ' The helper set's session (MainWindow.ScreenHelpers.ႷႳ): Ă.Ǉ() drops the pooled connections, so the next
     ' read opens a fresh one; ႷႨ() does the same when a screen closes.
     Public ReadOnly Property Ă As Db
         Get
@@ -93,9 +93,9 @@ Public Class Db
     Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
 
-    ' ---- q0GF ----
+    ' MemberRoomForm's members.
 
-    ' q0GF's own connection: By36 closes it (ɧѺ) when open, then opens it again (ᕧܜ.Ά()). Those two
+    ' MemberRoomForm's own connection: By36 closes it (ɧѺ) when open, then opens it again (ᕧܜ.Ά()). Those two
     ' are spelled in lower case: Mono's case-insensitive lookup, which the late binder uses, finds
     ' non-ASCII names only in lower case.
     Public Shared ReadOnly ᔐᵍ As New NpgsqlConnection(ConnectionString)
@@ -119,7 +119,7 @@ Public Class Db
         Return ႼႥ(sql)
     End Function
 
-    ''' <summary>Inserts a member into TBRM from the value list q0GF.p2A4 builds, in its order; the rows saved.</summary>
+    ''' <summary>Inserts a member into TBRM from the value list MemberRoomForm.p2A4 builds, in its order; the rows saved.</summary>
     Public Shared Function ѝपᄓ(ByVal values As String) As Integer
         Return ႼႭ("INSERT INTO TBRM (NO_KTP, NO_SIMPEL, NO_AKUN, NO_HP, NO_AGEN, NO_KASIR, EMAIL, PIN_EACCOUNT_EWALLET, NO_PWD, SISA_MAX_TRX, NO_VERTUAL, NO_PIN, NO_PRODUK, SALDO, TTL_TRX_DAY, TTL_TRX_DAY_UN, CURRENCY_NAME, KURS_BELI, KURS_JUAL, COMMISION, COMISION_UN, SLD_DEPOSIT, NO_REF, KASIR_ID, MIN_TRX_TANPA_PIN, MAX_TRX_TANPA_PIN, MIN_TRX_NON_TUNAI, BI_PPN, VOUCHER, SALDO_TTR_RPH, DETIL_COMMISSION, RM_NAME) VALUES (" & values & ")")
     End Function
@@ -134,11 +134,7 @@ Public Class Db
         End Using
     End Sub
 
-    ' ---- end q0GF ----
-
-
-
-    ' ---- w8N7FiB ----
+    ' TransactionForm's members.
 
     ''' <summary>The highest value of the table's first column; 0 when it has no rows.</summary>
     Public Shared Function MaxValue(ByVal table As String) As Integer
@@ -222,23 +218,9 @@ Public Class Db
         End Using
     End Sub
 
-    ' ---- end w8N7FiB ----
-
-
-
-    ' ---- LedgerForm ----
-
-    ' ---- end LedgerForm ----
-
-
-
-    ' ---- Data_Pasien ----
-
-    ' ---- end Data_Pasien ----
-
 End Class
 
-''' <summary>The expense list's data calls (smSduOR.vb).</summary>
+''' <summary>The expense list's data calls (TransactionForm.Expenses.vb).</summary>
 Public Module M1
 
     Public Function Execute(ByVal sql As String) As DataTable

@@ -23,7 +23,7 @@ Public Module Eb30
     End Function
 
     ''' <summary>
-    ''' Yw1j's ledger: the XML document (ႤႳ) kept in a file beside the program (ႤႰ). A missing
+    ''' OfficeLedgerForm's ledger: the XML document (ႤႳ) kept in a file beside the program (ႤႰ). A missing
     ''' file starts as an empty LinkedList.
     ''' </summary>
     Public Class a5N0

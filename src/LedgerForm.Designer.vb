@@ -9,7 +9,7 @@ Partial Public Class LedgerForm
 
     Public Sub New()
         Helper.ႥႤ = New AjustFenetre()
-        Helper.ႥႼ = g1WR.Current
+        Helper.ႥႼ = MainWindow.Current
         Helper.ႷႠ = New Db()
         Helper.ႷႳ = New Db()
         InitializeComponent()

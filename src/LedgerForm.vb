@@ -6,7 +6,7 @@ Partial Public Class LedgerForm
     Private InfoLabel As System.Windows.Forms.Label
     Private ImagePath As String
     Private SourceData As Object
-    Private Helper As g1WR.Pg04
+    Private Helper As MainWindow.ScreenHelpers
 
     Private Sub DeleteRecord()
         ' Each of these three lookups must return zero before deletion is tried. The first nonzero

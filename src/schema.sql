@@ -2,7 +2,7 @@
 
 CREATE SCHEMA IF NOT EXISTS CallSistem;
 
--- q0GF
+-- MemberRoomForm
 CREATE TABLE IF NOT EXISTS TBRM (
     NO_KTP text, NO_SIMPEL numeric, NO_AKUN text, NO_HP text, NO_AGEN text, NO_KASIR text, EMAIL text,
     PIN_EACCOUNT_EWALLET text, NO_PWD text, SISA_MAX_TRX text, NO_VERTUAL text,
@@ -12,11 +12,8 @@ CREATE TABLE IF NOT EXISTS TBRM (
     MIN_TRX_TANPA_PIN numeric, MAX_TRX_TANPA_PIN numeric, MIN_TRX_NON_TUNAI numeric, BI_PPN numeric,
     SALDO_TTR_RPH numeric, DETIL_COMMISSION text, RM_NAME text, MASTERMEMBER_ID text, NO_DEPOSIT text
 );
--- end q0GF
 
-
-
--- w8N7FiB
+-- TransactionForm
 CREATE TABLE IF NOT EXISTS ÁrvoreDoPrograma (IDNIVEL serial PRIMARY KEY, TITULO_MODULO text, IDMOD integer, CÓDIGO text);
 CREATE TABLE IF NOT EXISTS Exercicios (IDEXERCICIO serial PRIMARY KEY, TITULO text, DATA date);
 CREATE TABLE IF NOT EXISTS tblBKK (wkt text, kode_jurnal text, kode_akun text, kode_customer text, ket text, tgl text, tgl_post text, journal_type text,
@@ -34,16 +31,6 @@ CREATE TABLE IF NOT EXISTS ExpMaster (exp_uid serial PRIMARY KEY, exp_date date,
   exp_saluid integer, exp_packing text, exp_servattax numeric, exp_vattax numeric, exp_vatratetype text, exp_discount numeric, exp_addless numeric,
   exp_truno text, exp_trudate date, exp_trutime text, exp_curuid integer, exp_masterac text);
 
--- end w8N7FiB
-
-
-
--- LedgerForm
-
--- end LedgerForm
-
-
-
 -- Data_Pasien
 CREATE TABLE IF NOT EXISTS DBPASIEN (
     ID_PASIEN SERIAL PRIMARY KEY,
@@ -54,5 +41,3 @@ CREATE TABLE IF NOT EXISTS DBPASIEN (
 CREATE OR REPLACE FUNCTION CallSistem.Cek_data(p_nama VARCHAR) RETURNS INTEGER AS $$
     SELECT CASE WHEN EXISTS (SELECT 1 FROM DBPASIEN WHERE UPPER(NAMA) = UPPER(p_nama)) THEN 1 ELSE 0 END
 $$ LANGUAGE sql;
-
--- end Data_Pasien

@@ -14,7 +14,7 @@ Public Class LedgerFormTests
 
     Private Shared Sub Done(ByVal f As Form)
         If Not f.IsDisposed Then f.Close()
-        g1WR.Current.Close()
+        MainWindow.Current.Close()
     End Sub
 
     <Fact>
@@ -23,7 +23,7 @@ Public Class LedgerFormTests
         Try
             ' SendKeys.Send(Ⴌ.ႬႼ) is given Nothing: NullReferenceException, which the Catch does not take.
             Assert.Throws(Of NullReferenceException)(Sub() Raise(f, "OnActivated", EventArgs.Empty))
-            Assert.Equal(SystemColors.Control, g1WR.Current.ႩႼ.BackColor)
+            Assert.Equal(SystemColors.Control, MainWindow.Current.ႩႼ.BackColor)
             Assert.Throws(Of NullReferenceException)(Sub() Raise(f, "OnDeactivate", EventArgs.Empty))
         Finally
             Done(f)

@@ -7,11 +7,11 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub EachButtonOpensItsScreenWithItsFieldsLabelledAndNoControlCoveringAnother()
-        Dim screens As Form() = {Ui.OpenScreen(Of q0GF)(Function(m) m.q0GFButton), Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton), Ui.OpenScreen(Of Yw1j)(Function(m) m.Yw1jButton),
+        Dim screens As Form() = {Ui.OpenScreen(Of MemberRoomForm)(Function(m) m.MemberRoomFormButton), Ui.OpenScreen(Of TransactionForm)(Function(m) m.TransactionFormButton), Ui.OpenScreen(Of OfficeLedgerForm)(Function(m) m.OfficeLedgerFormButton),
                                  Ui.OpenScreen(Of LedgerForm)(Function(m) m.LedgerFormButton), Ui.OpenScreen(Of Data_Pasien)(Function(m) m.Data_PasienButton)}
         For Each f In screens
             Assert.True(Screen.FromControl(f).WorkingArea.Contains(f.Bounds), f.Text)
-            ' What the designer parts place (w8N7FiB's own product layout names its controls).
+            ' What the designer parts place (TransactionForm's own product layout names its controls).
             Dim placed = f.Controls.Cast(Of Control).Where(Function(c) c.Visible AndAlso c.Name = "").ToList()
             For Each c In placed
                 Assert.Empty(placed.Where(Function(o) o IsNot c AndAlso o.Bounds.IntersectsWith(c.Bounds)))
@@ -22,18 +22,18 @@ Public Class MainWindowTests
         Next
         ' Its constructor stops at a hidden name (DocumentationTouteCompilation.vb, the Resize
         ' handler that the designer's ClientSize raises), so the screen is never made.
-        Dim main As New g1WR()
+        Dim main As New MainWindow()
         main.Show()
         Assert.Throws(Of MissingMemberException)(Sub() main.DocumentationTouteCompilationButton.PerformClick())
     End Sub
 
     <Fact>
     Public Sub AScreenThatStopsAtAHiddenStringShowsTheMessageAndStaysOpen()
-        Dim main As New g1WR()
+        Dim main As New MainWindow()
         main.Show()
-        Dim shown = Ui.Answer(Sub() main.Yw1jButton.PerformClick())
+        Dim shown = Ui.Answer(Sub() main.OfficeLedgerFormButton.PerformClick())
         Assert.Contains("invalid expression", Assert.Single(shown))
-        Assert.True(Application.OpenForms.OfType(Of Yw1j).Single().Visible)
+        Assert.True(Application.OpenForms.OfType(Of OfficeLedgerForm).Single().Visible)
         Assert.True(main.Visible)
     End Sub
 

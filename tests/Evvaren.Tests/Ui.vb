@@ -4,8 +4,8 @@
 Public Module Ui
 
     ''' <summary>Shows the main window and clicks the button that opens screen T.</summary>
-    Public Function OpenScreen(Of T As Form)(ByVal button As Func(Of g1WR, Button)) As T
-        Dim main As New g1WR()
+    Public Function OpenScreen(Of T As Form)(ByVal button As Func(Of MainWindow, Button)) As T
+        Dim main As New MainWindow()
         main.Show()
         Answer(Sub() button(main).PerformClick())
         Dim opened = Application.OpenForms.OfType(Of T)().LastOrDefault()

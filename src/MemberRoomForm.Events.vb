@@ -1,11 +1,11 @@
-Partial Public Class q0GF
+Partial Public Class MemberRoomForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Closing only calls back into the calling screen when ႰႭႭ is True, and ႰႭႤ picks which set of
     ''' calls is made.
     ''' </summary>
-    Private Sub q0GF_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub MemberRoomForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim target1 As Object = ႰႭႷ, target2, target3, target4, target5 As Object
         If ႰႭႭ Then
             ႰႭႷ.Focus()
@@ -77,7 +77,7 @@ Partial Public Class q0GF
     End Sub
 
     'Xử lý sự kiện khi người dùng nhấn phím nóng của chức năng trên thanh Menu
-    Private Sub q0GF_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub MemberRoomForm_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' A form only sees keys pressed inside its child controls when KeyPreview is True.
         If e.KeyCode = Keys.Escape Then m5N2().PerformClick()
         Select Case e.KeyCode
@@ -102,7 +102,7 @@ Partial Public Class q0GF
         End Select
     End Sub
 
-    Private Sub q0GF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MemberRoomForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' For a top-level form, 0,0 is the top-left corner of the screen. For an MDI child it is
         ' the corner of the parent's client area.
         Me.Top = 0

@@ -1,4 +1,4 @@
-Partial Public Class q0GF
+Partial Public Class MemberRoomForm
     Inherits Form
 
     Private Sub n9YW()

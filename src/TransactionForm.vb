@@ -1,4 +1,4 @@
-Partial Public Class w8N7FiB
+Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents txtExercise As TextBox

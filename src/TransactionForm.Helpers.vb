@@ -1,6 +1,6 @@
 Imports Npgsql
 
-Partial Public Class w8N7FiB
+Partial Public Class TransactionForm
 
     ''' <summary>The transaction's type (ႣႠ) and status, as read and set by Aa0o, Ja2j and SaveTransaction.</summary>
     Friend Structure q7WL
@@ -33,8 +33,8 @@ Partial Public Class w8N7FiB
     End Class
 
     Friend Class Stok
-        Private ReadOnly f As w8N7FiB
-        Public Sub New(ByVal f As w8N7FiB)
+        Private ReadOnly f As TransactionForm
+        Public Sub New(ByVal f As TransactionForm)
             Me.f = f
         End Sub
         Public Sub refreshh()
@@ -181,7 +181,7 @@ Partial Public Class w8N7FiB
 
 End Class
 
-''' <summary>The expense table and its columns (smSduOR.vb's LoadExpenseList).</summary>
+''' <summary>The expense table and its columns (TransactionForm.Expenses.vb's LoadExpenseList).</summary>
 Friend Module ExpenseColumns
     Friend Const DtExpMaster = "ExpMaster", EqualTo = " = "
     Friend Const DtExpMasterUid = "exp_uid", DtExpMasterDate = "exp_date", DtExpMasterVCNo = "exp_vcno", DtExpMasterVCType = "exp_vctype", DtExpMasterLedUid = "exp_leduid"

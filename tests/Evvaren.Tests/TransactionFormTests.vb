@@ -1,10 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>The transaction screen, opened from the main window and used as a user does.</summary>
-Public Class w8N7FiBTests
+Public Class TransactionFormTests
     Implements IDisposable
 
-    Private ReadOnly f As w8N7FiB
+    Private ReadOnly f As TransactionForm
 
     Public Sub New()
         ' The screen writes and reads its dates day first (dd/MM/yyyy), as on its users' machines.
@@ -12,7 +12,7 @@ Public Class w8N7FiBTests
         Db.ApplySchema()
         Cleanup()
         Db.ႼႭ("INSERT INTO ÁrvoreDoPrograma(IDNIVEL, TITULO_MODULO) VALUES (9001, 'ZZ A'), (9002, 'ZZ B')")
-        f = Ui.OpenScreen(Of w8N7FiB)(Function(m) m.w8N7FiBButton)
+        f = Ui.OpenScreen(Of TransactionForm)(Function(m) m.TransactionFormButton)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -72,7 +72,7 @@ Public Class w8N7FiBTests
         Assert.Equal({"9001", "ZZ Latihan"}, {f.p6TH.Text, f.Yj42.Text})
         Assert.False(f.d5Q1.Visible)
 
-        ' Typing a search text stops at the hidden WHERE clause around it (w8N7FiB.2.vb:149).
+        ' Typing a search text stops at the hidden WHERE clause around it (TransactionForm.Lists.vb:149).
         f.Ey1w.Text = "Modul"
         Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.Ey1w, "OnKeyUp", New KeyEventArgs(Keys.M)))
     End Sub
@@ -106,7 +106,7 @@ Public Class w8N7FiBTests
     Private Sub OpenForUpdate()
         f.Da3Q.Rows.Add(9001)
         f.Da3Q.Rows(0).Selected = True
-        ' Aa0o stops at a hidden member (w8N7FiB.2.vb:201), after it has set the button.
+        ' Aa0o stops at a hidden member (TransactionForm.Lists.vb:201), after it has set the button.
         Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.Da3Q, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
         Assert.NotEqual("SIMPAN", f.Wf65.Text)
     End Sub
@@ -120,7 +120,7 @@ Public Class w8N7FiBTests
             f.n9GC.Text = t.Item2 : f.Ey1w.Text = "Kas O'Neil" : f.w2P0Wmo.Text = "1500" : f.x6YA.Text = "100" : f.Wf65.Text = ""
             Dim texts = Ui.Answer(Sub() f.Wf65.PerformClick())
             Assert.Contains("Sukses menambah data kas", texts(0))
-            ' The totals stop at the journal insert: 11 columns, 5 values (w8N7FiB.4.vb:25).
+            ' The totals stop at the journal insert: 11 columns, 5 values (TransactionForm.CashBank.vb:25).
             Assert.Contains("INSERT", texts(1).ToUpper())
             ' The description keeps its quote; the balance (1,400) is stored whole.
             Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "' AND ket = 'Kas O''Neil' AND kurs = '1400'"))
@@ -140,7 +140,7 @@ Public Class w8N7FiBTests
 
     <Fact>
     Public Sub SaveOnTheNewPathStopsAtAHiddenMember()
-        ' w8N7FiB.5.vb:38: the statement runs through a hidden member of the data object.
+        ' TransactionForm.SaveNew.vb:38: the statement runs through a hidden member of the data object.
         f.n6DH.Text = "5"
         Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick()))
         Assert.Equal("SIMPAN", f.Wf65.Text)
@@ -157,7 +157,7 @@ Public Class w8N7FiBTests
 
     <Fact>
     Public Sub ExpenseListStopsAtSqlServerOnlyText()
-        ' smSduOR.vb:9: convert(Varchar, ..., 106) runs on SQL Server only.
+        ' TransactionForm.Expenses.vb:9: convert(Varchar, ..., 106) runs on SQL Server only.
         Assert.ThrowsAny(Of Exception)(Sub() f.dcDate.Value = New Date(2026, 3, 4))
         Assert.Equal("04/Mar/2026", f.d2Z0.Text)
     End Sub
@@ -171,7 +171,7 @@ Public Class w8N7FiBTests
         Raise(f.dgv_barang, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"9001", "ZZ Gula", "12500", "40"}, {f.txt_nama_barang.Text, f.txt_nama.Text, f.txt_price.Text, f.txt_sisa.Text})
 
-        ' The sale's own statement is hidden: saving stops at the first hidden parameter name (w8N7FiB.3.vb:50), and without a price it is refused.
+        ' The sale's own statement is hidden: saving stops at the first hidden parameter name (TransactionForm.Sale.vb:50), and without a price it is refused.
         f.txt_nota.Text = "5"
         Assert.Single(Ui.Answer(Sub() f.btnAdd.PerformClick()))
         f.txt_price.Clear()
@@ -184,7 +184,7 @@ Public Class w8N7FiBTests
         Dim shown As New List(Of String)
         Dim closer As New Timer With {.Interval = 50}
         AddHandler closer.Tick, Sub()
-                                    For Each d In Application.OpenForms.OfType(Of w8N7FiB.AkunDialog).Where(Function(x) x.Visible).ToList()
+                                    For Each d In Application.OpenForms.OfType(Of TransactionForm.AkunDialog).Where(Function(x) x.Visible).ToList()
                                         shown.Add(d.InputcomboboxAkun.Text) : d.Close()
                                     Next
                                 End Sub

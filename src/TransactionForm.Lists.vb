@@ -1,4 +1,4 @@
-Partial Public Class w8N7FiB
+Partial Public Class TransactionForm
     Inherits Form
 
     Private j As q7WL

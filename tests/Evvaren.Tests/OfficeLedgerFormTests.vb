@@ -2,34 +2,34 @@ Imports System.IO
 Imports System.Xml.XPath
 
 ''' <summary>
-''' Yw1j keeps its entries in ledger.xml beside the program. Each test starts from two entries and
+''' OfficeLedgerForm keeps its entries in ledger.xml beside the program. Each test starts from two entries and
 ''' puts the file back as it was. Opening stops at the hidden categories path, so the tests fill the
 ''' office list as LoadCategories would.
 ''' </summary>
-Public Class Yw1jTests
+Public Class OfficeLedgerFormTests
     Implements IDisposable
 
     Private ReadOnly ledger As String = New Eb30.a5N0().ႤႰ
     Private ReadOnly saved As String
     Private Const TwoEntries = "<LinkedList><nde><SNo>1</SNo><Date /><LastMod /><Bfro>Cairo</Bfro><fbr>North</fbr><mdny>500</mdny></nde>" &
         "<nde><SNo>2</SNo><Date /><LastMod /><Bfro>Alex</Bfro><fbr>South</fbr><mdny>-200</mdny></nde></LinkedList>"
-    Private f As Yw1j
+    Private f As OfficeLedgerForm
     Private opening As List(Of String)
 
     Public Sub New()
         If File.Exists(ledger) Then saved = File.ReadAllText(ledger)
         File.WriteAllText(ledger, TwoEntries)
         ' As Ui.OpenScreen, keeping the message that opening shows.
-        Dim main As New g1WR()
+        Dim main As New MainWindow()
         main.Show()
-        opening = Ui.Answer(Sub() main.Yw1jButton.PerformClick())
-        f = Application.OpenForms.OfType(Of Yw1j)().Last()
+        opening = Ui.Answer(Sub() main.OfficeLedgerFormButton.PerformClick())
+        f = Application.OpenForms.OfType(Of OfficeLedgerForm)().Last()
         f.Yk6j.Items.AddRange({"-", "Cairo", "Alex"})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         f.Close()
-        g1WR.Current.Close()
+        MainWindow.Current.Close()
         If saved Is Nothing Then File.Delete(ledger) Else File.WriteAllText(ledger, saved)
     End Sub
 

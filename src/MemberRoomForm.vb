@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class q0GF
+Partial Class MemberRoomForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -54,7 +54,7 @@ Partial Class q0GF
     Private ႰႭႣ As Object
     Private ႰႷႰ As Object
 
-    Private l As g1WR.Pg04
+    Private l As MainWindow.ScreenHelpers
 
     'Constructor.
     Public Sub New()
@@ -67,7 +67,7 @@ Partial Class q0GF
         ႰႭႨ = Eb30.d3Y5(Nothing, 439019154, 10, 3)
         ႰႭႰ = Eb30.d3Y5(Nothing, 439019158, 5, 7)
         ႰႭႭ = False
-        l.ႥႼ = g1WR.Current
+        l.ႥႼ = MainWindow.Current
         l.ႷႭ = String.Empty
         l.ႷႳ = New Db()
 

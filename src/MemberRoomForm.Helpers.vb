@@ -1,6 +1,6 @@
-Partial Public Class q0GF
+Partial Public Class MemberRoomForm
 
-    Private Sub q0GF_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+    Private Sub MemberRoomForm_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         l.ႥႤ.ႥႰ(Me)
     End Sub
 
@@ -33,7 +33,7 @@ Partial Public Class q0GF
 
 End Class
 
-''' <summary>Holds the controls q0GF.2.vb's properties expose.</summary>
+''' <summary>Holds the controls MemberRoomForm.InvoiceFields.vb's properties expose.</summary>
 Public Class clsFaktura_Edit
     Public lbl_camCarat, lbl_camQey, lbl_carateDaxil, Label6, lbl_Count, lbl_vah, lbl_camWeig As Label
     Public txt_camCarate, txt_Gram, txt_camQeymet, txt_Count, txt_Code, txt_VahidQeymeti As TextBox

@@ -1,19 +1,19 @@
 Imports System.Reflection
 
-Public Class q0GFTests
+Public Class MemberRoomFormTests
     Implements IDisposable
 
-    Private ReadOnly f As q0GF
+    Private ReadOnly f As MemberRoomForm
 
     Public Sub New()
         Db.ApplySchema()
         Db.ႼႭ("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
-        f = Ui.OpenScreen(Of q0GF)(Function(m) m.q0GFButton)
+        f = Ui.OpenScreen(Of MemberRoomForm)(Function(m) m.MemberRoomFormButton)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not f.IsDisposed Then Ui.Answer(Sub() f.Close())
-        g1WR.Current.Close()
+        MainWindow.Current.Close()
         Db.ႼႭ("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
     End Sub
 
@@ -128,11 +128,11 @@ Public Class q0GFTests
     <Fact>
     Public Sub ClosingCallsBackIntoTheCallerWhenAsked()
         f.ႰႭႭ = True
-        f.ႰႭႷ = g1WR.Current
+        f.ႰႭႷ = MainWindow.Current
         Dim texts = Ui.Answer(Sub() f.Close())
         f.ႰႭႭ = False
         ' The first call back (a hidden name) stops with the program's exception message.
-        Assert.Contains(texts, Function(t) t.Contains("No default member found for type 'g1WR'"))
+        Assert.Contains(texts, Function(t) t.Contains("No default member found for type 'MainWindow'"))
     End Sub
 
     <Fact>

@@ -1,8 +1,8 @@
-Partial Public Class w8N7FiB
+Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Private inputState As Integer
-    Private transaksi As w8N7FiB.q7WL
+    Private transaksi As TransactionForm.q7WL
 
     Private Sub SaveTransaction()
         If txt_price.Text = Eb30.d3Y5(Nothing, 439019159, 8, 6) Then

@@ -1,6 +1,6 @@
 Imports System.Runtime.CompilerServices
-Imports Evvaren.g1WR
-Partial Public Class q0GF
+Imports Evvaren.MainWindow
+Partial Public Class MemberRoomForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

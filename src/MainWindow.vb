@@ -2,19 +2,19 @@
 ''' The main window: one button for each screen, and the function buttons that a screen marks as
 ''' the current one.
 ''' </summary>
-Public Class g1WR
+Public Class MainWindow
 
     ''' <summary>The main window that is open; screens keep it in their helper set.</summary>
-    Friend Shared Current As g1WR
+    Friend Shared Current As MainWindow
 
     Private Shared ႹႹ As Boolean
 
     ''' <summary>The helper set a screen keeps.</summary>
-    Public Structure Pg04
+    Public Structure ScreenHelpers
         Public ႥႥ As String
         Public ႥႷ As Integer
         Public ႥႤ As AjustFenetre
-        Public ႥႼ As g1WR
+        Public ႥႼ As MainWindow
         Public ႷႭ As String
         Public ႷႰ As Integer
         Public ႷႠ As Db
@@ -38,11 +38,11 @@ Public Class g1WR
         Next
     End Sub
 
-    ''' <summary>Registers Yw1j.ResolveAssembly on AssemblyResolve, once.</summary>
+    ''' <summary>Registers OfficeLedgerForm.ResolveAssembly on AssemblyResolve, once.</summary>
     Public Shared Sub k2D6()
         If ႹႹ Then Exit Sub
         ႹႹ = True
-        AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf Yw1j.ResolveAssembly
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf OfficeLedgerForm.ResolveAssembly
     End Sub
 
     ' The shared handlers of the screens' text boxes: no single quote, focus colours, Enter as Tab.
@@ -67,14 +67,14 @@ Public Class g1WR
         If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True : SendKeys.Send("{TAB}")
     End Sub
 
-    Private Sub Screen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles q0GFButton.Click, w8N7FiBButton.Click, Yw1jButton.Click, LedgerFormButton.Click, Data_PasienButton.Click, DocumentationTouteCompilationButton.Click
+    Private Sub Screen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MemberRoomFormButton.Click, TransactionFormButton.Click, OfficeLedgerFormButton.Click, LedgerFormButton.Click, Data_PasienButton.Click, DocumentationTouteCompilationButton.Click
         Dim f As Form
-        If sender Is q0GFButton Then
-            f = New q0GF() With {.Ⴍ = New Db()}
-        ElseIf sender Is w8N7FiBButton Then
-            f = New w8N7FiB() With {.Ⴍ = New Db(), .Database = New Db(), .Record = New w8N7FiB.ModuleRecord()}
-        ElseIf sender Is Yw1jButton Then
-            f = New Yw1j()
+        If sender Is MemberRoomFormButton Then
+            f = New MemberRoomForm() With {.Ⴍ = New Db()}
+        ElseIf sender Is TransactionFormButton Then
+            f = New TransactionForm() With {.Ⴍ = New Db(), .Database = New Db(), .Record = New TransactionForm.ModuleRecord()}
+        ElseIf sender Is OfficeLedgerFormButton Then
+            f = New OfficeLedgerForm()
         ElseIf sender Is LedgerFormButton Then
             f = New LedgerForm()
         ElseIf sender Is Data_PasienButton Then

@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Imports System.Data.SqlClient
 
 
-Partial Public Class w8N7FiB
+Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 
 #Region " Variables "

@@ -1,4 +1,4 @@
-Partial Class q0GF
+Partial Class MemberRoomForm
 
     Friend WithEvents a7M8, q4FX, Gc6p, Qa3e, Fw73, i7L3, g4EX, Rg5n, Tt4q, q6W2, Kg06, s7C2, Lw28, d2T0, Hx2j, Re93, e1YB, Mn3f, r5F7, Bz37, z7K3, x9JK, a5L8, Ti38, Cf7t, Dy0e, f5DG, Lm43, s3J5, d0EL, Ga3i As TextBox
     Friend WithEvents Fn7p, x5N1 As ComboBox

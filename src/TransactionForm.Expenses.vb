@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Imports System.Xml
-Partial Public Class w8N7FiB
+Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Private Sub LoadExpenseList()
@@ -133,30 +133,3 @@ Partial Public Class w8N7FiB
         End Sub
     End Class
 End Class
-
-Friend Module MainModule
-    <STAThread>
-    Public Sub Main()
-        Application.Run(New g1WR())
-    End Sub
-
-    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Auto)>
-    Friend Structure DialogControls
-        Friend Label1 As System.Windows.Forms.Label
-        Friend Label2 As System.Windows.Forms.Label
-        Friend ComboBox1 As System.Windows.Forms.ComboBox
-        Friend TextBox1 As System.Windows.Forms.TextBox
-        Friend Button1 As System.Windows.Forms.Button
-        Friend Button2 As System.Windows.Forms.Button
-        Friend Button3 As System.Windows.Forms.Button
-        Friend Button4 As System.Windows.Forms.Button
-        Friend Button5 As System.Windows.Forms.Button
-        Friend Label3 As System.Windows.Forms.Label
-        Friend TextBox2 As System.Windows.Forms.TextBox
-        Friend Label4 As System.Windows.Forms.Label
-        Friend TextBox3 As System.Windows.Forms.TextBox
-        Friend Document As System.Xml.XmlDocument
-        Friend Caption As String
-    End Structure
-
-End Module

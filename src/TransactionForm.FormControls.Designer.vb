@@ -1,4 +1,4 @@
-Partial Class w8N7FiB
+Partial Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label5 As Label

@@ -1,6 +1,6 @@
 Imports System.Xml
 
-Partial Public Class Yw1j
+Partial Public Class OfficeLedgerForm
     Inherits Form
 
     Private ႭႼ As Boolean

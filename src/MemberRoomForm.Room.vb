@@ -1,4 +1,4 @@
-Partial Public Class q0GF
+Partial Public Class MemberRoomForm
     Inherits System.Windows.Forms.Form
 
     Public Sub Es41(ByVal command As String, ByVal value As Object)

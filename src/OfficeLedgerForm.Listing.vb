@@ -1,6 +1,6 @@
 Imports System.Xml
 
-Partial Public Class Yw1j
+Partial Public Class OfficeLedgerForm
     Inherits System.Windows.Forms.Form
 
     Private ႭႠ As Integer
@@ -235,7 +235,7 @@ Partial Public Class Yw1j
         Yk6j().Focus()
     End Sub
 
-    Private Sub Yw1j_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub OfficeLedgerForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         LoadCategories()
     End Sub
 
@@ -321,7 +321,7 @@ Partial Public Class Yw1j
 
     <System.Security.SecuritySafeCritical>
     Shared Sub New()
-        g1WR.k2D6()
+        MainWindow.k2D6()
     End Sub
 
     Friend Shared Function ResolveAssembly(ByVal sender As Object, ByVal e As ResolveEventArgs) As System.Reflection.Assembly

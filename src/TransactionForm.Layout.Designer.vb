@@ -1,7 +1,7 @@
-Partial Class w8N7FiB
+Partial Class TransactionForm
     Inherits System.Windows.Forms.Form
 
-    ' The product layout's controls (w8N7FiB.designer.vb creates them).
+    ' The product layout's controls (TransactionForm.Designer.vb creates them).
     Friend WithEvents UnitComboBox As ComboBox
     Friend WithEvents CloseButton, UpdateButton, ExtraButton As Button
     Friend WithEvents SaleTypeTextBox, SalePriceTextBox, HiddenTextBox1, HiddenTextBox2, HiddenTextBox3, TaxRateTextBox, VatTextBox, ProductNameTextBox, StockQuantityTextBox, GroupTextBox, UserNameTextBox, TaxNumberTextBox, TaxOfficeTextBox As TextBox

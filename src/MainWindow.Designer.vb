@@ -1,19 +1,19 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class g1WR
+Partial Class MainWindow
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents q0GFButton As Button
-    Friend WithEvents w8N7FiBButton As Button
-    Friend WithEvents Yw1jButton As Button
+    Friend WithEvents MemberRoomFormButton As Button
+    Friend WithEvents TransactionFormButton As Button
+    Friend WithEvents OfficeLedgerFormButton As Button
     Friend WithEvents LedgerFormButton As Button
     Friend WithEvents Data_PasienButton As Button
     Friend WithEvents DocumentationTouteCompilationButton As Button
     Friend ႩႼ, ႭႩ, ႰႩ, ႭႳ, ႩႥ, ႥႩ, ႥႭ As Button
 
     Private Sub InitializeComponent()
-        q0GFButton = New Button With {.Text = "Member and room", .Location = New Point(12, 12), .Size = New Size(260, 30)}
-        w8N7FiBButton = New Button With {.Text = "Transactions", .Location = New Point(12, 48), .Size = New Size(260, 30)}
-        Yw1jButton = New Button With {.Text = "Office ledger", .Location = New Point(12, 84), .Size = New Size(260, 30)}
+        MemberRoomFormButton = New Button With {.Text = "Member and room", .Location = New Point(12, 12), .Size = New Size(260, 30)}
+        TransactionFormButton = New Button With {.Text = "Transactions", .Location = New Point(12, 48), .Size = New Size(260, 30)}
+        OfficeLedgerFormButton = New Button With {.Text = "Office ledger", .Location = New Point(12, 84), .Size = New Size(260, 30)}
         LedgerFormButton = New Button With {.Text = "Ledger account", .Location = New Point(12, 120), .Size = New Size(260, 30)}
         Data_PasienButton = New Button With {.Text = "Patients", .Location = New Point(12, 156), .Size = New Size(260, 30)}
         DocumentationTouteCompilationButton = New Button With {.Text = "Compilations", .Location = New Point(12, 192), .Size = New Size(260, 30)}
@@ -23,7 +23,7 @@ Partial Class g1WR
         Next
         ႩႼ = functions(0) : ႭႩ = functions(1) : ႰႩ = functions(2) : ႭႳ = functions(3)
         ႩႥ = functions(4) : ႥႩ = functions(5) : ႥႭ = functions(6)
-        Controls.AddRange({q0GFButton, w8N7FiBButton, Yw1jButton, LedgerFormButton, Data_PasienButton, DocumentationTouteCompilationButton})
+        Controls.AddRange({MemberRoomFormButton, TransactionFormButton, OfficeLedgerFormButton, LedgerFormButton, Data_PasienButton, DocumentationTouteCompilationButton})
         Controls.AddRange(functions)
         ClientSize = New Size(284, 271)
         Text = "Evvaren"

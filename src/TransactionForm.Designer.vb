@@ -1,8 +1,8 @@
-Partial Class w8N7FiB
+Partial Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(w8N7FiB))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(TransactionForm))
         Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle21 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle22 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
@@ -711,7 +711,7 @@ Partial Class w8N7FiB
         PurchaseHintLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         PurchaseHintLabel.Visible = False
         '
-        'w8N7FiB
+        'TransactionForm
         '
         AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font

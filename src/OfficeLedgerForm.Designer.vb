@@ -1,4 +1,4 @@
-Partial Class Yw1j
+Partial Class OfficeLedgerForm
 
     Friend WithEvents Yk6j As ComboBox
     Friend WithEvents g5E7, Wj27, m2G6, Pi3n As TextBox
