@@ -5,7 +5,7 @@ Partial Class Data_Pasien
 
         Dim coll As IList = New AutoCompleteStringCollection
         Try
-            Using conn = Db.f7B244
+            Using conn = Db.OpenConnection
                 Dim query As String = "SELECT Nama FROM DBPASIEN"
                 Using cmd As Object = New Npgsql.NpgsqlCommand(query, conn)
                     Using rd = cmd.ExecuteReader
@@ -85,7 +85,7 @@ Partial Class Data_Pasien
 
         ' The button text selects the mode: "Save" inserts, any other text updates.
         If btnSimpan.Text = "Save" Then
-            If Db.E7B433("CallSistem.Cek_data('" & txtNama.Text.Trim.Trim.Replace("'", "''") & "')") = 1 Then
+            If Db.SelectValue("CallSistem.Cek_data('" & txtNama.Text.Trim.Trim.Replace("'", "''") & "')") = 1 Then
                 MsgBox("Data pasien sudah ada", vbCritical, "Peringatan")
                 txtNama.Focus()
 
@@ -101,8 +101,8 @@ Partial Class Data_Pasien
             Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"
             Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"
             Dim cki, pgsl As Integer
-            cki = Db.a23(queryJumlah)
-            pgsl = Db.a23(queryMax)
+            cki = Db.ReadInteger(queryJumlah)
+            pgsl = Db.ReadInteger(queryMax)
             ' Update is blocked if more than one name matches, or if the highest matching ID is
             ' not this patient's. For example, when editing ID 5, matches on IDs 5 and 9 give a
             ' count of 2 and are rejected, while a lone match on ID 5 passes. A result of 0 means
@@ -119,7 +119,7 @@ Partial Class Data_Pasien
 
     ' Names are kept in upper case: the update check compares NAMA with the upper-cased text.
     Private Sub SimpanData()
-        Using conn = Db.f7B244, cmd As New Npgsql.NpgsqlCommand("INSERT INTO DBPASIEN (NAMA) VALUES (@nama) RETURNING ID_PASIEN", conn)
+        Using conn = Db.OpenConnection, cmd As New Npgsql.NpgsqlCommand("INSERT INTO DBPASIEN (NAMA) VALUES (@nama) RETURNING ID_PASIEN", conn)
             cmd.Parameters.AddWithValue("nama", txtNama.Text.Trim.ToUpper)
             txtIdPasien.Text = cmd.ExecuteScalar().ToString
         End Using
@@ -129,7 +129,7 @@ Partial Class Data_Pasien
     End Sub
 
     Private Sub UbahData()
-        Using conn = Db.f7B244, cmd As New Npgsql.NpgsqlCommand("UPDATE DBPASIEN SET NAMA = @nama WHERE ID_PASIEN = @id", conn)
+        Using conn = Db.OpenConnection, cmd As New Npgsql.NpgsqlCommand("UPDATE DBPASIEN SET NAMA = @nama WHERE ID_PASIEN = @id", conn)
             cmd.Parameters.AddWithValue("nama", txtNama.Text.Trim.ToUpper)
             cmd.Parameters.AddWithValue("id", CInt(Val(txtIdPasien.Text)))
             cmd.ExecuteNonQuery()

@@ -17,27 +17,27 @@ Public Class Db
 
     ''' <summary>Creates the tables the screens use, from schema.sql beside the program.</summary>
     Public Shared Sub ApplySchema()
-        Using conn = f7B244(), cmd As New NpgsqlCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")), conn)
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")), conn)
             cmd.ExecuteNonQuery()
         End Using
     End Sub
 
     ''' <summary>An open connection.</summary>
-    Public Shared Function f7B244() As NpgsqlConnection
+    Public Shared Function OpenConnection() As NpgsqlConnection
         Dim conn As New NpgsqlConnection(ConnectionString)
         conn.Open()
         Return conn
     End Function
 
     Private Shared Function Scalar(ByVal sql As String) As Object
-        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn)
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand(sql, conn)
             Return cmd.ExecuteScalar()
         End Using
     End Function
 
     ''' <summary>The rows a query returns.</summary>
-    Public Shared Function ႼႥ(ByVal sql As String) As Integer
-        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn), rd = cmd.ExecuteReader()
+    Public Shared Function CountRows(ByVal sql As String) As Integer
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand(sql, conn), rd = cmd.ExecuteReader()
             Dim n = 0
             While rd.Read()
                 n += 1
@@ -47,47 +47,44 @@ Public Class Db
     End Function
 
     ''' <summary>A scalar integer; 0 when the query gives none.</summary>
-    Public Shared Function ႼႳ(ByVal sql As String) As Integer
+    Public Shared Function ReadInteger(ByVal sql As String) As Integer
         Dim v = Scalar(sql)
         Return If(v Is Nothing OrElse IsDBNull(v), 0, CInt(v))
     End Function
 
-    Public Shared Function a23(ByVal sql As String) As Integer
-        Return ႼႳ(sql)
-    End Function
-
     ''' <summary>A scalar text; empty when the query gives none.</summary>
-    Public Shared Function ႤႳ(ByVal sql As String) As String
+    Public Shared Function ReadText(ByVal sql As String) As String
         Dim v = Scalar(sql)
         Return If(v Is Nothing OrElse IsDBNull(v), "", v.ToString())
     End Function
 
     ''' <summary>The value of SELECT expression.</summary>
-    Public Shared Function E7B433(ByVal expression As String) As Object
+    Public Shared Function SelectValue(ByVal expression As String) As Object
         Return Scalar("SELECT " & expression)
     End Function
 
     ''' <summary>Executes a statement; the rows it touched.</summary>
-    Public Shared Function ႼႭ(ByVal sql As String) As Integer
-        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn)
+    Public Shared Function Execute(ByVal sql As String) As Integer
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand(sql, conn)
             Return cmd.ExecuteNonQuery()
         End Using
     End Function
 
-    ' The helper set's session (MainWindow.ScreenHelpers.ႷႳ): Ă.Ǉ() drops the pooled connections, so the next
-    ' read opens a fresh one; ႷႨ() does the same when a screen closes.
-    Public ReadOnly Property Ă As Db
+    ' The helper set's connections (MainWindow.ScreenHelpers.Connections): Pool.Clear() drops the
+    ' pooled connections, so the next read opens a fresh one; Release() does the same when a screen
+    ' closes.
+    Public ReadOnly Property Pool As Db
         Get
             Return Me
         End Get
     End Property
 
-    Public Sub Ǉ()
+    Public Sub Clear()
         NpgsqlConnection.ClearAllPools()
     End Sub
 
-    Public Sub ႷႨ()
-        Ǉ()
+    Public Sub Release()
+        Clear()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -95,41 +92,35 @@ Public Class Db
 
     ' MemberRoomForm's members.
 
-    ' MemberRoomForm's own connection: By36 closes it (ɧѺ) when open, then opens it again (ᕧܜ.Ά()). Those two
-    ' are spelled in lower case: Mono's case-insensitive lookup, which the late binder uses, finds
-    ' non-ASCII names only in lower case.
-    Public Shared ReadOnly ᔐᵍ As New NpgsqlConnection(ConnectionString)
+    ' MemberRoomForm's own connection: By36 closes it (CloseRoomConnection) when open, then opens it
+    ' again (RoomData.OpenRoomConnection()).
+    Public Shared ReadOnly RoomConnection As New NpgsqlConnection(ConnectionString)
 
-    Public Shared Sub ɧѻ()
-        ᔐᵍ.Close()
+    Public Shared Sub CloseRoomConnection()
+        RoomConnection.Close()
     End Sub
 
-    Public ReadOnly Property ᕧܜ As Db
+    Public ReadOnly Property RoomData As Db
         Get
             Return Me
         End Get
     End Property
 
-    Public Sub ά()
-        ᔐᵍ.Open()
+    Public Sub OpenRoomConnection()
+        RoomConnection.Open()
     End Sub
 
-    ''' <summary>The rows a query returns (ႼႥ).</summary>
-    Public Shared Function ʖਯ(ByVal sql As String) As Integer
-        Return ႼႥ(sql)
-    End Function
-
     ''' <summary>Inserts a member into TBRM from the value list MemberRoomForm.p2A4 builds, in its order; the rows saved.</summary>
-    Public Shared Function ѝपᄓ(ByVal values As String) As Integer
-        Return ႼႭ("INSERT INTO TBRM (NO_KTP, NO_SIMPEL, NO_AKUN, NO_HP, NO_AGEN, NO_KASIR, EMAIL, PIN_EACCOUNT_EWALLET, NO_PWD, SISA_MAX_TRX, NO_VERTUAL, NO_PIN, NO_PRODUK, SALDO, TTL_TRX_DAY, TTL_TRX_DAY_UN, CURRENCY_NAME, KURS_BELI, KURS_JUAL, COMMISION, COMISION_UN, SLD_DEPOSIT, NO_REF, KASIR_ID, MIN_TRX_TANPA_PIN, MAX_TRX_TANPA_PIN, MIN_TRX_NON_TUNAI, BI_PPN, VOUCHER, SALDO_TTR_RPH, DETIL_COMMISSION, RM_NAME) VALUES (" & values & ")")
+    Public Shared Function InsertMember(ByVal values As String) As Integer
+        Return Execute("INSERT INTO TBRM (NO_KTP, NO_SIMPEL, NO_AKUN, NO_HP, NO_AGEN, NO_KASIR, EMAIL, PIN_EACCOUNT_EWALLET, NO_PWD, SISA_MAX_TRX, NO_VERTUAL, NO_PIN, NO_PRODUK, SALDO, TTL_TRX_DAY, TTL_TRX_DAY_UN, CURRENCY_NAME, KURS_BELI, KURS_JUAL, COMMISION, COMISION_UN, SLD_DEPOSIT, NO_REF, KASIR_ID, MIN_TRX_TANPA_PIN, MAX_TRX_TANPA_PIN, MIN_TRX_NON_TUNAI, BI_PPN, VOUCHER, SALDO_TTR_RPH, DETIL_COMMISSION, RM_NAME) VALUES (" & values & ")")
     End Function
 
     ''' <summary>
-    ''' Fills ds on the open ᔐᵍ with the nine result sets By36 reads (tables 0 to 8, the first named
+    ''' Fills ds on the open RoomConnection with the nine result sets By36 reads (tables 0 to 8, the first named
     ''' CHANGE), each the rows of the statement.
     ''' </summary>
     Public Shared Sub DOTRANSA(ByVal ds As DataSet, ByVal sql As String)
-        Using da As New NpgsqlDataAdapter(String.Join(";", Enumerable.Repeat(sql, 9)), ᔐᵍ)
+        Using da As New NpgsqlDataAdapter(String.Join(";", Enumerable.Repeat(sql, 9)), RoomConnection)
             da.Fill(ds, "CHANGE")
         End Using
     End Sub
@@ -139,7 +130,7 @@ Public Class Db
     ''' <summary>The highest value of the table's first column; 0 when it has no rows.</summary>
     Public Shared Function MaxValue(ByVal table As String) As Integer
         Dim first = M1.Execute("SELECT * FROM " & table & " LIMIT 0").Columns(0).ColumnName
-        Return ႼႳ("SELECT MAX(" & first & ") FROM " & table)
+        Return ReadInteger("SELECT MAX(" & first & ") FROM " & table)
     End Function
 
     Public Shared Function GetTable(ByVal sql As String) As DataTable
@@ -148,7 +139,7 @@ Public Class Db
 
     ''' <summary>Executes a statement, the values given after it bound in order to @p0, @p1, and so on; the rows it touched.</summary>
     Public Shared Function dabekData(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
-        Using conn = f7B244(), cmd As New NpgsqlCommand(sql, conn)
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand(sql, conn)
             For i = 0 To values.Length - 1
                 cmd.Parameters.AddWithValue("p" & i, values(i))
             Next
@@ -157,11 +148,7 @@ Public Class Db
     End Function
 
     Public Shared Function dabekJurnal(ByVal sql As String) As Integer
-        Return ႼႭ(sql)
-    End Function
-
-    Public Shared Function Execute(ByVal sql As String) As Integer
-        Return ႼႭ(sql)
+        Return Execute(sql)
     End Function
 
     ''' <summary>Fills a combo box with a table's value and display columns, the given value selected.</summary>
@@ -175,11 +162,11 @@ Public Class Db
 
     ''' <summary>The history keeps the last input transaction: the old entry goes, the new one is written.</summary>
     Public Shared Sub DeleteHistoryInputTransaction()
-        ႼႭ("DELETE FROM tblhistory")
+        Execute("DELETE FROM tblhistory")
     End Sub
 
     Public Shared Sub updateHistoryTransaksi(ByVal text As String)
-        Using conn = f7B244(), cmd As New NpgsqlCommand("INSERT INTO tblhistory(keterangan) VALUES (@k)", conn)
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand("INSERT INTO tblhistory(keterangan) VALUES (@k)", conn)
             cmd.Parameters.AddWithValue("k", text)
             cmd.ExecuteNonQuery()
         End Using
@@ -196,7 +183,7 @@ Public Class Db
 
     ''' <summary>A setting's value by its name.</summary>
     Public Shared Function GetValue(ByVal name As String) As String
-        Using conn = f7B244(), cmd As New NpgsqlCommand("SELECT nilai FROM tblsetting WHERE nama = @n", conn)
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand("SELECT nilai FROM tblsetting WHERE nama = @n", conn)
             cmd.Parameters.AddWithValue("n", name)
             Return Convert.ToString(cmd.ExecuteScalar())
         End Using
@@ -212,7 +199,7 @@ Public Class Db
     ''' <summary>Adds a row with the fields' title, number and code in the given columns; nothing when no fields were entered.</summary>
     Public Shared Sub Add(ByVal fields As Object(), ByVal table As String, ByVal titleColumn As String, ByVal idColumn As String, ByVal codeColumn As String)
         If fields Is Nothing Then Exit Sub
-        Using conn = f7B244(), cmd As New NpgsqlCommand("INSERT INTO " & table & "(" & titleColumn & ", " & idColumn & ", " & codeColumn & ") VALUES (@t, @i, @c)", conn)
+        Using conn = OpenConnection(), cmd As New NpgsqlCommand("INSERT INTO " & table & "(" & titleColumn & ", " & idColumn & ", " & codeColumn & ") VALUES (@t, @i, @c)", conn)
             cmd.Parameters.AddWithValue("t", fields(0)) : cmd.Parameters.AddWithValue("i", fields(1)) : cmd.Parameters.AddWithValue("c", fields(2))
             cmd.ExecuteNonQuery()
         End Using
@@ -225,7 +212,7 @@ Public Module M1
 
     Public Function Execute(ByVal sql As String) As DataTable
         Dim dt As New DataTable()
-        Using conn = Db.f7B244(), da As New NpgsqlDataAdapter(sql, conn)
+        Using conn = Db.OpenConnection(), da As New NpgsqlDataAdapter(sql, conn)
             da.Fill(dt)
         End Using
         Return dt

@@ -14,7 +14,7 @@ Public Module Eb30
     ''' <summary>
     ''' Answers an AssemblyResolve request from the assemblies already loaded; Nothing when none fits.
     ''' </summary>
-    Public Function g1M0(ByVal key As String, ByVal state As Object, ByVal a As Integer, ByVal e As ResolveEventArgs, ByVal b As Integer) As Object
+    Public Function FindLoadedAssembly(ByVal key As String, ByVal state As Object, ByVal a As Integer, ByVal e As ResolveEventArgs, ByVal b As Integer) As Object
         Dim wanted = New Reflection.AssemblyName(e.Name).Name
         For Each asm In AppDomain.CurrentDomain.GetAssemblies()
             If asm.GetName().Name = wanted Then Return asm
@@ -23,18 +23,18 @@ Public Module Eb30
     End Function
 
     ''' <summary>
-    ''' OfficeLedgerForm's ledger: the XML document (ႤႳ) kept in a file beside the program (ႤႰ). A missing
+    ''' OfficeLedgerForm's ledger: the XML document (Document) kept in a file beside the program (FilePath). A missing
     ''' file starts as an empty LinkedList.
     ''' </summary>
-    Public Class a5N0
-        Public ႤႳ As New XmlDocument()
-        Public ႤႰ As String = Path.Combine(Application.StartupPath, "ledger.xml")
+    Public Class LedgerFile
+        Public Document As New XmlDocument()
+        Public FilePath As String = Path.Combine(Application.StartupPath, "ledger.xml")
 
         Public Sub New()
-            If File.Exists(ႤႰ) Then
-                ႤႳ.Load(ႤႰ)
+            If File.Exists(FilePath) Then
+                Document.Load(FilePath)
             Else
-                ႤႳ.LoadXml("<LinkedList/>")
+                Document.LoadXml("<LinkedList/>")
             End If
         End Sub
     End Class

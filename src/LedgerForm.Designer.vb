@@ -8,10 +8,10 @@ Partial Public Class LedgerForm
     Friend WithEvents OpenFileDialog1 As OpenFileDialog
 
     Public Sub New()
-        Helper.ႥႤ = New AjustFenetre()
-        Helper.ႥႼ = MainWindow.Current
-        Helper.ႷႠ = New Db()
-        Helper.ႷႳ = New Db()
+        Helper.WindowFit = New AjustFenetre()
+        Helper.MainWindow = MainWindow.Current
+        Helper.Data = New Db()
+        Helper.Connections = New Db()
         InitializeComponent()
     End Sub
 

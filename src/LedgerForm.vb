@@ -11,19 +11,19 @@ Partial Public Class LedgerForm
     Private Sub DeleteRecord()
         ' Each of these three lookups must return zero before deletion is tried. The first nonzero
         ' one shows its own message and stops.
-        If Db.ႼႥ(If(Ⴌ.ႰႩ & Val(Code_Txt.Text), Ⴌ.ႤႥ)) <> 0 Then
+        If Db.CountRows(If(Ⴌ.ႰႩ & Val(Code_Txt.Text), Ⴌ.ႤႥ)) <> 0 Then
             MsgBox(Ⴌ.ႭႳ, , Ⴌ.ႭႭ)
-        ElseIf Db.ႼႥ(If(Ⴌ.ႤႭ & Val(Code_Txt.Text), Ⴌ.ႰႩ)) <> 0 Then
+        ElseIf Db.CountRows(If(Ⴌ.ႤႭ & Val(Code_Txt.Text), Ⴌ.ႰႩ)) <> 0 Then
             MsgBox(Ⴌ.ႩႳ, , Ⴌ.ႩႭ)
-        ElseIf Db.ႼႥ(If(Ⴌ.ႭႭ & Val(Code_Txt.Text), Ⴌ.ႤႰ)) <> 0 Then
+        ElseIf Db.CountRows(If(Ⴌ.ႭႭ & Val(Code_Txt.Text), Ⴌ.ႤႰ)) <> 0 Then
             MsgBox(Ⴌ.ႳႳ, , Ⴌ.ႳႭ)
         Else
             Try
-                If Db.ႼႥ(If(Ⴌ.ႩႭ & Val(Code_Txt.Text), Ⴌ.ႰႩ)) = 0 Then
+                If Db.CountRows(If(Ⴌ.ႩႭ & Val(Code_Txt.Text), Ⴌ.ႰႩ)) = 0 Then
                     MsgBox(Ⴌ.ႤႳ, , Ⴌ.ႤႭ)
                     Exit Sub
-                ElseIf Db.ႼႥ(If(Ⴌ.ႩႰ & Val(Code_Txt.Text), Ⴌ.ႰႩ)) > 0 Then
-                    Helper.ႷႠ.ႼႭ(Ⴌ.ႰႩ & Val(Code_Txt.Text) & Ⴌ.ႰႰ & Val(Helper.ႷႰ) & Ⴌ.ႰႳ)
+                ElseIf Db.CountRows(If(Ⴌ.ႩႰ & Val(Code_Txt.Text), Ⴌ.ႰႩ)) > 0 Then
+                    Helper.Data.Execute(Ⴌ.ႰႩ & Val(Code_Txt.Text) & Ⴌ.ႰႰ & Val(Helper.ႷႰ) & Ⴌ.ႰႳ)
                     ' The form is reset before the grid is filled again, so the grid shows data
                     ' without the deleted record.
                     RefreshForm()
@@ -49,22 +49,22 @@ Partial Public Class LedgerForm
         Catch ex As InvalidOperationException
         End Try
         ' Values not listed fall back to the same argument as the first branch.
-        If Helper.ႷႭ = Ⴌ.ႬႥ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႩႼ)
-        ElseIf Helper.ႷႭ = Ⴌ.ႰႥ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႭႩ)
-        ElseIf Helper.ႷႭ = Ⴌ.ႳႪ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႰႩ)
-        ElseIf Helper.ႷႭ = Ⴌ.ႳႭ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႭႳ)
-        ElseIf Helper.ႷႭ = Ⴌ.ႷႰ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႩႥ)
-        ElseIf Helper.ႷႭ = Ⴌ.ႷႳ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႥႩ)
-        ElseIf Helper.ႷႭ = Ⴌ.ႷႩ Then
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႥႭ)
+        If Helper.FunctionName = Ⴌ.ႬႥ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႩႼ)
+        ElseIf Helper.FunctionName = Ⴌ.ႰႥ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႭႩ)
+        ElseIf Helper.FunctionName = Ⴌ.ႳႪ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႰႩ)
+        ElseIf Helper.FunctionName = Ⴌ.ႳႭ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႭႳ)
+        ElseIf Helper.FunctionName = Ⴌ.ႷႰ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႩႥ)
+        ElseIf Helper.FunctionName = Ⴌ.ႷႳ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႥႩ)
+        ElseIf Helper.FunctionName = Ⴌ.ႷႩ Then
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႥႭ)
         Else
-            Helper.ႥႼ.ႳႥ(Helper.ႥႼ.ႩႼ)
+            Helper.MainWindow.MarkCurrent(Helper.MainWindow.ႩႼ)
         End If
     End Sub
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -105,7 +105,7 @@ Partial Public Class LedgerForm
     Private Sub ComboBox1_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
         ' Val turns an empty or non-numeric selection into 0, and that value goes into the query
         ' twice.
-        Dim GroupCode As Integer = Db.ႼႳ(Ⴌ.ႰႤ & Val(ComboBox1.SelectedValue) & Ⴌ.ႩႭ & Val(ComboBox1.SelectedValue) & Ⴌ.ႳႳ)
+        Dim GroupCode As Integer = Db.ReadInteger(Ⴌ.ႰႤ & Val(ComboBox1.SelectedValue) & Ⴌ.ႩႭ & Val(ComboBox1.SelectedValue) & Ⴌ.ႳႳ)
         ' Only group codes 17 and 33 show the customer picker.
         If Val(GroupCode) = 17 Or Val(GroupCode) = 33 Then
             Customer_Txt.Visible = True
@@ -117,10 +117,10 @@ Partial Public Class LedgerForm
     End Sub
     Private Sub ComboBox1_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Single quotes in the combo text are doubled before it is joined into the query.
-        Vat_G_Cr.Text = Db.ႤႳ(Ⴌ.ႪႭ + Replace(ComboBox1.Text, "'", "''") + Ⴌ.ႪႰ)
+        Vat_G_Cr.Text = Db.ReadText(Ⴌ.ႪႭ + Replace(ComboBox1.Text, "'", "''") + Ⴌ.ႪႰ)
     End Sub
     Private Sub Form_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
-        Helper.ႥႤ.ႥႰ(Me)
+        Helper.WindowFit.Fit(Me)
     End Sub
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Clearing FileName first keeps the previous pick from being reused.
@@ -158,12 +158,12 @@ Partial Public Class LedgerForm
         ' A duplicate means a count of 1 under caption Ⴌ.ႰႹ and more than 1 otherwise. Focus
         ' returns to Name_Txt.
         If Save_Btn.Text = Ⴌ.ႰႹ Then
-            If Db.ႼႥ(Ⴌ.ႭႥ + Replace(Name_Txt.Text.Trim.Trim, "'", "''") + Ⴌ.ႪႪ) = 1 Then
+            If Db.CountRows(Ⴌ.ႭႥ + Replace(Name_Txt.Text.Trim.Trim, "'", "''") + Ⴌ.ႪႪ) = 1 Then
                 MsgBox(Ⴌ.ႪႰ, , Ⴌ.ႤႭ)
                 Name_Txt.Focus()
             End If
         Else
-            If Db.ႼႥ(Ⴌ.ႥႳ + Replace(Name_Txt.Text.Trim.Trim, "'", "''") + Ⴌ.ႳႭ) > 1 Then
+            If Db.CountRows(Ⴌ.ႥႳ + Replace(Name_Txt.Text.Trim.Trim, "'", "''") + Ⴌ.ႳႭ) > 1 Then
                 MsgBox(Ⴌ.ႪႩ, , Ⴌ.ႩႳ)
                 Name_Txt.Focus()
             End If
@@ -188,9 +188,9 @@ Partial Public Class LedgerForm
     Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
     Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As EventArgs)
-        Helper.ႷႳ?.ႷႨ()
-        If Helper.ႷႳ IsNot Nothing Then
-            Helper.ႷႳ.Dispose()
+        Helper.Connections?.Release()
+        If Helper.Connections IsNot Nothing Then
+            Helper.Connections.Dispose()
         End If
     End Sub
     Private Sub CreditLimit_Txt_Leave(ByVal sender As Object, ByVal e As EventArgs)

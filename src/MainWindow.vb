@@ -7,18 +7,18 @@ Public Class MainWindow
     ''' <summary>The main window that is open; screens keep it in their helper set.</summary>
     Friend Shared Current As MainWindow
 
-    Private Shared ႹႹ As Boolean
+    Private Shared AssemblyResolveRegistered As Boolean
 
     ''' <summary>The helper set a screen keeps.</summary>
     Public Structure ScreenHelpers
         Public ႥႥ As String
-        Public ႥႷ As Integer
-        Public ႥႤ As AjustFenetre
-        Public ႥႼ As MainWindow
-        Public ႷႭ As String
+        Public RoomNumber As Integer
+        Public WindowFit As AjustFenetre
+        Public MainWindow As MainWindow
+        Public FunctionName As String
         Public ႷႰ As Integer
-        Public ႷႠ As Db
-        Public ႷႳ As Db
+        Public Data As Db
+        Public Connections As Db
     End Structure
 
     Shared Sub New()
@@ -32,16 +32,16 @@ Public Class MainWindow
     End Sub
 
     ''' <summary>Marks one function button as the current one.</summary>
-    Public Sub ႳႥ(ByVal item As Button)
+    Public Sub MarkCurrent(ByVal item As Button)
         For Each b In {ႩႼ, ႭႩ, ႰႩ, ႭႳ, ႩႥ, ႥႩ, ႥႭ}
             b.BackColor = If(b Is item, SystemColors.Highlight, SystemColors.Control)
         Next
     End Sub
 
     ''' <summary>Registers OfficeLedgerForm.ResolveAssembly on AssemblyResolve, once.</summary>
-    Public Shared Sub k2D6()
-        If ႹႹ Then Exit Sub
-        ႹႹ = True
+    Public Shared Sub RegisterAssemblyResolve()
+        If AssemblyResolveRegistered Then Exit Sub
+        AssemblyResolveRegistered = True
         AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf OfficeLedgerForm.ResolveAssembly
     End Sub
 
@@ -87,9 +87,9 @@ Public Class MainWindow
 
 End Class
 
-''' <summary>The window-fit helper: ႥႰ keeps a form inside the working area of its screen.</summary>
+''' <summary>The window-fit helper: Fit keeps a form inside the working area of its screen.</summary>
 Public Class AjustFenetre
-    Public Sub ႥႰ(ByVal f As Form)
+    Public Sub Fit(ByVal f As Form)
         If f.WindowState <> FormWindowState.Normal Then Exit Sub
         Dim area = Screen.FromControl(f).WorkingArea
         f.Size = New Size(Math.Min(f.Width, area.Width), Math.Min(f.Height, area.Height))

@@ -9,7 +9,7 @@ Partial Class MemberRoomForm
 
     Private Sub InitializeComponent()
         _myclass = New clsFaktura_Edit()
-        ' Each box has a label in the cell before it: the TBRM column p2A4 saves it into (Db.ѝपᄓ's order), or
+        ' Each box has a label in the cell before it: the TBRM column p2A4 saves it into (Db.InsertMember's order), or
         ' for q6W2 and d0EL the column By36 reads into it. s3J5's label is w4B2, shown and hidden with it.
         Dim captions = {"NO_KTP (ID card)", "NO_HP", "EMAIL", "NO_AGEN", "NO_KASIR", "PIN_EACCOUNT_EWALLET", "NO_PWD", "SISA_MAX_TRX", "NO_VERTUAL", "MASTERMEMBER_ID",
                         "NO_PIN", "NO_PRODUK", "SALDO", "TTL_TRX_DAY", "TTL_TRX_DAY_UN", "CURRENCY_NAME", "KURS_BELI", "KURS_JUAL", "COMMISION", "COMISION_UN", "SLD_DEPOSIT",

@@ -82,23 +82,23 @@ Partial Public Class MemberRoomForm
         If e.KeyCode = Keys.Escape Then m5N2().PerformClick()
         Select Case e.KeyCode
             Case Keys.F1
-                ' Each function key calls a member of Me.l.ႥႼ and passes it a value read from that
-                ' same object, so Me.l must be set before F1 to F8 are used.
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066726, 9, 3), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066697, 6, 5), CallType.Get))
+                ' Each function key calls a member of Me.Helper.MainWindow and passes it a value read from that
+                ' same object, so Me.Helper must be set before F1 to F8 are used.
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066726, 9, 3), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066697, 6, 5), CallType.Get))
             Case Keys.F2
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066720, 9, 5), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066707, 0, 8), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066720, 9, 5), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066707, 0, 8), CallType.Get))
             Case Keys.F3
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066722, 14, 7), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439067053, 5, 5), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066722, 14, 7), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439067053, 5, 5), CallType.Get))
             Case Keys.F4
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066723, 13, 6), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439067070, 5, 6), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066723, 13, 6), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439067070, 5, 6), CallType.Get))
             Case Keys.F5
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066726, 8, 3), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439067058, 4, 5), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066726, 8, 3), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439067058, 4, 5), CallType.Get))
             Case Keys.F6
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066721, 8, 4), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439067014, 2, 0), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066721, 8, 4), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439067014, 2, 0), CallType.Get))
             Case Keys.F7
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066725, 11, 0), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439067026, 0, 1), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066725, 11, 0), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439067026, 0, 1), CallType.Get))
             Case Keys.F8
-                CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439066721, 1, 4), CallType.Method, CallByName(Me.l.ႥႼ, Eb30.d3Y5(Nothing, 439067106, 14, 3), CallType.Get))
+                CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439066721, 1, 4), CallType.Method, CallByName(Me.Helper.MainWindow, Eb30.d3Y5(Nothing, 439067106, 14, 3), CallType.Get))
         End Select
     End Sub
 
@@ -113,7 +113,7 @@ Partial Public Class MemberRoomForm
         ' The three-argument FromArgb uses alpha 255, so this colour is fully opaque.
         Me.BackColor = Color.FromArgb(247, 220, 111)
         CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439079267, 0, 0), CallType.Method, Fn7p(), Eb30.d3Y5(Nothing, 439082644, 10, 7), Eb30.d3Y5(Nothing, 439079180, 0, 8), Eb30.d3Y5(Nothing, 439018862, 1, 8), Eb30.d3Y5(Nothing, 439019152, 13, 1))
-        Me.l.ႷႭ = CStr(CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439018952, 13, 0), CallType.Get, Eb30.d3Y5(Nothing, 439067120, 5, 0)))
+        Me.Helper.FunctionName = CStr(CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439018952, 13, 0), CallType.Get, Eb30.d3Y5(Nothing, 439067120, 5, 0)))
         ' This runs after the list is filled above, because setting index 0 on an empty list
         ' control raises ArgumentOutOfRangeException.
         Me.x5N1().SelectedIndex = 0

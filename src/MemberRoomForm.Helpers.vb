@@ -1,7 +1,7 @@
 Partial Public Class MemberRoomForm
 
     Private Sub MemberRoomForm_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
-        l.ႥႤ.ႥႰ(Me)
+        Helper.WindowFit.Fit(Me)
     End Sub
 
     ''' <summary>Hides what By36 shows for a loaded room.</summary>
@@ -13,7 +13,7 @@ Partial Public Class MemberRoomForm
 
     ''' <summary>The number of the new room: one past the highest saved.</summary>
     Private Sub Fj32()
-        Ga3i.Text = CStr(Db.ႼႳ("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM"))
+        Ga3i.Text = CStr(Db.ReadInteger("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM"))
     End Sub
 
     ''' <summary>Keeps the member's photo where By36 looks for it.</summary>

@@ -4,7 +4,7 @@ Partial Public Class MemberRoomForm
     Private Sub n9YW()
 
         ' When this is zero, nothing is saved and the delivery update below is skipped too.
-        If l.ႷႰ = 0 Then Exit Sub
+        If Helper.ႷႰ = 0 Then Exit Sub
 
         Dim nume_fact As Integer = 0
 
@@ -16,7 +16,7 @@ Partial Public Class MemberRoomForm
             nume_fact = CInt(CallByName(Ⴍ, Eb30.d3Y5(Nothing, 438988577, 10, 6), CallType.Get, Eb30.d3Y5(Nothing, 439069439, 1, 4)))
         Else
             ' Both numbers pass through Val, so only numeric text is joined into this statement.
-            CallByName(l.ႷႠ, Eb30.d3Y5(Nothing, 439018958, 8, 6), CallType.Method, Eb30.d3Y5(Nothing, 439069406, 13, 4) & Val(Ga3i.Text) & Eb30.d3Y5(Nothing, 439069245, 5, 1) & Val(l.ႷႰ) & Eb30.d3Y5(Nothing, 439079137, 9, 6))
+            CallByName(Helper.Data, Eb30.d3Y5(Nothing, 439018958, 8, 6), CallType.Method, Eb30.d3Y5(Nothing, 439069406, 13, 4) & Val(Ga3i.Text) & Eb30.d3Y5(Nothing, 439069245, 5, 1) & Val(Helper.ႷႰ) & Eb30.d3Y5(Nothing, 439079137, 9, 6))
             ' Val reads leading digits and never throws, so "105 kg" gives 105 and an empty box
             ' gives 0. CInt then rounds half to even: 12.5 gives 12, 13.5 gives 14. This is the
             ' same number written into the statement above, so the two always agree.
@@ -64,7 +64,7 @@ Partial Public Class MemberRoomForm
             CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082367, 13, 5), CallType.Get), Eb30.d3Y5(Nothing, 439082354, 14, 5), CallType.Method, Eb30.d3Y5(Nothing, 439069375, 14, 3), Val(f5DG.Text))
             CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082361, 3, 3), CallType.Get), Eb30.d3Y5(Nothing, 439082358, 7, 1), CallType.Method, Eb30.d3Y5(Nothing, 439069361, 13, 3), Val(1))
             ' This is the same value checked for zero at the top of this method.
-            CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082360, 14, 2), CallType.Get), Eb30.d3Y5(Nothing, 439082352, 3, 7), CallType.Method, Eb30.d3Y5(Nothing, 439069321, 12, 1), Val(l.ႷႰ))
+            CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082360, 14, 2), CallType.Get), Eb30.d3Y5(Nothing, 439082352, 3, 7), CallType.Method, Eb30.d3Y5(Nothing, 439069321, 12, 1), Val(Helper.ႷႰ))
             CallByName(CallByName(cmd, Eb30.d3Y5(Nothing, 439082360, 9, 2), CallType.Get), Eb30.d3Y5(Nothing, 439082352, 10, 7), CallType.Method, Eb30.d3Y5(Nothing, 439069324, 14, 2), Val(nume_fact))
             ' Every value above must be set before this call, which runs the command once.
             CallByName(cmd, Eb30.d3Y5(Nothing, 439081675, 12, 7), CallType.Method)

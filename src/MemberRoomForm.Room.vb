@@ -42,7 +42,7 @@ Partial Public Class MemberRoomForm
         d3T8.Text = ""
         z2T9.Text = ""
         a7M8.Focus()
-        l.ႷႳ.Ă.Ǉ()
+        Helper.Connections.Pool.Clear()
         Bi4f.Text = "NEW Room"
         Fj32()
     End Sub
@@ -54,16 +54,16 @@ Partial Public Class MemberRoomForm
         d3T8.Text = "COMMAND01"
         z2T9.Text = "COMMAND02"
         Dim voucherFlag As String = String.Empty
-        If Ⴍ.ᔐᵍ.State = ConnectionState.Open Then Ⴍ.ɧѺ()
+        If Ⴍ.RoomConnection.State = ConnectionState.Open Then Ⴍ.CloseRoomConnection()
         query = "SELECT * FROM TBRM WHERE RM_NAME LIKE '" & roomNumber & "'"
-        Ⴍ.ᕧܜ.Ά()
+        Ⴍ.RoomData.OpenRoomConnection()
         Dim dataAccess As Object = Ⴍ
         Dim ds = New DataSet()
         dataAccess.DOTRANSA(ds, query)
         ' Fills the form only when the "CHANGE" table has rows. After that it reads row 0 of
         ' tables 0 through 8, so an empty table throws.
         If ds.Tables("CHANGE").Rows.Count > 0 Then
-            Me.l.ႥႷ = roomNumber
+            Me.Helper.RoomNumber = roomNumber
             Me.a7M8.Text = ds.Tables(0).Rows(0)("NO_KTP").ToString().Trim()
             Me.Fn7p.Text = ds.Tables(1).Rows(0)("NO_SIMPEL").ToString()
             x5N1.Text = ds.Tables(2).Rows(0)("NO_AKUN").ToString()
@@ -113,7 +113,7 @@ Partial Public Class MemberRoomForm
                 i0J4.Checked = False
             End If
             ' Carries the room number into the last value of the insert.
-            Ga3i.Text = CStr(Val(l.ႥႷ))
+            Ga3i.Text = CStr(Val(Helper.RoomNumber))
             If Not System.IO.Directory.Exists(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES")) Then
                 System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES"))
             End If
@@ -145,7 +145,7 @@ Partial Public Class MemberRoomForm
         Else
             voucherFlag = "NO_VC"
         End If
-        If Ⴍ.ʖਯ("SELECT * FROM TBRM WHERE NO_KTP='" & SqlText(a7M8.Text.Trim()) & "'") > 0 Then
+        If Ⴍ.CountRows("SELECT * FROM TBRM WHERE NO_KTP='" & SqlText(a7M8.Text.Trim()) & "'") > 0 Then
             MsgBox("ID CARD HAS RECORDING...!!!", MsgBoxStyle.DefaultButton1, "SORRY")
             a7M8.Focus()
             Return
@@ -156,7 +156,7 @@ Partial Public Class MemberRoomForm
             Me.a7M8.Focus()
             Return
         End If
-        ' The order of these values must match what Ⴍ.ѝपᄓ expects. Numeric fields go through
+        ' The order of these values must match what Ⴍ.InsertMember expects. Numeric fields go through
         ' Val and are left unquoted, so "12abc" is sent as 12 and empty text as 0.
         Dim values As String = "'" & SqlText(a7M8.Text.Trim().Trim()) & "'," &
         CStr(Val(Me.Fn7p.SelectedValue)) & "," &
@@ -191,10 +191,10 @@ Partial Public Class MemberRoomForm
         "'" & SqlText(s3J5.Text) & "'," &
         CStr(Val(Ga3i.Text))
         Try
-            Dim result = Ⴍ.ѝपᄓ(values)
+            Dim result = Ⴍ.InsertMember(values)
             If result > 0 Then
                 n9YW()
-                l.ႷႳ.Ă.Ǉ()
+                Helper.Connections.Pool.Clear()
                 Gg8o()
                 ' These must be captured before k8F2 resets a7M8 to its placeholder.
                 Me.ႰႭႨ = a7M8.Text.Trim()

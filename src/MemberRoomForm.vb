@@ -54,22 +54,22 @@ Partial Class MemberRoomForm
     Private ႰႭႣ As Object
     Private ႰႷႰ As Object
 
-    Private l As MainWindow.ScreenHelpers
+    Private Helper As MainWindow.ScreenHelpers
 
     'Constructor.
     Public Sub New()
         ' Every field is set before InitializeComponent, so an event raised while the controls are
         ' being created finds empty strings and allocated objects rather than Nothing.
-        l.ႥႥ = String.Empty
+        Helper.ႥႥ = String.Empty
         ႰႰႥ = String.Empty
-        l.ႥႷ = 0
-        l.ႥႤ = New AjustFenetre()
+        Helper.RoomNumber = 0
+        Helper.WindowFit = New AjustFenetre()
         ႰႭႨ = Eb30.d3Y5(Nothing, 439019154, 10, 3)
         ႰႭႰ = Eb30.d3Y5(Nothing, 439019158, 5, 7)
         ႰႭႭ = False
-        l.ႥႼ = MainWindow.Current
-        l.ႷႭ = String.Empty
-        l.ႷႳ = New Db()
+        Helper.MainWindow = MainWindow.Current
+        Helper.FunctionName = String.Empty
+        Helper.Connections = New Db()
 
 
         InitializeComponent()

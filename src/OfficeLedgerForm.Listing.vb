@@ -21,8 +21,8 @@ Partial Public Class OfficeLedgerForm
         ElseIf Val(input) < 0 Then
             MessageBox.Show(Eb30.d3Y5(Nothing, 438991191, 15, 0), Eb30.d3Y5(Nothing, 439017702, 13, 5))
         Else
-            root = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 439001762, 7, 8))
-            budgetParent = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998462, 8, 4))
+            root = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 439001762, 7, 8))
+            budgetParent = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998462, 8, 4))
             ' With no budget saved yet this reads 0, and the Catch below creates the budget.
             budget = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001780, 5, 6))?.InnerText)
             overBudget = False
@@ -37,12 +37,12 @@ Partial Public Class OfficeLedgerForm
             End If
             Try
                 budgetParent.RemoveChild(budgetParent.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 0, 4)))
-                Dim newBudget As XmlElement = ႤႭ.ႤႳ.CreateElement(Eb30.d3Y5(Nothing, 439001780, 14, 6))
+                Dim newBudget As XmlElement = ႤႭ.Document.CreateElement(Eb30.d3Y5(Nothing, 439001780, 14, 6))
                 ' The text is stored as typed, after lower-casing. Readers turn it back into a
                 ' number with CDbl.
                 newBudget.InnerText = input
                 budgetParent.AppendChild(newBudget)
-                ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
+                ႤႭ.Document.Save(ႤႭ.FilePath)
                 ShowTotals(Eb30.d3Y5(Nothing, 439001844, 8, 7))
                 ' A message appears only when the status changes: from within budget to over the
                 ' new budget, or the reverse. A new budget of 0 shows neither message.
@@ -53,12 +53,12 @@ Partial Public Class OfficeLedgerForm
                 End If
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438977431, 6, 5), Eb30.d3Y5(Nothing, 439017698, 9, 1))
             Catch ex As NullReferenceException
-                Dim budgetNode As XmlElement = ႤႭ.ႤႳ.CreateElement(Eb30.d3Y5(Nothing, 439001772, 2, 8))
-                Dim valueNode As XmlElement = ႤႭ.ႤႳ.CreateElement(Eb30.d3Y5(Nothing, 439001777, 1, 3))
+                Dim budgetNode As XmlElement = ႤႭ.Document.CreateElement(Eb30.d3Y5(Nothing, 439001772, 2, 8))
+                Dim valueNode As XmlElement = ႤႭ.Document.CreateElement(Eb30.d3Y5(Nothing, 439001777, 1, 3))
                 valueNode.InnerText = input
                 budgetNode.AppendChild(valueNode)
                 root.AppendChild(budgetNode)
-                ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
+                ႤႭ.Document.Save(ႤႭ.FilePath)
                 ShowTotals(Eb30.d3Y5(Nothing, 439001842, 3, 1))
                 If Not overBudget And expenses > CDbl(input) And Not CDbl(input) = 0 Then
                     MessageBox.Show(Eb30.d3Y5(Nothing, 439000487, 4, 8), Eb30.d3Y5(Nothing, 439017698, 9, 1))
@@ -90,7 +90,7 @@ Partial Public Class OfficeLedgerForm
             If String.IsNullOrWhiteSpace(order) Then
                 MessageBox.Show(Eb30.d3Y5(Nothing, 439003593, 9, 3), Eb30.d3Y5(Nothing, 439022293, 0, 5))
             Else
-                Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003911, 9, 0))
+                Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003911, 9, 0))
                 ReDim values(nodes.Count - 1)
                 For Each node As XmlNode In nodes
                     Dim fieldNode As XmlNode = node.SelectSingleNode(field)
@@ -165,7 +165,7 @@ Partial Public Class OfficeLedgerForm
             ElseIf Not IsNumeric(searchValue) Then
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438975111, 15, 5), Eb30.d3Y5(Nothing, 439024500, 9, 3))
             Else
-                Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003906, 1, 5))
+                Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003906, 1, 5))
                 ReDim values(nodes.Count - 1)
                 For Each node As XmlNode In nodes
                     Dim fieldNode As XmlNode = node.SelectSingleNode(field)
@@ -244,7 +244,7 @@ Partial Public Class OfficeLedgerForm
     ''' fixed item.
     ''' </summary>
     Private Sub LoadCategories()
-        Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003962, 6, 6))
+        Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003962, 6, 6))
         Yk6j().Items.Clear()
         Yk6j().Items.Add(Eb30.d3Y5(Nothing, 438960282, 10, 5))
         For Each node As XmlNode In nodes
@@ -254,7 +254,7 @@ Partial Public Class OfficeLedgerForm
     End Sub
 
     Private Sub ShowEntries()
-        Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003904, 5, 7))
+        Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003904, 5, 7))
         ႭႠ = 0
         b8GN().Items.Clear()
         b8GN().Items.Add(Eb30.d3Y5(Nothing, 438965967, 4, 6) & Yk6j().SelectedItem)
@@ -274,8 +274,8 @@ Partial Public Class OfficeLedgerForm
         Dim income As Double
         Dim expenses As Double
         Dim balance As Double
-        Dim nodes As XmlNodeList = ႤႭ.ႤႳ.SelectNodes(Eb30.d3Y5(Nothing, 439003908, 12, 3))
-        Dim budgetParent As XmlNode = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998460, 5, 6))
+        Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003908, 12, 3))
+        Dim budgetParent As XmlNode = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998460, 5, 6))
         ' The budget is read again on every call, so a change saved by SetBudget_Click shows
         ' immediately. With no budget saved yet it reads 0.
         Dim budget As Double = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 12, 4))?.InnerText)
@@ -321,11 +321,11 @@ Partial Public Class OfficeLedgerForm
 
     <System.Security.SecuritySafeCritical>
     Shared Sub New()
-        MainWindow.k2D6()
+        MainWindow.RegisterAssemblyResolve()
     End Sub
 
     Friend Shared Function ResolveAssembly(ByVal sender As Object, ByVal e As ResolveEventArgs) As System.Reflection.Assembly
-        Return CType(g1M0("0b39db2c-8485-4b88-b440-eb3b1276199c", Nothing, 40773, e, 23), System.Reflection.Assembly)
+        Return CType(FindLoadedAssembly("0b39db2c-8485-4b88-b440-eb3b1276199c", Nothing, 40773, e, 23), System.Reflection.Assembly)
     End Function
 
 End Class

@@ -5,7 +5,7 @@ Partial Public Class OfficeLedgerForm
 
     Private ႭႼ As Boolean
 
-    Private ႤႭ As New Eb30.a5N0
+    Private ႤႭ As New Eb30.LedgerFile
 
 #Region "Methods: Add"
 
@@ -67,8 +67,8 @@ Partial Public Class OfficeLedgerForm
         ' gives 1. Val reads non-numeric text as 0, so such entries never raise the maximum.
         Dim lastNumber As Integer = 0
 
-        Dim entries = ႤႭ.ႤႳ.SelectNodes("//LinkedList/nde")
-        Dim subscription = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998456, 7, 2))
+        Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
+        Dim subscription = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998456, 7, 2))
         Dim limit As Double = CDbl(subscription.SelectSingleNode(Eb30.d3Y5(Nothing, 439001778, 0, 0)).InnerText)
         ' The expired state is captured before saving so that a message is shown only when this
         ' save moves usage across the limit. A limit of 0 turns the check off entirely.
@@ -93,41 +93,41 @@ Partial Public Class OfficeLedgerForm
         Dim nextNumber As Integer = lastNumber + 1
 
 
-        Dim newnode = ႤႭ.ႤႳ.CreateElement("nde")
-        Dim sn = ႤႭ.ႤႳ.CreateElement("SNo")
+        Dim newnode = ႤႭ.Document.CreateElement("nde")
+        Dim sn = ႤႭ.Document.CreateElement("SNo")
         sn.InnerText = nextNumber
         newnode.AppendChild(sn)
-        Dim snting = ႤႭ.ႤႳ.CreateElement("Date")
+        Dim snting = ႤႭ.Document.CreateElement("Date")
         ' Date.Now becomes text through VB's implicit conversion, so its format follows the
         ' current culture.
         snting.InnerText = Date.Now
         newnode.AppendChild(snting)
 
-        Dim sntin = ႤႭ.ႤႳ.CreateElement("LastMod")
+        Dim sntin = ႤႭ.Document.CreateElement("LastMod")
         sntin.InnerText = Date.Now
         newnode.AppendChild(sntin)
 
-        Dim actypenode = ႤႭ.ႤႳ.CreateElement("Bfro")
+        Dim actypenode = ႤႭ.Document.CreateElement("Bfro")
         actypenode.InnerText = Yk6j.SelectedItem
         newnode.AppendChild(actypenode)
 
-        Dim activenode = ႤႭ.ႤႳ.CreateElement("fbr")
+        Dim activenode = ႤႭ.Document.CreateElement("fbr")
         activenode.InnerText = branch
         newnode.AppendChild(activenode)
 
 
-        Dim newele = ႤႭ.ႤႳ.CreateElement("mdny")
+        Dim newele = ႤႭ.Document.CreateElement("mdny")
         ' On add, a value is stored as the number Val reads from it; an opening is stored as typed,
         ' with its prefix, as the edit path stores it.
         newele.InnerText = If(entryValue = valueText, CStr(Val(entryValue)), entryValue)
         newnode.AppendChild(newele)
 
-        Dim xnode = ႤႭ.ႤႳ.SelectSingleNode("//LinkedList")
+        Dim xnode = ႤႭ.Document.SelectSingleNode("//LinkedList")
 
         ' The file is written immediately, so every add is saved with no separate save step.
         xnode.AppendChild(newnode)
 
-        ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
+        ႤႭ.Document.Save(ႤႭ.FilePath)
 
 
         used = w5D9("لنظام أفقل إلغاء شكراً لاستخدامكم ASC2019.5A3")
@@ -168,7 +168,7 @@ Partial Public Class OfficeLedgerForm
                 Exit Sub
             End If
 
-            Dim entries = ႤႭ.ႤႳ.SelectNodes("//LinkedList/nde")
+            Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
 
             For Each item As XmlNode In entries
                 Dim numberNode = item.SelectSingleNode("SNo")
@@ -272,8 +272,8 @@ Partial Public Class OfficeLedgerForm
                 Exit Sub
             End If
 
-            Dim entries = ႤႭ.ႤႳ.SelectNodes("//LinkedList/nde")
-            Dim subscription = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998463, 15, 5))
+            Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
+            Dim subscription = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998463, 15, 5))
             Dim limit As Double = CDbl(subscription.SelectSingleNode(Eb30.d3Y5(Nothing, 439001783, 9, 5)).InnerText)
             Dim expired As Boolean = False
             Dim used As Double
@@ -293,29 +293,29 @@ Partial Public Class OfficeLedgerForm
                         ' Each field is removed and appended again, so edited elements move to the
                         ' end of the entry. Lookups here go by element name, not position.
                         item.RemoveChild(item.SelectSingleNode("LastMod"))
-                        Dim lastmod = ႤႭ.ႤႳ.CreateElement("LastMod")
+                        Dim lastmod = ႤႭ.Document.CreateElement("LastMod")
                         lastmod.InnerText = Date.Now
                         item.AppendChild(lastmod)
 
                         item.RemoveChild(item.SelectSingleNode("Bfro"))
-                        Dim newele = ႤႭ.ႤႳ.CreateElement("Bfro")
+                        Dim newele = ႤႭ.Document.CreateElement("Bfro")
                         newele.InnerText = Yk6j.SelectedItem
                         item.AppendChild(newele)
 
                         item.RemoveChild(item.SelectSingleNode("fbr"))
 
-                        Dim snt = ႤႭ.ႤႳ.CreateElement("fbr")
+                        Dim snt = ႤႭ.Document.CreateElement("fbr")
                         snt.InnerText = g5E7.Text
                         item.AppendChild(snt)
 
                         item.RemoveChild(item.SelectSingleNode("mdny"))
-                        Dim news = ႤႭ.ႤႳ.CreateElement("mdny")
+                        Dim news = ႤႭ.Document.CreateElement("mdny")
                         ' Unlike a value on the add path, the description is stored as typed,
                         ' including any prefix, without passing through Val.
                         news.InnerText = entryValue
                         item.AppendChild(news)
 
-                        ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
+                        ႤႭ.Document.Save(ႤႭ.FilePath)
                         used = w5D9("لنظام أفقل إلغاء شكراً لاستخدامكم ASC2019.5A3")
 
                         If Not expired And used > limit And Not (limit = 0) Then
@@ -396,11 +396,11 @@ Partial Public Class OfficeLedgerForm
 
 
         If confirm = "حذف" Then
-            Dim entries = ႤႭ.ႤႳ.SelectNodes("//LinkedList/nde")
+            Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
 
-            Dim subscription = ႤႭ.ႤႳ.SelectSingleNode(Eb30.d3Y5(Nothing, 438998459, 14, 1))
+            Dim subscription = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998459, 14, 1))
 
-            Dim wl = ႤႭ.ႤႳ.SelectSingleNode("//LinkedList")
+            Dim wl = ႤႭ.Document.SelectSingleNode("//LinkedList")
 
             Dim limit As Double = CDbl(subscription.SelectSingleNode(Eb30.d3Y5(Nothing, 439001783, 5, 5)).InnerText)
 
@@ -420,7 +420,7 @@ Partial Public Class OfficeLedgerForm
                 If crn.InnerText = Val(number) Then
                     Try
                         wl.RemoveChild(item)
-                        ႤႭ.ႤႳ.Save(ႤႭ.ႤႰ)
+                        ႤႭ.Document.Save(ႤႭ.FilePath)
                         used = w5D9("لنظام أفقل إلغاء شكراً لاستخدامكم ASC2019.5A3")
 
 
@@ -445,7 +445,7 @@ Partial Public Class OfficeLedgerForm
 
     ''' <summary>The usage each save compares with the subscription's limit: the entries in the ledger.</summary>
     Private Function w5D9(ByVal product As String) As Double
-        Return ႤႭ.ႤႳ.SelectNodes("//LinkedList/nde").Count
+        Return ႤႭ.Document.SelectNodes("//LinkedList/nde").Count
     End Function
 
 End Class

@@ -60,7 +60,7 @@ Partial Public Class TransactionForm
 
         ''' <summary>Reads the module; in Edit mode the user changes it in the dialog and it is saved.</summary>
         Public Sub Find(ByVal id As Integer)
-            Using conn = Db.f7B244(), cmd As New NpgsqlCommand("SELECT TITULO_MODULO, IDMOD, CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = @id", conn)
+            Using conn = Db.OpenConnection(), cmd As New NpgsqlCommand("SELECT TITULO_MODULO, IDMOD, CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = @id", conn)
                 cmd.Parameters.AddWithValue("id", id)
                 Using rd = cmd.ExecuteReader()
                     If Not rd.Read() Then Exit Sub
@@ -149,7 +149,7 @@ Partial Public Class TransactionForm
     End Sub
 
     Private Shared Function Lookup(ByVal sql As String, ByVal id As Double) As String
-        Using conn = Db.f7B244(), cmd As New NpgsqlCommand(sql, conn)
+        Using conn = Db.OpenConnection(), cmd As New NpgsqlCommand(sql, conn)
             cmd.Parameters.AddWithValue("id", CInt(id))
             Return Convert.ToString(cmd.ExecuteScalar())
         End Using
@@ -157,7 +157,7 @@ Partial Public Class TransactionForm
 
     ''' <summary>Takes the sold quantity off the item's stock.</summary>
     Private Sub UpdateBahan()
-        Using conn = Db.f7B244(), cmd As New NpgsqlCommand("UPDATE tblbarang SET stok = stok - @qty WHERE id_barang = @id", conn)
+        Using conn = Db.OpenConnection(), cmd As New NpgsqlCommand("UPDATE tblbarang SET stok = stok - @qty WHERE id_barang = @id", conn)
             cmd.Parameters.AddWithValue("qty", Val(txt_qty.Text))
             cmd.Parameters.AddWithValue("id", CInt(Val(txt_nama_barang.Text)))
             cmd.ExecuteNonQuery()

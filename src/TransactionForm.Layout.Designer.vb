@@ -71,7 +71,7 @@ Partial Class TransactionForm
         Next
         ClientSize = New Size(Controls.Cast(Of Control).Max(Function(c) c.Right), y + 3 * 145)
         AutoScroll = True
-        Call New AjustFenetre().ႥႰ(Me)
+        Call New AjustFenetre().Fit(Me)
         Qa2o.Visible = False : d5Q1.Visible = False
 
         AddHandler Qa2o.CellDoubleClick, AddressOf cellDoubleClick

@@ -7,7 +7,7 @@ Public Class Data_PasienTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form).ToList() : f.Close() : Next
-        Db.ႼႭ("DELETE FROM DBPASIEN WHERE NAMA LIKE 'ZZTEST%'")
+        Db.Execute("DELETE FROM DBPASIEN WHERE NAMA LIKE 'ZZTEST%'")
     End Sub
 
     Private Shared Function Open() As Data_Pasien
@@ -21,7 +21,7 @@ Public Class Data_PasienTests
     End Function
 
     Private Shared Function IdOf(ByVal name As String) As Integer
-        Return Db.a23("SELECT MAX(ID_PASIEN) FROM DBPASIEN WHERE NAMA = '" & name & "'")
+        Return Db.ReadInteger("SELECT MAX(ID_PASIEN) FROM DBPASIEN WHERE NAMA = '" & name & "'")
     End Function
 
     <Fact>
@@ -44,7 +44,7 @@ Public Class Data_PasienTests
         Assert.NotEqual(0, IdOf(B))
         Dim h = Open()
         Assert.Contains("Data pasien sudah ada", Save(h, A))
-        Assert.Equal(1, Db.a23("SELECT COUNT(*) FROM DBPASIEN WHERE NAMA = '" & A & "'"))
+        Assert.Equal(1, Db.ReadInteger("SELECT COUNT(*) FROM DBPASIEN WHERE NAMA = '" & A & "'"))
         Assert.Equal("", h.txtIdPasien.Text)
     End Sub
 

@@ -7,18 +7,18 @@ Public Class MemberRoomFormTests
 
     Public Sub New()
         Db.ApplySchema()
-        Db.ႼႭ("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
+        Db.Execute("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
         f = Ui.OpenScreen(Of MemberRoomForm)(Function(m) m.MemberRoomFormButton)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not f.IsDisposed Then Ui.Answer(Sub() f.Close())
         MainWindow.Current.Close()
-        Db.ႼႭ("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
+        Db.Execute("DELETE FROM TBRM WHERE NO_KTP LIKE 'T3ST%'")
     End Sub
 
     Private Shared Function Rows(ByVal ktp As String) As Integer
-        Return Db.ႼႳ("SELECT COUNT(*) FROM TBRM WHERE NO_KTP = '" & ktp & "'")
+        Return Db.ReadInteger("SELECT COUNT(*) FROM TBRM WHERE NO_KTP = '" & ktp & "'")
     End Function
 
     Private Function Save(ByVal ktp As String, ByVal room As String) As List(Of String)
@@ -44,7 +44,7 @@ Public Class MemberRoomFormTests
         Save("T3ST-002", "90002")
         Assert.Equal(1, Rows("T3ST-001"))
         Assert.Equal(1, Rows("T3ST-002"))
-        Assert.Equal("a@b.c", Db.ႤႳ("SELECT EMAIL FROM TBRM WHERE NO_KTP = 'T3ST-002'"))
+        Assert.Equal("a@b.c", Db.ReadText("SELECT EMAIL FROM TBRM WHERE NO_KTP = 'T3ST-002'"))
         Assert.Equal("NEW_MEMBER", f.a7M8.Text)
         Assert.Equal("NEW Room", f.Bi4f.Text)
         Assert.Equal("90003", f.Ga3i.Text)
@@ -108,7 +108,7 @@ Public Class MemberRoomFormTests
         Assert.Equal("NEW_MEMBER", f.a7M8.Text)
         Assert.Equal("CONFIRMED", f.Rg5n.Text)
         Assert.Equal("0", f.Lm43.Text)
-        Assert.Equal(CStr(Db.ႼႳ("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM")), f.Ga3i.Text)
+        Assert.Equal(CStr(Db.ReadInteger("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM")), f.Ga3i.Text)
     End Sub
 
     <Fact>

@@ -9,7 +9,7 @@ Imports System.Xml.XPath
 Public Class OfficeLedgerFormTests
     Implements IDisposable
 
-    Private ReadOnly ledger As String = New Eb30.a5N0().ႤႰ
+    Private ReadOnly ledger As String = New Eb30.LedgerFile().FilePath
     Private ReadOnly saved As String
     Private Const TwoEntries = "<LinkedList><nde><SNo>1</SNo><Date /><LastMod /><Bfro>Cairo</Bfro><fbr>North</fbr><mdny>500</mdny></nde>" &
         "<nde><SNo>2</SNo><Date /><LastMod /><Bfro>Alex</Bfro><fbr>South</fbr><mdny>-200</mdny></nde></LinkedList>"

@@ -11,7 +11,7 @@ Public Class TransactionFormTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Db.ApplySchema()
         Cleanup()
-        Db.ႼႭ("INSERT INTO ÁrvoreDoPrograma(IDNIVEL, TITULO_MODULO) VALUES (9001, 'ZZ A'), (9002, 'ZZ B')")
+        Db.Execute("INSERT INTO ÁrvoreDoPrograma(IDNIVEL, TITULO_MODULO) VALUES (9001, 'ZZ A'), (9002, 'ZZ B')")
         f = Ui.OpenScreen(Of TransactionForm)(Function(m) m.TransactionFormButton)
     End Sub
 
@@ -22,7 +22,7 @@ Public Class TransactionFormTests
     End Sub
 
     Private Shared Sub Cleanup()
-        Db.ႼႭ("DELETE FROM ÁrvoreDoPrograma WHERE IDNIVEL >= 9000 OR TITULO_MODULO LIKE 'ZZ%'; DELETE FROM Exercicios WHERE IDEXERCICIO >= 9000; DELETE FROM tblBKK WHERE bg = 'ZZtest';" &
+        Db.Execute("DELETE FROM ÁrvoreDoPrograma WHERE IDNIVEL >= 9000 OR TITULO_MODULO LIKE 'ZZ%'; DELETE FROM Exercicios WHERE IDEXERCICIO >= 9000; DELETE FROM tblBKK WHERE bg = 'ZZtest';" &
               "DELETE FROM tblcustomer WHERE id_customer >= 9000; DELETE FROM tblbarang WHERE id_barang >= 9000; DELETE FROM Akun WHERE kode_akun >= 9000")
     End Sub
 
@@ -44,12 +44,12 @@ Public Class TransactionFormTests
         Assert.Equal({today, today}, {f.q2Z0.Text, f.m0SR.Text})
         Assert.Equal(0, f.Jr7o2H0.SelectedIndex)
         Assert.Equal(11, f.Hb29.ColumnCount)
-        Assert.Equal((Db.ႼႳ("SELECT MAX(IDNIVEL) FROM ÁrvoreDoPrograma") + 1).ToString(), f.txtCounter.Text)
+        Assert.Equal((Db.ReadInteger("SELECT MAX(IDNIVEL) FROM ÁrvoreDoPrograma") + 1).ToString(), f.txtCounter.Text)
     End Sub
 
     <Fact>
     Public Sub PicksAModuleAndAnExerciseFromTheirLists()
-        Db.ႼႭ("INSERT INTO Exercicios VALUES (9001, 'ZZ Latihan', '2026-01-02')")
+        Db.Execute("INSERT INTO Exercicios VALUES (9001, 'ZZ Latihan', '2026-01-02')")
         Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
         f.Qa2o.ClearSelection()
         DoubleClicked(f.Qa2o, "cellDoubleClick")
@@ -123,8 +123,8 @@ Public Class TransactionFormTests
             ' The totals stop at the journal insert: 11 columns, 5 values (TransactionForm.CashBank.vb:25).
             Assert.Contains("INSERT", texts(1).ToUpper())
             ' The description keeps its quote; the balance (1,400) is stored whole.
-            Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "' AND ket = 'Kas O''Neil' AND kurs = '1400'"))
-            Assert.Equal(" menambahkan data transaksi kas No Bukti : " & t.Item2, Db.ႤႳ("SELECT keterangan FROM tblhistory"))
+            Assert.Equal(1, Db.ReadInteger("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "' AND ket = 'Kas O''Neil' AND kurs = '1400'"))
+            Assert.Equal(" menambahkan data transaksi kas No Bukti : " & t.Item2, Db.ReadText("SELECT keterangan FROM tblhistory"))
         Next
         Assert.True(f.Hb29.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "702"))
 
@@ -135,7 +135,7 @@ Public Class TransactionFormTests
         Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
         f.q2Z0.Text = "01/02/2026" : f.n6DH.Text = "NaN"
         Assert.Contains("Tidak ada saldo...", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
-        Assert.Equal(2, Db.ႼႳ("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest'"))
+        Assert.Equal(2, Db.ReadInteger("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest'"))
     End Sub
 
     <Fact>
@@ -164,7 +164,7 @@ Public Class TransactionFormTests
 
     <Fact>
     Public Sub PicksTheSaleCustomerAndItem()
-        Db.ႼႭ("INSERT INTO tblcustomer VALUES (9001, 'ZZ Budi', 'Jl. Mawar 1'); INSERT INTO tblbarang VALUES (9001, 'ZZ Gula', 12500, 40)")
+        Db.Execute("INSERT INTO tblcustomer VALUES (9001, 'ZZ Budi', 'Jl. Mawar 1'); INSERT INTO tblbarang VALUES (9001, 'ZZ Gula', 12500, 40)")
         Raise(f.dgv_cust, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"9001", "ZZ Budi", "Jl. Mawar 1"}, {f.txt_id.Text, f.txt_custname.Text, f.txt_info.Text})
 
@@ -180,7 +180,7 @@ Public Class TransactionFormTests
 
     <Fact>
     Public Sub OpensTheAccountDialogWithF3AndF1()
-        Db.ႼႭ("INSERT INTO Akun VALUES (9001, 'ZZ Kas'), (9002, 'ZZ Bank')")
+        Db.Execute("INSERT INTO Akun VALUES (9001, 'ZZ Kas'), (9002, 'ZZ Bank')")
         Dim shown As New List(Of String)
         Dim closer As New Timer With {.Interval = 50}
         AddHandler closer.Tick, Sub()
@@ -223,7 +223,7 @@ Public Class TransactionFormTests
         Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
         Dim shown = AnswerModule(Sub() Raise(f.Qa2o, "OnKeyDown", New KeyEventArgs(Keys.F3)), "ZZ Novo", "7", "M07")
         Assert.Equal({"", "", ""}, shown)
-        Assert.Equal(1, Db.ႼႳ("SELECT COUNT(*) FROM ÁrvoreDoPrograma WHERE TITULO_MODULO = 'ZZ Novo' AND IDMOD = 7 AND CÓDIGO = 'M07'"))
+        Assert.Equal(1, Db.ReadInteger("SELECT COUNT(*) FROM ÁrvoreDoPrograma WHERE TITULO_MODULO = 'ZZ Novo' AND IDMOD = 7 AND CÓDIGO = 'M07'"))
     End Sub
 
     <Fact>
@@ -232,8 +232,8 @@ Public Class TransactionFormTests
         f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
         Dim shown = AnswerModule(Sub() Raise(f.Qa2o, "OnKeyDown", New KeyEventArgs(Keys.F1)), "ZZ B2", "8", "M08")
         Assert.Equal({"ZZ B", "", ""}, shown)
-        Assert.Equal("ZZ B2|8|M08", Db.ႤႳ("SELECT TITULO_MODULO || '|' || IDMOD || '|' || CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9002"))
-        Assert.Equal("ZZ A", Db.ႤႳ("SELECT TITULO_MODULO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9001"))
+        Assert.Equal("ZZ B2|8|M08", Db.ReadText("SELECT TITULO_MODULO || '|' || IDMOD || '|' || CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9002"))
+        Assert.Equal("ZZ A", Db.ReadText("SELECT TITULO_MODULO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9001"))
     End Sub
 
     <Fact>
