@@ -9,14 +9,14 @@ Partial Public Class TransactionForm
         Dt = CType(M1.Execute("select " + DtExpMasterUid + ",convert(Varchar," + DtExpMasterDate + ",106) as Date ," + DtExpMasterVCNo + "," + DtExpMasterVCType + "," + DtExpMasterLedUid + "," +
                    DtExpMasterGross + "," + DtExpMasterNet + "," + DtExpMasterSalUid + "," + DtExpMasterPacking + "," + DtExpMasterSerVatTax + "," + DtExpMasterVatTax + "," +
                    DtExpMasterVatRateType + "," + DtExpMasterDiscount + "," + DtExpMasterAddLess + "," + DtExpMasterTruNo + "," + DtExpMasterTruDate + "," +
-                   DtExpMasterTruTime + " from " + DtExpMaster + " where " + DtExpMasterDate + " >'" + CDate(d2Z0.Text).ToString("MM/dd/yyyy") + "' " +
+                   DtExpMasterTruTime + " from " + DtExpMaster + " where " + DtExpMasterDate + " >'" + CDate(txtExpenseFromDate.Text).ToString("MM/dd/yyyy") + "' " +
                    "and " + DtExpMasterCurUid & EqualTo & Text + " order by " + DtExpMasterMasterAc), DataTable)
-        Da3Q.Rows.Clear()
+        dgvExpenses.Rows.Clear()
         Try
             If CType(Dt, DataTable).Rows.Count > 0 Then
                 For j As Integer = 0 To CType(Dt, DataTable).Rows.Count - 1
-                    Da3Q.Rows.Add()
-                    With Da3Q.Rows(j)
+                    dgvExpenses.Rows.Add()
+                    With dgvExpenses.Rows(j)
                         .Cells(0).Value = CType(Dt, DataTable).Rows(j).Item(0).ToString
                         .Cells(1).Value = Format(CType(Dt, DataTable).Rows(j).Item(1), "dd/MMM/yyyy")
                         .Cells(2).Value = CType(Dt, DataTable).Rows(j).Item(2).ToString
@@ -40,36 +40,36 @@ Partial Public Class TransactionForm
             MsgBox(Ex.Message, MsgBoxStyle.Information, "Expenses")
         End Try
         UpdateTotals()
-        Da3Q.ClearSelection()
+        dgvExpenses.ClearSelection()
     End Sub
     Private Sub UpdateTotals()
         TextBox1.Text = Format(0, "0.00")
         tB2.Text = Format(0, "0.00")
         tb3.Text = Format(0, "0.00")
-        For j As Integer = 0 To Da3Q.Rows.Count - 1
-            TextBox1.Text = Format(Val(TextBox1.Text) + Val(Da3Q.Rows(j).Cells(5).Value), "0.00")
-            tB2.Text = Format(Val(tB2.Text) + Val(Da3Q.Rows(j).Cells(6).Value), "0.00")
-            tb3.Text = Format(Val(tb3.Text) + Val(Da3Q.Rows(j).Cells(7).Value), "0.00")
+        For j As Integer = 0 To dgvExpenses.Rows.Count - 1
+            TextBox1.Text = Format(Val(TextBox1.Text) + Val(dgvExpenses.Rows(j).Cells(5).Value), "0.00")
+            tB2.Text = Format(Val(tB2.Text) + Val(dgvExpenses.Rows(j).Cells(6).Value), "0.00")
+            tb3.Text = Format(Val(tb3.Text) + Val(dgvExpenses.Rows(j).Cells(7).Value), "0.00")
         Next
     End Sub
     Private Sub ExpenseGrid_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
-            If Da3Q.SelectedRows.Count = 0 Then
+            If dgvExpenses.SelectedRows.Count = 0 Then
                 Exit Sub
             End If
-            Aa0o(CInt(Da3Q.SelectedRows(0).Cells(0).Value))
+            Aa0o(CInt(dgvExpenses.SelectedRows(0).Cells(0).Value))
             e.SuppressKeyPress = True
-        ElseIf Da3Q.SelectedRows.Count = 0 Then
+        ElseIf dgvExpenses.SelectedRows.Count = 0 Then
             Exit Sub
         ElseIf e.KeyCode = Keys.Delete Then
-            o7ZR()
+            DeleteTransaction()
         End If
     End Sub
     Private Sub ExpenseGrid_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs)
-        If Da3Q.SelectedRows.Count = 0 Then
+        If dgvExpenses.SelectedRows.Count = 0 Then
             Exit Sub
         End If
-        Aa0o(CInt(Da3Q.SelectedRows(0).Cells(0).Value))
+        Aa0o(CInt(dgvExpenses.SelectedRows(0).Cells(0).Value))
     End Sub
     Private Sub DateBox_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
         Date3T.Text = M1.AStart_Date(Date3T.Text)
@@ -82,12 +82,12 @@ Partial Public Class TransactionForm
         Me.Close()
     End Sub
     Private Sub DeleteButton_Click(ByVal sender As Object, ByVal e As EventArgs)
-        o7ZR()
+        DeleteTransaction()
     End Sub
     Private Sub DatePicker_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If d2Z0.Enabled = False Then Exit Sub
-        d2Z0.Text = dcDate.Value.ToString("dd/MMM/yyyy")
-        d2Z0.Text = M1.AStart_Date(d2Z0.Text)
+        If txtExpenseFromDate.Enabled = False Then Exit Sub
+        txtExpenseFromDate.Text = dcDate.Value.ToString("dd/MMM/yyyy")
+        txtExpenseFromDate.Text = M1.AStart_Date(txtExpenseFromDate.Text)
     End Sub
     Private Sub EmptyHandler2(ByVal sender As Object, ByVal e As EventArgs)
 

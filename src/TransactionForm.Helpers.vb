@@ -2,14 +2,14 @@ Imports Npgsql
 
 Partial Public Class TransactionForm
 
-    ''' <summary>The transaction's type (ႣႠ) and status, as read and set by Aa0o, Ja2j and SaveTransaction.</summary>
-    Friend Structure q7WL
-        Friend ႣႠ As String
+    ''' <summary>The transaction's type (TransactionType) and status, as read and set by Aa0o, BuildJournalLines and SaveTransaction.</summary>
+    Friend Structure TransactionInfo
+        Friend TransactionType As String
         Friend Status As String
     End Structure
 
     ''' <summary>The account dialog (F3 and F1 in the search boxes).</summary>
-    Private Ⴄ As New AkunDialog()
+    Private accountDialog As New AkunDialog()
     ''' <summary>The stock the sale reads; refreshh reloads the item list.</summary>
     Private Inventaris As Object = New Stok(Me)
 
@@ -100,17 +100,17 @@ Partial Public Class TransactionForm
         End Sub
     End Class
 
-    ''' <summary>Fills the transaction grid that y9J3 lays out.</summary>
-    Private Sub b8S7()
-        Hb29.Rows.Clear()
+    ''' <summary>Fills the transaction grid that SetupTransactionGrid lays out.</summary>
+    Private Sub LoadTransactions()
+        dgvTransactions.Rows.Clear()
         For Each r As DataRow In Db.GetTable("SELECT posisi, kode_akun, kode_jurnal, kode_customer, ket, tgl, journal_type, debet, kurs_kredit, kurs, wkt FROM tblBKK ORDER BY posisi").Rows
-            Hb29.Rows.Add(r.ItemArray)
+            dgvTransactions.Rows.Add(r.ItemArray)
         Next
     End Sub
 
-    ''' <summary>Keeps the saved voucher number for Ja2j.</summary>
-    Private Sub b4W7()
-        ႳႥ = n9GC.Text
+    ''' <summary>Keeps the saved voucher number for BuildJournalLines.</summary>
+    Private Sub KeepVoucherNo()
+        savedVoucherNo = txtVoucherNo.Text
     End Sub
 
     Private Sub SetupCustomerGrid()

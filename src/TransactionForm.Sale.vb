@@ -2,7 +2,7 @@ Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Private inputState As Integer
-    Private transaksi As TransactionForm.q7WL
+    Private transaksi As TransactionForm.TransactionInfo
 
     Private Sub SaveTransaction()
         If txt_price.Text = Eb30.d3Y5(Nothing, 439019159, 8, 6) Then

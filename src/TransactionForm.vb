@@ -40,12 +40,12 @@ Partial Public Class TransactionForm
         Me.Left = 0
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         BackColor = Color.FromArgb(247, 220, 111)
-        q2Z0.Text = Date.Today.ToString("dd/MM/yyyy")
-        m0SR.Text = Date.Today.ToString("dd/MM/yyyy")
-        ' Both date boxes end up with the same day-first text taken from q2Z0.
-        m0SR.Text = q2Z0.Text
-        Jr7o2H0.SelectedIndex = 0
-        y9J3()
+        txtDate.Text = Date.Today.ToString("dd/MM/yyyy")
+        txtArrivalDate.Text = Date.Today.ToString("dd/MM/yyyy")
+        ' Both date boxes end up with the same day-first text taken from txtDate.
+        txtArrivalDate.Text = txtDate.Text
+        cmbTransactionType.SelectedIndex = 0
+        SetupTransactionGrid()
         RepeatValue()
     End Sub
 
@@ -62,11 +62,11 @@ Partial Public Class TransactionForm
 
     Private Sub loadDgVModules()
         'OK
-        Qa2o.ColumnCount = 2
-        Qa2o.Columns(0).Name = "ÍndexRegistro"
-        Qa2o.Columns(0).Visible = False ' hidden column
-        Qa2o.Columns(1).Name = "TITULO_MODULO"
-        Qa2o.Columns(1).Width = 370
+        dgvModules.ColumnCount = 2
+        dgvModules.Columns(0).Name = "ÍndexRegistro"
+        dgvModules.Columns(0).Visible = False ' hidden column
+        dgvModules.Columns(1).Name = "TITULO_MODULO"
+        dgvModules.Columns(1).Width = 370
         ' The clause is appended right after the table name, so any clause passed in must start
         ' with a space; a single space leaves the query unchanged.
         loadListModule(" ")
@@ -83,14 +83,14 @@ Partial Public Class TransactionForm
             ' When the query returns no rows the grid is not cleared and keeps whatever rows it
             ' already showed.
             If QueryResults.Rows.Count > 0 Then
-                Qa2o.Rows.Clear()
+                dgvModules.Rows.Clear()
 
                 For i As Integer = 0 To QueryResults.Rows.Count - 1
                     ' After Clear, the row added in pass i sits at index i, which the With block
                     ' below relies on.
-                    Qa2o.Rows.Add()
+                    dgvModules.Rows.Add()
                     'table structure -->                      row, column, value.
-                    With Qa2o.Rows(i)
+                    With dgvModules.Rows(i)
                         ' The hidden first cell holds the IDNIVEL key as text; the double-click
                         ' and F1 handlers read it back from cell 0.
                         .Cells(0).Value = QueryResults.Rows(i).Item("IDNIVEL").ToString
@@ -108,13 +108,13 @@ Partial Public Class TransactionForm
     End Sub
 
     Private Sub loadDgVExercises()
-        d5Q1.ColumnCount = 3
-        d5Q1.Columns(0).Name = "ÍndexRegistro"
-        d5Q1.Columns(0).Visible = False ' hidden column
-        d5Q1.Columns(1).Name = "TITULO_EXERCICIO"
-        d5Q1.Columns(1).Width = 400
-        d5Q1.Columns(2).Name = "DATA"
-        d5Q1.Columns(2).Width = 159
+        dgvExercises.ColumnCount = 3
+        dgvExercises.Columns(0).Name = "ÍndexRegistro"
+        dgvExercises.Columns(0).Visible = False ' hidden column
+        dgvExercises.Columns(1).Name = "TITULO_EXERCICIO"
+        dgvExercises.Columns(1).Width = 400
+        dgvExercises.Columns(2).Name = "DATA"
+        dgvExercises.Columns(2).Width = 159
         loadListExercises(" ")
     End Sub
 
@@ -124,12 +124,12 @@ Partial Public Class TransactionForm
         QueryResults = Database.GetTable("SELECT * FROM Exercicios" & whereClause & " ORDER BY TITULO ASC")
         Try
             If QueryResults.Rows.Count > 0 Then
-                d5Q1.Rows.Clear()
+                dgvExercises.Rows.Clear()
 
                 For i As Integer = 0 To QueryResults.Rows.Count - 1
-                    d5Q1.Rows.Add()
+                    dgvExercises.Rows.Add()
                     'table structure -->                      row, column, value.
-                    With d5Q1.Rows(i)
+                    With dgvExercises.Rows(i)
                         .Cells(0).Value = QueryResults.Rows(i).Item("IDEXERCICIO").ToString
                         .Cells(1).Value = QueryResults.Rows(i).Item("TITULO").ToString
                         .Cells(2).Value = QueryResults.Rows(i).Item("DATA").ToString
@@ -146,15 +146,15 @@ Partial Public Class TransactionForm
     Private Sub cellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
 
         'OK
-        If Qa2o.SelectedRows.Count = 0 Then Exit Sub
-        Ey1w.Clear()
+        If dgvModules.SelectedRows.Count = 0 Then Exit Sub
+        txtModuleTitle.Clear()
         txtModuleId.Clear()
 
-        txtModuleId.Text = Qa2o.SelectedRows(0).Cells(0).Value
-        Ey1w.Text = Qa2o.SelectedRows(0).Cells(1).Value
+        txtModuleId.Text = dgvModules.SelectedRows(0).Cells(0).Value
+        txtModuleTitle.Text = dgvModules.SelectedRows(0).Cells(1).Value
 
         ' hide gridview
-        Qa2o.Visible = False
+        dgvModules.Visible = False
 
         Kf5y7BL.Focus()
     End Sub
@@ -162,16 +162,16 @@ Partial Public Class TransactionForm
     Private Sub DgV_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         'OK
         If e.KeyCode = Keys.Enter Then
-            Ey1w.Clear()
+            txtModuleTitle.Clear()
             txtModuleId.Clear()
             ' These guards keep SelectedRows(0) from being read when nothing is selected.
-            If Qa2o.RowCount = 0 Then Exit Sub
-            If Qa2o.SelectedRows.Count = 0 Then Exit Sub
-            txtModuleId.Text = Qa2o.SelectedRows(0).Cells(0).Value
-            Ey1w.Text = Qa2o.SelectedRows(0).Cells(1).Value
+            If dgvModules.RowCount = 0 Then Exit Sub
+            If dgvModules.SelectedRows.Count = 0 Then Exit Sub
+            txtModuleId.Text = dgvModules.SelectedRows(0).Cells(0).Value
+            txtModuleTitle.Text = dgvModules.SelectedRows(0).Cells(1).Value
 
             ' hide gridview
-            Qa2o.Visible = False
+            dgvModules.Visible = False
 
             Kf5y7BL.Focus()
         End If
@@ -187,13 +187,13 @@ Partial Public Class TransactionForm
 
         If e.KeyCode = Keys.F1 Then
 
-            If Qa2o.SelectedRows.Count = 0 Then Exit Sub
+            If dgvModules.SelectedRows.Count = 0 Then Exit Sub
 
 
             Dim _idnivel As Integer
             ' The key comes back as the text stored in cell 0 and is converted to Integer on
             ' assignment.
-            _idnivel = Qa2o.SelectedRows(0).Cells(0).Value
+            _idnivel = dgvModules.SelectedRows(0).Cells(0).Value
 
             Record.Values = New Object
             Record.Edit()
@@ -203,17 +203,17 @@ Partial Public Class TransactionForm
         End If
 
         If e.KeyCode = Keys.Back Then
-            Ey1w.Focus()
+            txtModuleTitle.Focus()
         End If
     End Sub
 
     Private Sub txtExercise_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtExercise.GotFocus
 
         'OK
-        If d5Q1.ColumnCount = 0 Then loadDgVExercises()
-        If d5Q1.RowCount = 0 Then loadListExercises(" ")
-        d5Q1.Visible = True
-        d5Q1.BringToFront()
+        If dgvExercises.ColumnCount = 0 Then loadDgVExercises()
+        If dgvExercises.RowCount = 0 Then loadListExercises(" ")
+        dgvExercises.Visible = True
+        dgvExercises.BringToFront()
     End Sub
 
 End Class

@@ -41,53 +41,53 @@ Public Class TransactionFormTests
     <Fact>
     Public Sub OpensWithTodayTheTypesTheGridAndTheNextCounter()
         Dim today = Date.Today.ToString("dd/MM/yyyy")
-        Assert.Equal({today, today}, {f.q2Z0.Text, f.m0SR.Text})
-        Assert.Equal(0, f.Jr7o2H0.SelectedIndex)
-        Assert.Equal(11, f.Hb29.ColumnCount)
+        Assert.Equal({today, today}, {f.txtDate.Text, f.txtArrivalDate.Text})
+        Assert.Equal(0, f.cmbTransactionType.SelectedIndex)
+        Assert.Equal(11, f.dgvTransactions.ColumnCount)
         Assert.Equal((Db.ReadInteger("SELECT MAX(IDNIVEL) FROM ÁrvoreDoPrograma") + 1).ToString(), f.txtCounter.Text)
     End Sub
 
     <Fact>
     Public Sub PicksAModuleAndAnExerciseFromTheirLists()
         Db.Execute("INSERT INTO Exercicios VALUES (9001, 'ZZ Latihan', '2026-01-02')")
-        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
-        f.Qa2o.ClearSelection()
-        DoubleClicked(f.Qa2o, "cellDoubleClick")
+        Raise(f.txtModuleTitle, "OnEnter", EventArgs.Empty)
+        f.dgvModules.ClearSelection()
+        DoubleClicked(f.dgvModules, "cellDoubleClick")
         Assert.Equal("", f.txtModuleId.Text)
-        Dim row = f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002")
+        Dim row = f.dgvModules.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002")
         row.Selected = True
-        Raise(f.Qa2o, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row.Index))
-        Assert.Equal({"9002", "ZZ B"}, {f.txtModuleId.Text, f.Ey1w.Text})
-        Assert.False(f.Qa2o.Visible)
+        Raise(f.dgvModules, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, row.Index))
+        Assert.Equal({"9002", "ZZ B"}, {f.txtModuleId.Text, f.txtModuleTitle.Text})
+        Assert.False(f.dgvModules.Visible)
 
         Raise(f.txtExercise, "OnGotFocus", EventArgs.Empty)
-        Assert.True(f.d5Q1.Visible)
+        Assert.True(f.dgvExercises.Visible)
         ' With no row selected, neither a double-click nor Enter picks one, and the list stays open.
-        f.d5Q1.ClearSelection()
-        DoubleClicked(f.d5Q1, "Zs9w")
-        Raise(f.d5Q1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        Assert.True(f.d5Q1.Visible)
-        f.d5Q1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9001").Selected = True
-        Raise(f.d5Q1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        Assert.Equal({"9001", "ZZ Latihan"}, {f.p6TH.Text, f.Yj42.Text})
-        Assert.False(f.d5Q1.Visible)
+        f.dgvExercises.ClearSelection()
+        DoubleClicked(f.dgvExercises, "dgvExercises_CellDoubleClick")
+        Raise(f.dgvExercises, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.True(f.dgvExercises.Visible)
+        f.dgvExercises.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9001").Selected = True
+        Raise(f.dgvExercises, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"9001", "ZZ Latihan"}, {f.txtExerciseId.Text, f.txtExerciseTitle.Text})
+        Assert.False(f.dgvExercises.Visible)
 
         ' Typing a search text stops at the hidden WHERE clause around it (TransactionForm.Lists.vb:149).
-        f.Ey1w.Text = "Modul"
-        Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.Ey1w, "OnKeyUp", New KeyEventArgs(Keys.M)))
+        f.txtModuleTitle.Text = "Modul"
+        Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.txtModuleTitle, "OnKeyUp", New KeyEventArgs(Keys.M)))
     End Sub
 
     <Fact>
     Public Sub ComputesTheBalanceAndTakesOnlyDigits()
-        f.w2P0Wmo.Text = "1000"
-        f.x6YA.Text = "250"
-        Assert.Equal("750.00", f.n6DH.Text)
+        f.txtDebit.Text = "1000"
+        f.txtCredit.Text = "250"
+        Assert.Equal("750.00", f.txtBalance.Text)
         ' A minus typed first, as the key filter allows, counts as 0 until its digits follow.
-        f.w2P0Wmo.Text = "-"
-        Assert.Equal("-250.00", f.n6DH.Text)
+        f.txtDebit.Text = "-"
+        Assert.Equal("-250.00", f.txtBalance.Text)
         Dim letter As New KeyPressEventArgs("a"c), digit As New KeyPressEventArgs("5"c)
-        Raise(f.x6YA, "OnKeyPress", letter)
-        Raise(f.x6YA, "OnKeyPress", digit)
+        Raise(f.txtCredit, "OnKeyPress", letter)
+        Raise(f.txtCredit, "OnKeyPress", digit)
         Assert.True(letter.Handled)
         Assert.False(digit.Handled)
     End Sub
@@ -95,20 +95,20 @@ Public Class TransactionFormTests
     <Fact>
     Public Sub ShowsTheDueFieldsByTransactionType()
         For Each pair In {(3, False), (2, True), (0, False), (5, True)}
-            f.Jr7o2H0.SelectedIndex = pair.Item1
-            Raise(f.Jr7o2H0, "OnSelectionChangeCommitted", EventArgs.Empty)
+            f.cmbTransactionType.SelectedIndex = pair.Item1
+            Raise(f.cmbTransactionType, "OnSelectionChangeCommitted", EventArgs.Empty)
             Assert.Equal(pair.Item2, f.n1K2MgH.Visible)
-            Assert.Equal(pair.Item2, f.m0SR.Visible)
+            Assert.Equal(pair.Item2, f.txtArrivalDate.Visible)
         Next
     End Sub
 
     ''' <summary>A record opened from the expense grid (Aa0o) turns the save button to the update path.</summary>
     Private Sub OpenForUpdate()
-        f.Da3Q.Rows.Add(9001)
-        f.Da3Q.Rows(0).Selected = True
+        f.dgvExpenses.Rows.Add(9001)
+        f.dgvExpenses.Rows(0).Selected = True
         ' Aa0o stops at a hidden member (TransactionForm.Lists.vb:201), after it has set the button.
-        Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.Da3Q, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
-        Assert.NotEqual("SIMPAN", f.Wf65.Text)
+        Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.dgvExpenses, "OnKeyDown", New KeyEventArgs(Keys.Enter)))
+        Assert.NotEqual("SIMPAN", f.btnSave.Text)
     End Sub
 
     <Fact>
@@ -116,9 +116,9 @@ Public Class TransactionFormTests
         OpenForUpdate()
         f.Text = "ZZtest"
         For Each t In {(0, "701", "kas"), (1, "702", "bank_masuk")}
-            f.Jr7o2H0.SelectedIndex = t.Item1
-            f.n9GC.Text = t.Item2 : f.Ey1w.Text = "Kas O'Neil" : f.w2P0Wmo.Text = "1500" : f.x6YA.Text = "100" : f.Wf65.Text = ""
-            Dim texts = Ui.Answer(Sub() f.Wf65.PerformClick())
+            f.cmbTransactionType.SelectedIndex = t.Item1
+            f.txtVoucherNo.Text = t.Item2 : f.txtModuleTitle.Text = "Kas O'Neil" : f.txtDebit.Text = "1500" : f.txtCredit.Text = "100" : f.btnSave.Text = ""
+            Dim texts = Ui.Answer(Sub() f.btnSave.PerformClick())
             Assert.Contains("Sukses menambah data kas", texts(0))
             ' The totals stop at the journal insert: 11 columns, 5 values (TransactionForm.CashBank.vb:25).
             Assert.Contains("INSERT", texts(1).ToUpper())
@@ -126,32 +126,32 @@ Public Class TransactionFormTests
             Assert.Equal(1, Db.ReadInteger("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "' AND ket = 'Kas O''Neil' AND kurs = '1400'"))
             Assert.Equal(" menambahkan data transaksi kas No Bukti : " & t.Item2, Db.ReadText("SELECT keterangan FROM tblhistory"))
         Next
-        Assert.True(f.Hb29.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "702"))
+        Assert.True(f.dgvTransactions.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(0).Value) = "702"))
 
         ' The mistakes the update path checks.
-        f.Wf65.Text = "" : f.q2Z0.Text = ""
-        Assert.Contains("Tanggal tidak boleh kosong...", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
-        f.q2Z0.Text = "31/02/2026"
-        Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
-        f.q2Z0.Text = "01/02/2026" : f.n6DH.Text = "NaN"
-        Assert.Contains("Tidak ada saldo...", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
+        f.btnSave.Text = "" : f.txtDate.Text = ""
+        Assert.Contains("Tanggal tidak boleh kosong...", Assert.Single(Ui.Answer(Sub() f.btnSave.PerformClick())))
+        f.txtDate.Text = "31/02/2026"
+        Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.btnSave.PerformClick())))
+        f.txtDate.Text = "01/02/2026" : f.txtBalance.Text = "NaN"
+        Assert.Contains("Tidak ada saldo...", Assert.Single(Ui.Answer(Sub() f.btnSave.PerformClick())))
         Assert.Equal(2, Db.ReadInteger("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest'"))
     End Sub
 
     <Fact>
     Public Sub SaveOnTheNewPathStopsAtAHiddenMember()
         ' TransactionForm.SaveNew.vb:38: the statement runs through a hidden member of the data object.
-        f.n6DH.Text = "5"
-        Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick()))
-        Assert.Equal("SIMPAN", f.Wf65.Text)
+        f.txtBalance.Text = "5"
+        Assert.Single(Ui.Answer(Sub() f.btnSave.PerformClick()))
+        Assert.Equal("SIMPAN", f.btnSave.Text)
         ' A date left empty is reported, as the other failures of the save are.
-        f.q2Z0.Text = ""
-        Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.Wf65.PerformClick())))
+        f.txtDate.Text = ""
+        Assert.Contains("'Date'", Assert.Single(Ui.Answer(Sub() f.btnSave.PerformClick())))
     End Sub
 
     <Fact>
     Public Sub DeleteAsksFirst()
-        Dim texts = Ui.Answer(Sub() f.e2P7.PerformClick())
+        Dim texts = Ui.Answer(Sub() f.btnDelete.PerformClick())
         Assert.Contains("Ep1c date?", Assert.Single(texts))
     End Sub
 
@@ -159,7 +159,7 @@ Public Class TransactionFormTests
     Public Sub ExpenseListStopsAtSqlServerOnlyText()
         ' TransactionForm.Expenses.vb:9: convert(Varchar, ..., 106) runs on SQL Server only.
         Assert.ThrowsAny(Of Exception)(Sub() f.dcDate.Value = New Date(2026, 3, 4))
-        Assert.Equal("04/Mar/2026", f.d2Z0.Text)
+        Assert.Equal("04/Mar/2026", f.txtExpenseFromDate.Text)
     End Sub
 
     <Fact>
@@ -189,11 +189,11 @@ Public Class TransactionFormTests
                                     Next
                                 End Sub
         closer.Start()
-        f.Activate() : f.Ey1w.Focus()
+        f.Activate() : f.txtModuleTitle.Focus()
         Raise(f, "OnKeyUp", New KeyEventArgs(Keys.F3))
-        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
-        f.Activate() : f.Ey1w.Focus()
-        f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
+        Raise(f.txtModuleTitle, "OnEnter", EventArgs.Empty)
+        f.Activate() : f.txtModuleTitle.Focus()
+        f.dgvModules.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
         Raise(f, "OnKeyUp", New KeyEventArgs(Keys.F1))
         closer.Stop()
         Assert.True(2 = shown.Count, String.Join(";", shown))
@@ -220,17 +220,17 @@ Public Class TransactionFormTests
 
     <Fact>
     Public Sub F3InTheModuleListAddsAModule()
-        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
-        Dim shown = AnswerModule(Sub() Raise(f.Qa2o, "OnKeyDown", New KeyEventArgs(Keys.F3)), "ZZ Novo", "7", "M07")
+        Raise(f.txtModuleTitle, "OnEnter", EventArgs.Empty)
+        Dim shown = AnswerModule(Sub() Raise(f.dgvModules, "OnKeyDown", New KeyEventArgs(Keys.F3)), "ZZ Novo", "7", "M07")
         Assert.Equal({"", "", ""}, shown)
         Assert.Equal(1, Db.ReadInteger("SELECT COUNT(*) FROM ÁrvoreDoPrograma WHERE TITULO_MODULO = 'ZZ Novo' AND IDMOD = 7 AND CÓDIGO = 'M07'"))
     End Sub
 
     <Fact>
     Public Sub F1InTheModuleListEditsTheSelectedModule()
-        Raise(f.Ey1w, "OnEnter", EventArgs.Empty)
-        f.Qa2o.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
-        Dim shown = AnswerModule(Sub() Raise(f.Qa2o, "OnKeyDown", New KeyEventArgs(Keys.F1)), "ZZ B2", "8", "M08")
+        Raise(f.txtModuleTitle, "OnEnter", EventArgs.Empty)
+        f.dgvModules.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "9002").Selected = True
+        Dim shown = AnswerModule(Sub() Raise(f.dgvModules, "OnKeyDown", New KeyEventArgs(Keys.F1)), "ZZ B2", "8", "M08")
         Assert.Equal({"ZZ B", "", ""}, shown)
         Assert.Equal("ZZ B2|8|M08", Db.ReadText("SELECT TITULO_MODULO || '|' || IDMOD || '|' || CÓDIGO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9002"))
         Assert.Equal("ZZ A", Db.ReadText("SELECT TITULO_MODULO FROM ÁrvoreDoPrograma WHERE IDNIVEL = 9001"))
