@@ -3,7 +3,7 @@ Imports System.Xml
 Partial Public Class OfficeLedgerForm
     Inherits System.Windows.Forms.Form
 
-    Private ႭႠ As Integer
+    Private ListedCount As Integer
 
     Private Sub SetBudget_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim input As String = LCase(InputBox(Eb30.d3Y5(Nothing, 438991142, 5, 0), _
@@ -21,8 +21,8 @@ Partial Public Class OfficeLedgerForm
         ElseIf Val(input) < 0 Then
             MessageBox.Show(Eb30.d3Y5(Nothing, 438991191, 15, 0), Eb30.d3Y5(Nothing, 439017702, 13, 5))
         Else
-            root = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 439001762, 7, 8))
-            budgetParent = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998462, 8, 4))
+            root = Ledger.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 439001762, 7, 8))
+            budgetParent = Ledger.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998462, 8, 4))
             ' With no budget saved yet this reads 0, and the Catch below creates the budget.
             budget = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001780, 5, 6))?.InnerText)
             overBudget = False
@@ -37,12 +37,12 @@ Partial Public Class OfficeLedgerForm
             End If
             Try
                 budgetParent.RemoveChild(budgetParent.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 0, 4)))
-                Dim newBudget As XmlElement = ႤႭ.Document.CreateElement(Eb30.d3Y5(Nothing, 439001780, 14, 6))
+                Dim newBudget As XmlElement = Ledger.Document.CreateElement(Eb30.d3Y5(Nothing, 439001780, 14, 6))
                 ' The text is stored as typed, after lower-casing. Readers turn it back into a
                 ' number with CDbl.
                 newBudget.InnerText = input
                 budgetParent.AppendChild(newBudget)
-                ႤႭ.Document.Save(ႤႭ.FilePath)
+                Ledger.Document.Save(Ledger.FilePath)
                 ShowTotals(Eb30.d3Y5(Nothing, 439001844, 8, 7))
                 ' A message appears only when the status changes: from within budget to over the
                 ' new budget, or the reverse. A new budget of 0 shows neither message.
@@ -53,12 +53,12 @@ Partial Public Class OfficeLedgerForm
                 End If
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438977431, 6, 5), Eb30.d3Y5(Nothing, 439017698, 9, 1))
             Catch ex As NullReferenceException
-                Dim budgetNode As XmlElement = ႤႭ.Document.CreateElement(Eb30.d3Y5(Nothing, 439001772, 2, 8))
-                Dim valueNode As XmlElement = ႤႭ.Document.CreateElement(Eb30.d3Y5(Nothing, 439001777, 1, 3))
+                Dim budgetNode As XmlElement = Ledger.Document.CreateElement(Eb30.d3Y5(Nothing, 439001772, 2, 8))
+                Dim valueNode As XmlElement = Ledger.Document.CreateElement(Eb30.d3Y5(Nothing, 439001777, 1, 3))
                 valueNode.InnerText = input
                 budgetNode.AppendChild(valueNode)
                 root.AppendChild(budgetNode)
-                ႤႭ.Document.Save(ႤႭ.FilePath)
+                Ledger.Document.Save(Ledger.FilePath)
                 ShowTotals(Eb30.d3Y5(Nothing, 439001842, 3, 1))
                 If Not overBudget And expenses > CDbl(input) And Not CDbl(input) = 0 Then
                     MessageBox.Show(Eb30.d3Y5(Nothing, 439000487, 4, 8), Eb30.d3Y5(Nothing, 439017698, 9, 1))
@@ -71,10 +71,10 @@ Partial Public Class OfficeLedgerForm
     End Sub
 
     Private Sub SortList_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' This must run first because it resets ႭႠ, which sizes the values array on the next line;
+        ' This must run first because it resets ListedCount, which sizes the values array on the next line;
         ' the array is sized again to every entry once the entries are read.
         ShowEntries()
-        Dim values(ႭႠ - 1) As Integer
+        Dim values(ListedCount - 1) As Integer
         Dim index As Integer = 0
         Dim field As String = LCase(InputBox(Eb30.d3Y5(Nothing, 438984173, 0, 3), _
                                              Eb30.d3Y5(Nothing, 439022288, 7, 0), _
@@ -90,7 +90,7 @@ Partial Public Class OfficeLedgerForm
             If String.IsNullOrWhiteSpace(order) Then
                 MessageBox.Show(Eb30.d3Y5(Nothing, 439003593, 9, 3), Eb30.d3Y5(Nothing, 439022293, 0, 5))
             Else
-                Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003911, 9, 0))
+                Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003911, 9, 0))
                 ReDim values(nodes.Count - 1)
                 For Each node As XmlNode In nodes
                     Dim fieldNode As XmlNode = node.SelectSingleNode(field)
@@ -127,7 +127,7 @@ Partial Public Class OfficeLedgerForm
                 ' One particular answer reverses the sorted values into descending order. Any
                 ' other non-blank answer keeps ascending order.
                 If order = Eb30.d3Y5(Nothing, 439003647, 8, 5) Then Array.Reverse(values)
-                b8GN().Items.Clear()
+                ResultsListBox().Items.Clear()
                 ' The list is rebuilt by matching each sorted value back to the nodes whose field
                 ' rounds to it, so the output follows the order of values. This checks every node
                 ' once per distinct value.
@@ -135,7 +135,7 @@ Partial Public Class OfficeLedgerForm
                     If k > 0 AndAlso values(k) = values(k - 1) Then Continue For
                     For Each node As XmlNode In nodes
                         If CInt(Val(node.SelectSingleNode(field).InnerText)) = values(k) Then
-                            b8GN().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 15, 6)).InnerText & Eb30.d3Y5(Nothing, 438969696, 2, 0) & _
+                            ResultsListBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 15, 6)).InnerText & Eb30.d3Y5(Nothing, 438969696, 2, 0) & _
                                              node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004897, 7, 4)).InnerText & Eb30.d3Y5(Nothing, 438969696, 0, 0) & _
                                              FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000789, 12, 7)).InnerText))
                         End If
@@ -147,7 +147,7 @@ Partial Public Class OfficeLedgerForm
 
     Private Sub Search_Click(ByVal sender As Object, ByVal e As EventArgs)
         ShowEntries()
-        Dim values(ႭႠ - 1) As Integer
+        Dim values(ListedCount - 1) As Integer
         Dim index As Integer = 0
         Dim field As String = LCase(InputBox(Eb30.d3Y5(Nothing, 438971265, 11, 7), _
                                              Eb30.d3Y5(Nothing, 439024497, 9, 6), _
@@ -165,7 +165,7 @@ Partial Public Class OfficeLedgerForm
             ElseIf Not IsNumeric(searchValue) Then
                 MessageBox.Show(Eb30.d3Y5(Nothing, 438975111, 15, 5), Eb30.d3Y5(Nothing, 439024500, 9, 3))
             Else
-                Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003906, 1, 5))
+                Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003906, 1, 5))
                 ReDim values(nodes.Count - 1)
                 For Each node As XmlNode In nodes
                     Dim fieldNode As XmlNode = node.SelectSingleNode(field)
@@ -188,11 +188,11 @@ Partial Public Class OfficeLedgerForm
                     End If
                 End While
                 If found Then
-                    b8GN().Items.Clear()
+                    ResultsListBox().Items.Clear()
                     For Each node As XmlNode In nodes
                         ' Listing compares the input with the rounded number, as the search did.
                         If CInt(Val(node.SelectSingleNode(field).InnerText)) = CDbl(searchValue) Then
-                            b8GN().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 3, 6)).InnerText & _
+                            ResultsListBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 3, 6)).InnerText & _
                                              Eb30.d3Y5(Nothing, 438969703, 12, 7) & _
                                              node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004909, 15, 8)).InnerText & _
                                              Eb30.d3Y5(Nothing, 438969703, 9, 7) & FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000794, 5, 8)).InnerText))
@@ -226,13 +226,13 @@ Partial Public Class OfficeLedgerForm
 
     Private Sub Clear_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Index 0 is the fixed first item added by LoadCategories.
-        Yk6j().SelectedIndex = 0
-        g5E7().Clear()
-        Wj27().Clear()
-        m2G6().Clear()
-        Pi3n().Clear()
-        b8GN().Items.Clear()
-        Yk6j().Focus()
+        OfficeComboBox().SelectedIndex = 0
+        BranchTextBox().Clear()
+        ValueTextBox().Clear()
+        OpeningTextBox().Clear()
+        NumberTextBox().Clear()
+        ResultsListBox().Items.Clear()
+        OfficeComboBox().Focus()
     End Sub
 
     Private Sub OfficeLedgerForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -244,28 +244,28 @@ Partial Public Class OfficeLedgerForm
     ''' fixed item.
     ''' </summary>
     Private Sub LoadCategories()
-        Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003962, 6, 6))
-        Yk6j().Items.Clear()
-        Yk6j().Items.Add(Eb30.d3Y5(Nothing, 438960282, 10, 5))
+        Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003962, 6, 6))
+        OfficeComboBox().Items.Clear()
+        OfficeComboBox().Items.Add(Eb30.d3Y5(Nothing, 438960282, 10, 5))
         For Each node As XmlNode In nodes
-            Yk6j().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004902, 12, 3)).InnerText)
+            OfficeComboBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004902, 12, 3)).InnerText)
         Next
-        Yk6j().SelectedIndex = 0
+        OfficeComboBox().SelectedIndex = 0
     End Sub
 
     Private Sub ShowEntries()
-        Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003904, 5, 7))
-        ႭႠ = 0
-        b8GN().Items.Clear()
-        b8GN().Items.Add(Eb30.d3Y5(Nothing, 438965967, 4, 6) & Yk6j().SelectedItem)
+        Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003904, 5, 7))
+        ListedCount = 0
+        ResultsListBox().Items.Clear()
+        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438965967, 4, 6) & OfficeComboBox().SelectedItem)
 
         For Each node As XmlNode In nodes
             ' An entry is listed when the selected item equals the given string or matches the
             ' entry's own category text.
-            If Yk6j().SelectedItem = Eb30.d3Y5(Nothing, 438960282, 14, 5) Or _
-                node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004907, 11, 1)).InnerText = Yk6j().SelectedItem Then
-                b8GN().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018480, 15, 5)).InnerText & Eb30.d3Y5(Nothing, 438969698, 0, 2) & node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004899, 12, 6)).InnerText & Eb30.d3Y5(Nothing, 438969697, 1, 1) & FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000786, 2, 0)).InnerText))
-                ႭႠ = ႭႠ + 1
+            If OfficeComboBox().SelectedItem = Eb30.d3Y5(Nothing, 438960282, 14, 5) Or _
+                node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004907, 11, 1)).InnerText = OfficeComboBox().SelectedItem Then
+                ResultsListBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018480, 15, 5)).InnerText & Eb30.d3Y5(Nothing, 438969698, 0, 2) & node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004899, 12, 6)).InnerText & Eb30.d3Y5(Nothing, 438969697, 1, 1) & FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000786, 2, 0)).InnerText))
+                ListedCount = ListedCount + 1
             End If
         Next
     End Sub
@@ -274,12 +274,12 @@ Partial Public Class OfficeLedgerForm
         Dim income As Double
         Dim expenses As Double
         Dim balance As Double
-        Dim nodes As XmlNodeList = ႤႭ.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003908, 12, 3))
-        Dim budgetParent As XmlNode = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998460, 5, 6))
+        Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003908, 12, 3))
+        Dim budgetParent As XmlNode = Ledger.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998460, 5, 6))
         ' The budget is read again on every call, so a change saved by SetBudget_Click shows
         ' immediately. With no budget saved yet it reads 0.
         Dim budget As Double = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 12, 4))?.InnerText)
-        b8GN().Items.Clear()
+        ResultsListBox().Items.Clear()
         For Each node As XmlNode In nodes
             Dim filterNode As XmlNode = node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000827, 11, 0))
             ' A substring match on one field, so a filter of "1" also matches "10" and "21". One
@@ -303,18 +303,18 @@ Partial Public Class OfficeLedgerForm
         ' Expenses are negative here. For example, income 500 and expenses -200 give a balance of
         ' 300, an expense line of 200 and, with a budget of 1000, 800 remaining.
         balance = income + expenses
-        b8GN().Items.Add(Eb30.d3Y5(Nothing, 438967587, 1, 8) & FormatCurrency(income))
-        b8GN().Items.Add(Eb30.d3Y5(Nothing, 438967612, 13, 0) & FormatCurrency(Math.Abs(expenses)))
-        b8GN().Items.Add(Eb30.d3Y5(Nothing, 438967564, 7, 3) & FormatCurrency(balance))
+        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967587, 1, 8) & FormatCurrency(income))
+        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967612, 13, 0) & FormatCurrency(Math.Abs(expenses)))
+        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967564, 7, 3) & FormatCurrency(balance))
         ' A budget of 0 means none is set, so two fixed lines replace the budget figures.
         If budget = 0 Then
-            b8GN().Items.Add(Eb30.d3Y5(Nothing, 438966944, 5, 7))
-            b8GN().Items.Add(Eb30.d3Y5(Nothing, 438966922, 9, 6))
+            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438966944, 5, 7))
+            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438966922, 9, 6))
         ElseIf Not budget = 0 Then
-            b8GN().Items.Add(Eb30.d3Y5(Nothing, 438967017, 7, 3) & FormatCurrency(budget))
-            b8GN().Items.Add(Eb30.d3Y5(Nothing, 438967033, 8, 2) & FormatCurrency(budget + expenses))
+            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967017, 7, 3) & FormatCurrency(budget))
+            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967033, 8, 2) & FormatCurrency(budget + expenses))
         End If
-        b8GN().Items.Add(Eb30.d3Y5(Nothing, 438966984, 7, 8) & filter)
+        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438966984, 7, 8) & filter)
         ' The positive magnitude is returned so callers can compare it directly with a budget.
         ShowTotals = Math.Abs(expenses)
     End Function

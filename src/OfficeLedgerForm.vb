@@ -3,9 +3,9 @@ Imports System.Xml
 Partial Public Class OfficeLedgerForm
     Inherits Form
 
-    Private ႭႼ As Boolean
+    Private Editing As Boolean
 
-    Private ႤႭ As New Eb30.LedgerFile
+    Private Ledger As New Eb30.LedgerFile
 
 #Region "Methods: Add"
 
@@ -15,13 +15,13 @@ Partial Public Class OfficeLedgerForm
     ''' </summary>
     Private Sub AddEntry_Click(ByVal sender As Object, ByVal e As EventArgs)
 
-        Dim branch = g5E7.Text
-        Dim valueText = LCase(Wj27.Text)
-        Dim openingText = LCase(m2G6.Text)
+        Dim branch = BranchTextBox.Text
+        Dim valueText = LCase(ValueTextBox.Text)
+        Dim openingText = LCase(OpeningTextBox.Text)
         Dim entryValue As String
 
         ' Index 0 counts as no office chosen, so only items from index 1 up are accepted.
-        If Yk6j.SelectedIndex <= 0 Then
+        If OfficeComboBox.SelectedIndex <= 0 Then
             MessageBox.Show(
                 "يجب اختيار اسم المكتب قبل حفظ القيد الجديد", "خطأ")
 
@@ -67,8 +67,8 @@ Partial Public Class OfficeLedgerForm
         ' gives 1. Val reads non-numeric text as 0, so such entries never raise the maximum.
         Dim lastNumber As Integer = 0
 
-        Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
-        Dim subscription = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998456, 7, 2))
+        Dim entries = Ledger.Document.SelectNodes("//LinkedList/nde")
+        Dim subscription = Ledger.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998456, 7, 2))
         Dim limit As Double = CDbl(subscription.SelectSingleNode(Eb30.d3Y5(Nothing, 439001778, 0, 0)).InnerText)
         ' The expired state is captured before saving so that a message is shown only when this
         ' save moves usage across the limit. A limit of 0 turns the check off entirely.
@@ -83,7 +83,7 @@ Partial Public Class OfficeLedgerForm
             If Val(item.SelectSingleNode("SNo").InnerText) > lastNumber Then
                 Try
                     lastNumber = CInt(Val(item.SelectSingleNode("SNo").InnerText))
-                Catch erractive As NullReferenceException
+                Catch ex As NullReferenceException
                     MessageBox.Show("حدث خطأ في حفظ القيد الجديد، برجاء اعادة المحاول", "خطأ")
                 End Try
             End If
@@ -93,41 +93,41 @@ Partial Public Class OfficeLedgerForm
         Dim nextNumber As Integer = lastNumber + 1
 
 
-        Dim newnode = ႤႭ.Document.CreateElement("nde")
-        Dim sn = ႤႭ.Document.CreateElement("SNo")
-        sn.InnerText = nextNumber
-        newnode.AppendChild(sn)
-        Dim snting = ႤႭ.Document.CreateElement("Date")
+        Dim newnode = Ledger.Document.CreateElement("nde")
+        Dim numberNode = Ledger.Document.CreateElement("SNo")
+        numberNode.InnerText = nextNumber
+        newnode.AppendChild(numberNode)
+        Dim dateNode = Ledger.Document.CreateElement("Date")
         ' Date.Now becomes text through VB's implicit conversion, so its format follows the
         ' current culture.
-        snting.InnerText = Date.Now
-        newnode.AppendChild(snting)
+        dateNode.InnerText = Date.Now
+        newnode.AppendChild(dateNode)
 
-        Dim sntin = ႤႭ.Document.CreateElement("LastMod")
-        sntin.InnerText = Date.Now
-        newnode.AppendChild(sntin)
+        Dim lastModNode = Ledger.Document.CreateElement("LastMod")
+        lastModNode.InnerText = Date.Now
+        newnode.AppendChild(lastModNode)
 
-        Dim actypenode = ႤႭ.Document.CreateElement("Bfro")
-        actypenode.InnerText = Yk6j.SelectedItem
-        newnode.AppendChild(actypenode)
+        Dim officeNode = Ledger.Document.CreateElement("Bfro")
+        officeNode.InnerText = OfficeComboBox.SelectedItem
+        newnode.AppendChild(officeNode)
 
-        Dim activenode = ႤႭ.Document.CreateElement("fbr")
-        activenode.InnerText = branch
-        newnode.AppendChild(activenode)
+        Dim branchNode = Ledger.Document.CreateElement("fbr")
+        branchNode.InnerText = branch
+        newnode.AppendChild(branchNode)
 
 
-        Dim newele = ႤႭ.Document.CreateElement("mdny")
+        Dim amountNode = Ledger.Document.CreateElement("mdny")
         ' On add, a value is stored as the number Val reads from it; an opening is stored as typed,
         ' with its prefix, as the edit path stores it.
-        newele.InnerText = If(entryValue = valueText, CStr(Val(entryValue)), entryValue)
-        newnode.AppendChild(newele)
+        amountNode.InnerText = If(entryValue = valueText, CStr(Val(entryValue)), entryValue)
+        newnode.AppendChild(amountNode)
 
-        Dim xnode = ႤႭ.Document.SelectSingleNode("//LinkedList")
+        Dim root = Ledger.Document.SelectSingleNode("//LinkedList")
 
         ' The file is written immediately, so every add is saved with no separate save step.
-        xnode.AppendChild(newnode)
+        root.AppendChild(newnode)
 
-        ႤႭ.Document.Save(ႤႭ.FilePath)
+        Ledger.Document.Save(Ledger.FilePath)
 
 
         used = w5D9("لنظام أفقل إلغاء شكراً لاستخدامكم ASC2019.5A3")
@@ -150,25 +150,25 @@ Partial Public Class OfficeLedgerForm
 
 #Region "Methods: Edit"
     ''' <summary>
-    ''' Editing takes two clicks. While ႭႼ is False, a click loads the numbered entry into the form
-    ''' and sets ႭႼ. While ႭႼ is True, the next click validates the form and writes the changes
+    ''' Editing takes two clicks. While Editing is False, a click loads the numbered entry into the form
+    ''' and sets Editing. While Editing is True, the next click validates the form and writes the changes
     ''' back.
     ''' </summary>
     Private Sub EditEntry_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        If Not ႭႼ Then
-            If String.IsNullOrWhiteSpace(Pi3n.Text) Then
+        If Not Editing Then
+            If String.IsNullOrWhiteSpace(NumberTextBox.Text) Then
                 MessageBox.Show("برجاء ادخال رقم القيد", "خطأ")
                 Exit Sub
             End If
 
-            If Not IsNumeric(Pi3n.Text) Then
+            If Not IsNumeric(NumberTextBox.Text) Then
                 MessageBox.Show("برجاء ادخال رقم القيد", "خطأ")
                 Exit Sub
             End If
 
-            Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
+            Dim entries = Ledger.Document.SelectNodes("//LinkedList/nde")
 
             For Each item As XmlNode In entries
                 Dim numberNode = item.SelectSingleNode("SNo")
@@ -178,28 +178,28 @@ Partial Public Class OfficeLedgerForm
 
                 ' The InnerText string is converted to a number for this comparison, so "007"
                 ' matches 7. If no entry matches, nothing is shown and the form stays in add mode.
-                If numberNode.InnerText = Val(Pi3n.Text) Then
+                If numberNode.InnerText = Val(NumberTextBox.Text) Then
                     Try
-                        Dim newtxt = LCase(InputBox("يتم الآن تعديل بيانات القيد رقم" & Pi3n.Text & vbCrLf & "اكتب تعديل للتأكيد", "تعديل القيد", Eb30.d3Y5(Nothing, 439003622, 8, 0)))
+                        Dim confirm = LCase(InputBox("يتم الآن تعديل بيانات القيد رقم" & NumberTextBox.Text & vbCrLf & "اكتب تعديل للتأكيد", "تعديل القيد", Eb30.d3Y5(Nothing, 439003622, 8, 0)))
                         ' Only the exact confirmation word starts editing; any other input,
                         ' including cancel, leaves the entry untouched.
-                        If Not newtxt = "تعديل" Then
+                        If Not confirm = "تعديل" Then
                             MessageBox.Show("لم يتم تأكيد عملية التعديل، سيتم رجوع الى البرنامج", "تعديل")
                             Exit Sub
                         End If
-                        If newtxt = "تعديل" Then
-                            Me.ႭႼ = True
+                        If confirm = "تعديل" Then
+                            Me.Editing = True
 
-                            Dx98.Text = "يتم الآن تعديل بيانات رقم " & Pi3n.Text
+                            ModeLabel.Text = "يتم الآن تعديل بيانات رقم " & NumberTextBox.Text
 
-                            Yk6j.SelectedItem = officeNode.InnerText
+                            OfficeComboBox.SelectedItem = officeNode.InnerText
 
-                            g5E7.Text = branchNode.InnerText
+                            BranchTextBox.Text = branchNode.InnerText
 
                             If amountNode.InnerText.StartsWith("الفتح ") Then
-                                m2G6.Text = amountNode.InnerText.Substring("الفتح ".Length)
+                                OpeningTextBox.Text = amountNode.InnerText.Substring("الفتح ".Length)
                             Else
-                                Wj27.Text = amountNode.InnerText
+                                ValueTextBox.Text = amountNode.InnerText
                             End If
 
 
@@ -207,22 +207,22 @@ Partial Public Class OfficeLedgerForm
                             ' These controls stay disabled until the save branch re-enables the
                             ' same list. Both lists must change together or controls stay locked
                             ' after an edit.
-                            Pi3n.Enabled = False
-                            i7L1.Enabled = False
-                            He41.Enabled = False
-                            o5S1.Enabled = False
-                            b9ZQ.Enabled = False
-                            o5B8.Enabled = False
+                            NumberTextBox.Enabled = False
+                            NumberLabel.Enabled = False
+                            AddButton.Enabled = False
+                            DeleteButton.Enabled = False
+                            BudgetButton.Enabled = False
+                            ClearButton.Enabled = False
 
-                            Ns4x.Enabled = False
-                            r8RD.Enabled = False
-                            o3GE.Enabled = False
-                            n9PF.Enabled = False
+                            SortButton.Enabled = False
+                            SearchButton.Enabled = False
+                            ShowAllButton.Enabled = False
+                            FilterButton.Enabled = False
 
-                            Yk6j.Focus()
+                            OfficeComboBox.Focus()
                             Exit Sub
                         End If
-                    Catch erractive As NullReferenceException
+                    Catch ex As NullReferenceException
                         MessageBox.Show("يوجد خطأ", "تعديل")
                     End Try
                 End If
@@ -231,12 +231,12 @@ Partial Public Class OfficeLedgerForm
 
 
         ' The same validation as for a new entry is applied before anything is written.
-        If ႭႼ Then
-            Dim branch = g5E7.Text
-            Dim valueText = LCase(Wj27.Text)
-            Dim openingText = LCase(m2G6.Text)
+        If Editing Then
+            Dim branch = BranchTextBox.Text
+            Dim valueText = LCase(ValueTextBox.Text)
+            Dim openingText = LCase(OpeningTextBox.Text)
             Dim entryValue As String
-            If Yk6j.SelectedIndex <= 0 Then
+            If OfficeComboBox.SelectedIndex <= 0 Then
                 MessageBox.Show(
                     "يجب اختيار اسم المكتب قبل حفظ التعديل", "خطأ")
                 Exit Sub
@@ -272,8 +272,8 @@ Partial Public Class OfficeLedgerForm
                 Exit Sub
             End If
 
-            Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
-            Dim subscription = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998463, 15, 5))
+            Dim entries = Ledger.Document.SelectNodes("//LinkedList/nde")
+            Dim subscription = Ledger.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998463, 15, 5))
             Dim limit As Double = CDbl(subscription.SelectSingleNode(Eb30.d3Y5(Nothing, 439001783, 9, 5)).InnerText)
             Dim expired As Boolean = False
             Dim used As Double
@@ -283,39 +283,39 @@ Partial Public Class OfficeLedgerForm
             End If
 
             ' The loop does not stop at the first match, so every entry with this number is
-            ' updated and saved. If no entry matches, ႭႼ stays True and the form remains in edit
+            ' updated and saved. If no entry matches, Editing stays True and the form remains in edit
             ' mode.
             For Each item As XmlNode In entries
-                Dim curnum = item.SelectSingleNode("SNo")
-                If curnum.InnerText = Val(Pi3n.Text) Then
+                Dim numberNode = item.SelectSingleNode("SNo")
+                If numberNode.InnerText = Val(NumberTextBox.Text) Then
 
                     Try
                         ' Each field is removed and appended again, so edited elements move to the
                         ' end of the entry. Lookups here go by element name, not position.
                         item.RemoveChild(item.SelectSingleNode("LastMod"))
-                        Dim lastmod = ႤႭ.Document.CreateElement("LastMod")
+                        Dim lastmod = Ledger.Document.CreateElement("LastMod")
                         lastmod.InnerText = Date.Now
                         item.AppendChild(lastmod)
 
                         item.RemoveChild(item.SelectSingleNode("Bfro"))
-                        Dim newele = ႤႭ.Document.CreateElement("Bfro")
-                        newele.InnerText = Yk6j.SelectedItem
-                        item.AppendChild(newele)
+                        Dim officeNode = Ledger.Document.CreateElement("Bfro")
+                        officeNode.InnerText = OfficeComboBox.SelectedItem
+                        item.AppendChild(officeNode)
 
                         item.RemoveChild(item.SelectSingleNode("fbr"))
 
-                        Dim snt = ႤႭ.Document.CreateElement("fbr")
-                        snt.InnerText = g5E7.Text
-                        item.AppendChild(snt)
+                        Dim branchNode = Ledger.Document.CreateElement("fbr")
+                        branchNode.InnerText = BranchTextBox.Text
+                        item.AppendChild(branchNode)
 
                         item.RemoveChild(item.SelectSingleNode("mdny"))
-                        Dim news = ႤႭ.Document.CreateElement("mdny")
+                        Dim amountNode = Ledger.Document.CreateElement("mdny")
                         ' Unlike a value on the add path, the description is stored as typed,
                         ' including any prefix, without passing through Val.
-                        news.InnerText = entryValue
-                        item.AppendChild(news)
+                        amountNode.InnerText = entryValue
+                        item.AppendChild(amountNode)
 
-                        ႤႭ.Document.Save(ႤႭ.FilePath)
+                        Ledger.Document.Save(Ledger.FilePath)
                         used = w5D9("لنظام أفقل إلغاء شكراً لاستخدامكم ASC2019.5A3")
 
                         If Not expired And used > limit And Not (limit = 0) Then
@@ -325,26 +325,26 @@ Partial Public Class OfficeLedgerForm
                         End If
 
 
-                        ႭႼ = False
+                        Editing = False
 
-                        Dx98.Text = "صفحة الإضافة"
-                        Pi3n.Enabled = True
-                        i7L1.Enabled = True
-                        He41.Enabled = True
-                        o5S1.Enabled = True
-                        b9ZQ.Enabled = True
-                        o5B8.Enabled = True
+                        ModeLabel.Text = "صفحة الإضافة"
+                        NumberTextBox.Enabled = True
+                        NumberLabel.Enabled = True
+                        AddButton.Enabled = True
+                        DeleteButton.Enabled = True
+                        BudgetButton.Enabled = True
+                        ClearButton.Enabled = True
 
-                        Ns4x.Enabled = True
-                        r8RD.Enabled = True
-                        o3GE.Enabled = True
-                        n9PF.Enabled = True
+                        SortButton.Enabled = True
+                        SearchButton.Enabled = True
+                        ShowAllButton.Enabled = True
+                        FilterButton.Enabled = True
 
 
                         MessageBox.Show("تم تعديل بيانات القيد، برجاء الاهتمام في المرات القادمة",
                             "تعديل")
 
-                    Catch erractive As NullReferenceException
+                    Catch ex As NullReferenceException
                         MessageBox.Show("لقد حدث خطأ في تعديل بيانات القيد", "خطأ في التعديل")
                     End Try
                 End If
@@ -371,7 +371,7 @@ Partial Public Class OfficeLedgerForm
     Private Sub DeleteEntry_Click(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        Dim number = LCase(Pi3n.Text)
+        Dim number = LCase(NumberTextBox.Text)
 
 
         If String.IsNullOrWhiteSpace(number) Then
@@ -380,7 +380,7 @@ Partial Public Class OfficeLedgerForm
         End If
 
 
-        If Not IsNumeric(Pi3n.Text) Then
+        If Not IsNumeric(NumberTextBox.Text) Then
             MessageBox.Show("برجاء ادخال رقم القيد أولاً", "خطأ")
             Exit Sub
         End If
@@ -396,11 +396,11 @@ Partial Public Class OfficeLedgerForm
 
 
         If confirm = "حذف" Then
-            Dim entries = ႤႭ.Document.SelectNodes("//LinkedList/nde")
+            Dim entries = Ledger.Document.SelectNodes("//LinkedList/nde")
 
-            Dim subscription = ႤႭ.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998459, 14, 1))
+            Dim subscription = Ledger.Document.SelectSingleNode(Eb30.d3Y5(Nothing, 438998459, 14, 1))
 
-            Dim wl = ႤႭ.Document.SelectSingleNode("//LinkedList")
+            Dim root = Ledger.Document.SelectSingleNode("//LinkedList")
 
             Dim limit As Double = CDbl(subscription.SelectSingleNode(Eb30.d3Y5(Nothing, 439001783, 5, 5)).InnerText)
 
@@ -416,11 +416,11 @@ Partial Public Class OfficeLedgerForm
             ' Every entry with a matching number is removed, and the file is saved once per match.
             ' If nothing matches, nothing happens and no message is shown.
             For Each item As XmlNode In entries
-                Dim crn = item.SelectSingleNode("SNo")
-                If crn.InnerText = Val(number) Then
+                Dim numberNode = item.SelectSingleNode("SNo")
+                If numberNode.InnerText = Val(number) Then
                     Try
-                        wl.RemoveChild(item)
-                        ႤႭ.Document.Save(ႤႭ.FilePath)
+                        root.RemoveChild(item)
+                        Ledger.Document.Save(Ledger.FilePath)
                         used = w5D9("لنظام أفقل إلغاء شكراً لاستخدامكم ASC2019.5A3")
 
 
@@ -434,7 +434,7 @@ Partial Public Class OfficeLedgerForm
                         MessageBox.Show("تم حذف القيد بنجاح", "حذف")
 
 
-                    Catch erractive As NullReferenceException
+                    Catch ex As NullReferenceException
                         MessageBox.Show("حدث خطأ ما في عملية الحذف", "خطأ في الحذف")
                     End Try
                 End If
@@ -445,7 +445,7 @@ Partial Public Class OfficeLedgerForm
 
     ''' <summary>The usage each save compares with the subscription's limit: the entries in the ledger.</summary>
     Private Function w5D9(ByVal product As String) As Double
-        Return ႤႭ.Document.SelectNodes("//LinkedList/nde").Count
+        Return Ledger.Document.SelectNodes("//LinkedList/nde").Count
     End Function
 
 End Class

@@ -24,7 +24,7 @@ Public Class OfficeLedgerFormTests
         main.Show()
         opening = Ui.Answer(Sub() main.OfficeLedgerFormButton.PerformClick())
         f = Application.OpenForms.OfType(Of OfficeLedgerForm)().Last()
-        f.Yk6j.Items.AddRange({"-", "Cairo", "Alex"})
+        f.OfficeComboBox.Items.AddRange({"-", "Cairo", "Alex"})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -52,7 +52,7 @@ Public Class OfficeLedgerFormTests
     End Function
 
     Private Sub Fill(ByVal office As Integer, ByVal branch As String, ByVal value As String, ByVal opening As String)
-        f.Yk6j.SelectedIndex = office : f.g5E7.Text = branch : f.Wj27.Text = value : f.m2G6.Text = opening
+        f.OfficeComboBox.SelectedIndex = office : f.BranchTextBox.Text = branch : f.ValueTextBox.Text = value : f.OpeningTextBox.Text = opening
     End Sub
 
     Private Function Entries() As Integer
@@ -62,16 +62,16 @@ Public Class OfficeLedgerFormTests
     <Fact>
     Public Sub OpeningStopsAtTheHiddenCategoriesPath()
         Assert.Contains("invalid expression", Assert.Single(opening))
-        Assert.Equal(3, f.Yk6j.Items.Count)
+        Assert.Equal(3, f.OfficeComboBox.Items.Count)
     End Sub
 
     <Fact>
     Public Sub AddStopsAtTheHiddenSubscriptionPath()
         Fill(1, "North", "300", "")
-        Assert.Throws(Of XPathException)(Sub() Click(f.He41))
+        Assert.Throws(Of XPathException)(Sub() Click(f.AddButton))
         ' An opening amount passes the number check as a value does.
         Fill(1, "North", "", "100")
-        Assert.Throws(Of XPathException)(Sub() Click(f.He41))
+        Assert.Throws(Of XPathException)(Sub() Click(f.AddButton))
         Assert.Equal(TwoEntries, File.ReadAllText(ledger))
     End Sub
 
@@ -80,81 +80,81 @@ Public Class OfficeLedgerFormTests
         For Each c In {(0, "North", "300", "", "اسم المكتب"), (1, " ", "300", "", "فرع"), (1, "North", "", "", "وصف"),
                        (1, "North", "300", "100", "اكثر من وصف"), (1, "North", "abc", "", "الرقم الحسابي"), (1, "North", "", "abc", "الرقم الحسابي")}
             Fill(c.Item1, c.Item2, c.Item3, c.Item4)
-            Assert.Contains(c.Item5, Assert.Single(Click(f.He41)))
+            Assert.Contains(c.Item5, Assert.Single(Click(f.AddButton)))
         Next
         Assert.Equal(TwoEntries, File.ReadAllText(ledger))
     End Sub
 
     <Fact>
     Public Sub EditLoadsTheEntryThenSavingStopsAtTheHiddenSubscriptionPath()
-        f.Pi3n.Text = "2"
+        f.NumberTextBox.Text = "2"
         Assert.Empty(Click(f.EditButton, "تعديل"))
-        Assert.Equal("يتم الآن تعديل بيانات رقم 2", f.Dx98.Text)
-        Assert.Equal({"Alex", "South", "-200", ""}, {f.Yk6j.SelectedItem, f.g5E7.Text, f.Wj27.Text, f.m2G6.Text})
-        Assert.False(f.Pi3n.Enabled Or f.He41.Enabled Or f.o5S1.Enabled Or f.n9PF.Enabled)
-        f.g5E7.Text = "East"
+        Assert.Equal("يتم الآن تعديل بيانات رقم 2", f.ModeLabel.Text)
+        Assert.Equal({"Alex", "South", "-200", ""}, {f.OfficeComboBox.SelectedItem, f.BranchTextBox.Text, f.ValueTextBox.Text, f.OpeningTextBox.Text})
+        Assert.False(f.NumberTextBox.Enabled Or f.AddButton.Enabled Or f.DeleteButton.Enabled Or f.FilterButton.Enabled)
+        f.BranchTextBox.Text = "East"
         Assert.Throws(Of XPathException)(Sub() Click(f.EditButton))
-        f.Wj27.Text = "" : f.m2G6.Text = "100"
+        f.ValueTextBox.Text = "" : f.OpeningTextBox.Text = "100"
         Assert.Throws(Of XPathException)(Sub() Click(f.EditButton))
         Assert.Equal(TwoEntries, File.ReadAllText(ledger))
     End Sub
 
     <Fact>
     Public Sub EditRefusesABadNumberOrAnotherWord()
-        f.Pi3n.Text = "x"
+        f.NumberTextBox.Text = "x"
         Assert.Contains("رقم القيد", Assert.Single(Click(f.EditButton)))
-        f.Pi3n.Text = "1"
+        f.NumberTextBox.Text = "1"
         Assert.Contains("لم يتم تأكيد عملية التعديل", Assert.Single(Click(f.EditButton, "لا")))
-        Assert.True(f.Pi3n.Enabled)
-        Assert.Equal("", f.g5E7.Text)
+        Assert.True(f.NumberTextBox.Enabled)
+        Assert.Equal("", f.BranchTextBox.Text)
     End Sub
 
     <Fact>
     Public Sub DeleteStopsAtTheHiddenSubscriptionPath()
-        f.Pi3n.Text = "1"
-        Assert.Throws(Of XPathException)(Sub() Click(f.o5S1, "حذف"))
+        f.NumberTextBox.Text = "1"
+        Assert.Throws(Of XPathException)(Sub() Click(f.DeleteButton, "حذف"))
         Assert.Equal(2, Entries())
     End Sub
 
     <Fact>
     Public Sub DeleteRefusesABadNumberOrAnotherWord()
-        f.Pi3n.Text = "x"
-        Assert.Contains("رقم القيد", Assert.Single(Click(f.o5S1)))
-        f.Pi3n.Text = "1"
-        Assert.Contains("لم يتم تأكيد حذف القيد", Assert.Single(Click(f.o5S1, "لا")))
+        f.NumberTextBox.Text = "x"
+        Assert.Contains("رقم القيد", Assert.Single(Click(f.DeleteButton)))
+        f.NumberTextBox.Text = "1"
+        Assert.Contains("لم يتم تأكيد حذف القيد", Assert.Single(Click(f.DeleteButton, "لا")))
         Assert.Equal(2, Entries())
     End Sub
 
     <Fact>
     Public Sub SetBudgetStopsAtTheHiddenBudgetPathAndRefusesText()
-        Assert.Single(Click(f.b9ZQ, "abc"))
-        Assert.Throws(Of XPathException)(Sub() Click(f.b9ZQ, "100"))
+        Assert.Single(Click(f.BudgetButton, "abc"))
+        Assert.Throws(Of XPathException)(Sub() Click(f.BudgetButton, "100"))
         Assert.Equal(TwoEntries, File.ReadAllText(ledger))
     End Sub
 
     <Fact>
     Public Sub SortSearchAndShowAllStopAtTheHiddenEntriesPath()
-        For Each b In {f.Ns4x, f.r8RD, f.o3GE}
+        For Each b In {f.SortButton, f.SearchButton, f.ShowAllButton}
             Assert.Throws(Of XPathException)(Sub() Click(b))
         Next
     End Sub
 
     <Fact>
     Public Sub FilterStopsAtTheHiddenEntriesPathAndRefusesBadFilters()
-        Assert.Single(Click(f.n9PF, "abc"))
-        Assert.Single(Click(f.n9PF, "-5"))
-        Assert.Throws(Of XPathException)(Sub() Click(f.n9PF, "5"))
+        Assert.Single(Click(f.FilterButton, "abc"))
+        Assert.Single(Click(f.FilterButton, "-5"))
+        Assert.Throws(Of XPathException)(Sub() Click(f.FilterButton, "5"))
     End Sub
 
     <Fact>
     Public Sub ClearEmptiesTheFields()
         Fill(2, "South", "1", "2")
-        f.Pi3n.Text = "1"
-        f.b8GN.Items.Add("x")
-        Assert.Empty(Click(f.o5B8))
-        Assert.Equal(0, f.Yk6j.SelectedIndex)
-        Assert.Equal("", f.g5E7.Text & f.Wj27.Text & f.m2G6.Text & f.Pi3n.Text)
-        Assert.Empty(f.b8GN.Items)
+        f.NumberTextBox.Text = "1"
+        f.ResultsListBox.Items.Add("x")
+        Assert.Empty(Click(f.ClearButton))
+        Assert.Equal(0, f.OfficeComboBox.SelectedIndex)
+        Assert.Equal("", f.BranchTextBox.Text & f.ValueTextBox.Text & f.OpeningTextBox.Text & f.NumberTextBox.Text)
+        Assert.Empty(f.ResultsListBox.Items)
     End Sub
 
 End Class
