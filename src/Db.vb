@@ -110,7 +110,7 @@ Public Class Db
         RoomConnection.Open()
     End Sub
 
-    ''' <summary>Inserts a member into TBRM from the value list MemberRoomForm.p2A4 builds, in its order; the rows saved.</summary>
+    ''' <summary>Inserts a member into TBRM from the value list MemberRoomForm.SaveMember builds, in its order; the rows saved.</summary>
     Public Shared Function InsertMember(ByVal values As String) As Integer
         Return Execute("INSERT INTO TBRM (NO_KTP, NO_SIMPEL, NO_AKUN, NO_HP, NO_AGEN, NO_KASIR, EMAIL, PIN_EACCOUNT_EWALLET, NO_PWD, SISA_MAX_TRX, NO_VERTUAL, NO_PIN, NO_PRODUK, SALDO, TTL_TRX_DAY, TTL_TRX_DAY_UN, CURRENCY_NAME, KURS_BELI, KURS_JUAL, COMMISION, COMISION_UN, SLD_DEPOSIT, NO_REF, KASIR_ID, MIN_TRX_TANPA_PIN, MAX_TRX_TANPA_PIN, MIN_TRX_NON_TUNAI, BI_PPN, VOUCHER, SALDO_TTR_RPH, DETIL_COMMISSION, RM_NAME) VALUES (" & values & ")")
     End Function

@@ -79,7 +79,7 @@ Partial Public Class MemberRoomForm
     'Xử lý sự kiện khi người dùng nhấn phím nóng của chức năng trên thanh Menu
     Private Sub MemberRoomForm_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' A form only sees keys pressed inside its child controls when KeyPreview is True.
-        If e.KeyCode = Keys.Escape Then m5N2().PerformClick()
+        If e.KeyCode = Keys.Escape Then btn_Close.PerformClick()
         Select Case e.KeyCode
             Case Keys.F1
                 ' Each function key calls a member of Me.Helper.MainWindow and passes it a value read from that
@@ -112,15 +112,15 @@ Partial Public Class MemberRoomForm
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         ' The three-argument FromArgb uses alpha 255, so this colour is fully opaque.
         Me.BackColor = Color.FromArgb(247, 220, 111)
-        CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439079267, 0, 0), CallType.Method, Fn7p(), Eb30.d3Y5(Nothing, 439082644, 10, 7), Eb30.d3Y5(Nothing, 439079180, 0, 8), Eb30.d3Y5(Nothing, 439018862, 1, 8), Eb30.d3Y5(Nothing, 439019152, 13, 1))
+        CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439079267, 0, 0), CallType.Method, cmb_NoSimpel, Eb30.d3Y5(Nothing, 439082644, 10, 7), Eb30.d3Y5(Nothing, 439079180, 0, 8), Eb30.d3Y5(Nothing, 439018862, 1, 8), Eb30.d3Y5(Nothing, 439019152, 13, 1))
         Me.Helper.FunctionName = CStr(CallByName(Ⴍ, Eb30.d3Y5(Nothing, 439018952, 13, 0), CallType.Get, Eb30.d3Y5(Nothing, 439067120, 5, 0)))
         ' This runs after the list is filled above, because setting index 0 on an empty list
         ' control raises ArgumentOutOfRangeException.
-        Me.x5N1().SelectedIndex = 0
-        Me.d3T8().Text = Eb30.d3Y5(Nothing, 439067092, 11, 4)
+        Me.cmb_NoAkun.SelectedIndex = 0
+        Me.btn_Save.Text = Eb30.d3Y5(Nothing, 439067092, 11, 4)
         ' These two calls run last, after the selection and text above are already set.
-        Me.Ej9c()
-        Me.Fj32()
+        Me.HideLoadedRoomFields()
+        Me.ShowNextRoomNumber()
     End Sub
 
 End Class

@@ -5,22 +5,22 @@ Partial Public Class MemberRoomForm
     End Sub
 
     ''' <summary>Hides what By36 shows for a loaded room.</summary>
-    Private Sub Ej9c()
-        z2T9.Visible = False
-        s3J5.Visible = False
-        w4B2.Visible = False
+    Private Sub HideLoadedRoomFields()
+        btn_SaveWithGuid.Visible = False
+        txt_DetilCommission.Visible = False
+        lbl_DetilCommission.Visible = False
     End Sub
 
     ''' <summary>The number of the new room: one past the highest saved.</summary>
-    Private Sub Fj32()
-        Ga3i.Text = CStr(Db.ReadInteger("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM"))
+    Private Sub ShowNextRoomNumber()
+        txt_RoomNo.Text = CStr(Db.ReadInteger("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM"))
     End Sub
 
     ''' <summary>Keeps the member's photo where By36 looks for it.</summary>
-    Private Sub Gg8o()
-        If r0MQ.Image Is Nothing Then Exit Sub
+    Private Sub SavePhoto()
+        If pic_Photo.Image Is Nothing Then Exit Sub
         System.IO.Directory.CreateDirectory(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES"))
-        r0MQ.Image.Save(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", a7M8.Text.Trim() & ".JPG"), Imaging.ImageFormat.Jpeg)
+        pic_Photo.Image.Save(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "PICTURES", txt_NoKtp.Text.Trim() & ".JPG"), Imaging.ImageFormat.Jpeg)
     End Sub
 
     Private Sub txt_Gram_TextChanged(ByVal sender As Object, ByVal e As EventArgs)

@@ -22,8 +22,8 @@ Public Class MemberRoomFormTests
     End Function
 
     Private Function Save(ByVal ktp As String, ByVal room As String) As List(Of String)
-        f.a7M8.Text = ktp : f.q4FX.Text = "12345" : f.Gc6p.Text = " a@b.c " : f.Lm43.Text = "0" : f.Ga3i.Text = room
-        Return Ui.Answer(Sub() f.d3T8.PerformClick())
+        f.txt_NoKtp.Text = ktp : f.txt_NoHp.Text = "12345" : f.txt_Email.Text = " a@b.c " : f.txt_SaldoTtrRph.Text = "0" : f.txt_RoomNo.Text = room
+        Return Ui.Answer(Sub() f.btn_Save.PerformClick())
     End Function
 
     Private Sub Key(ByVal k As Keys)
@@ -45,9 +45,9 @@ Public Class MemberRoomFormTests
         Assert.Equal(1, Rows("T3ST-001"))
         Assert.Equal(1, Rows("T3ST-002"))
         Assert.Equal("a@b.c", Db.ReadText("SELECT EMAIL FROM TBRM WHERE NO_KTP = 'T3ST-002'"))
-        Assert.Equal("NEW_MEMBER", f.a7M8.Text)
-        Assert.Equal("NEW Room", f.Bi4f.Text)
-        Assert.Equal("90003", f.Ga3i.Text)
+        Assert.Equal("NEW_MEMBER", f.txt_NoKtp.Text)
+        Assert.Equal("NEW Room", f.btn_NewRoom.Text)
+        Assert.Equal("90003", f.txt_RoomNo.Text)
     End Sub
 
     <Fact>
@@ -56,7 +56,7 @@ Public Class MemberRoomFormTests
         Dim texts = Save("T3ST-003", "90002")
         Assert.Contains(texts, Function(t) t.Contains("ID CARD HAS RECORDING"))
         Assert.Equal(1, Rows("T3ST-003"))
-        Assert.Equal("T3ST-003", f.a7M8.Text)
+        Assert.Equal("T3ST-003", f.txt_NoKtp.Text)
         texts = Save("TRAININGUSER", "90003")
         Assert.Contains(texts, Function(t) t.Contains("Mode Latihan"))
         Assert.Equal(0, Rows("TRAININGUSER"))
@@ -65,21 +65,21 @@ Public Class MemberRoomFormTests
     <Fact>
     Public Sub LoadingARoomFillsItsMember()
         Save("T3ST-004", "90004")
-        f.i0J4.Checked = True
+        f.chk_Voucher.Checked = True
         Save("T3ST-005", "90005")
-        f.Ga3i.Text = "90004"
-        f.LoadButton.PerformClick()
-        Assert.Equal("T3ST-004", f.a7M8.Text)
-        Assert.Equal("+62812345", f.q4FX.Text)
-        Assert.False(f.i0J4.Checked)
-        f.Ga3i.Text = "90005"
-        f.LoadButton.PerformClick()
-        Assert.Equal("T3ST-005", f.a7M8.Text)
-        Assert.True(f.i0J4.Checked)
-        f.a7M8.Text = "kept"
-        f.Ga3i.Text = "99999"
-        f.LoadButton.PerformClick()
-        Assert.Equal("kept", f.a7M8.Text)
+        f.txt_RoomNo.Text = "90004"
+        f.btn_LoadRoom.PerformClick()
+        Assert.Equal("T3ST-004", f.txt_NoKtp.Text)
+        Assert.Equal("+62812345", f.txt_NoHp.Text)
+        Assert.False(f.chk_Voucher.Checked)
+        f.txt_RoomNo.Text = "90005"
+        f.btn_LoadRoom.PerformClick()
+        Assert.Equal("T3ST-005", f.txt_NoKtp.Text)
+        Assert.True(f.chk_Voucher.Checked)
+        f.txt_NoKtp.Text = "kept"
+        f.txt_RoomNo.Text = "99999"
+        f.btn_LoadRoom.PerformClick()
+        Assert.Equal("kept", f.txt_NoKtp.Text)
     End Sub
 
     <Fact>
@@ -91,9 +91,9 @@ Public Class MemberRoomFormTests
             photo.Save(IO.Path.Combine(folder, "T3ST-006.JPG"), Imaging.ImageFormat.Jpeg)
         End Using
         Try
-            f.Ga3i.Text = "90006"
-            Assert.Empty(Ui.Answer(Sub() f.LoadButton.PerformClick()))
-            Assert.Equal(New Size(8, 6), f.r0MQ.Image.Size)
+            f.txt_RoomNo.Text = "90006"
+            Assert.Empty(Ui.Answer(Sub() f.btn_LoadRoom.PerformClick()))
+            Assert.Equal(New Size(8, 6), f.pic_Photo.Image.Size)
             Save("T3ST-007", "90007")
             Assert.True(IO.File.Exists(IO.Path.Combine(folder, "T3ST-007.JPG")))
         Finally
@@ -103,12 +103,12 @@ Public Class MemberRoomFormTests
 
     <Fact>
     Public Sub NewRoomResetsTheFields()
-        f.a7M8.Text = "x" : f.Rg5n.Text = "y" : f.Lm43.Text = "5" : f.Ga3i.Text = ""
-        f.Bi4f.PerformClick()
-        Assert.Equal("NEW_MEMBER", f.a7M8.Text)
-        Assert.Equal("CONFIRMED", f.Rg5n.Text)
-        Assert.Equal("0", f.Lm43.Text)
-        Assert.Equal(CStr(Db.ReadInteger("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM")), f.Ga3i.Text)
+        f.txt_NoKtp.Text = "x" : f.txt_SisaMaxTrx.Text = "y" : f.txt_SaldoTtrRph.Text = "5" : f.txt_RoomNo.Text = ""
+        f.btn_NewRoom.PerformClick()
+        Assert.Equal("NEW_MEMBER", f.txt_NoKtp.Text)
+        Assert.Equal("CONFIRMED", f.txt_SisaMaxTrx.Text)
+        Assert.Equal("0", f.txt_SaldoTtrRph.Text)
+        Assert.Equal(CStr(Db.ReadInteger("SELECT COALESCE(MAX(CAST(RM_NAME AS numeric)), 0) + 1 FROM TBRM")), f.txt_RoomNo.Text)
     End Sub
 
     <Fact>
