@@ -85,7 +85,7 @@ Partial Class Data_Pasien
 
         ' The button text selects the mode: "Save" inserts, any other text updates.
         If btnSimpan.Text = "Save" Then
-            If Db.SelectValue("CallSistem.Cek_data('" & txtNama.Text.Trim.Trim.Replace("'", "''") & "')") = 1 Then
+            If Db.SelectValue("CallSistem.Cek_data('" & txtNama.Text.Trim.Replace("'", "''") & "')") = 1 Then
                 MsgBox("Data pasien sudah ada", vbCritical, "Peringatan")
                 txtNama.Focus()
 
@@ -95,7 +95,7 @@ Partial Class Data_Pasien
 
             End If
         Else
-            Dim znsisst As String = txtNama.Text.Trim.Trim.ToUpper.Replace("'", "''")
+            Dim znsisst As String = txtNama.Text.Trim.ToUpper.Replace("'", "''")
             ' LIKE with no % matches the exact name only, so a name that is part of another
             ' patient's name is no duplicate.
             Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"

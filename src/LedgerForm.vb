@@ -158,12 +158,12 @@ Partial Public Class LedgerForm
         ' A duplicate means a count of 1 under caption Ⴌ.ႰႹ and more than 1 otherwise. Focus
         ' returns to Name_Txt.
         If Save_Btn.Text = Ⴌ.ႰႹ Then
-            If Db.CountRows(Ⴌ.ႭႥ + Replace(Name_Txt.Text.Trim.Trim, "'", "''") + Ⴌ.ႪႪ) = 1 Then
+            If Db.CountRows(Ⴌ.ႭႥ + Replace(Name_Txt.Text.Trim, "'", "''") + Ⴌ.ႪႪ) = 1 Then
                 MsgBox(Ⴌ.ႪႰ, , Ⴌ.ႤႭ)
                 Name_Txt.Focus()
             End If
         Else
-            If Db.CountRows(Ⴌ.ႥႳ + Replace(Name_Txt.Text.Trim.Trim, "'", "''") + Ⴌ.ႳႭ) > 1 Then
+            If Db.CountRows(Ⴌ.ႥႳ + Replace(Name_Txt.Text.Trim, "'", "''") + Ⴌ.ႳႭ) > 1 Then
                 MsgBox(Ⴌ.ႪႩ, , Ⴌ.ႩႳ)
                 Name_Txt.Focus()
             End If

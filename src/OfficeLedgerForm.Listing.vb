@@ -127,7 +127,7 @@ Partial Public Class OfficeLedgerForm
                 ' One particular answer reverses the sorted values into descending order. Any
                 ' other non-blank answer keeps ascending order.
                 If order = Eb30.d3Y5(Nothing, 439003647, 8, 5) Then Array.Reverse(values)
-                ResultsListBox().Items.Clear()
+                ResultsListBox.Items.Clear()
                 ' The list is rebuilt by matching each sorted value back to the nodes whose field
                 ' rounds to it, so the output follows the order of values. This checks every node
                 ' once per distinct value.
@@ -135,7 +135,7 @@ Partial Public Class OfficeLedgerForm
                     If k > 0 AndAlso values(k) = values(k - 1) Then Continue For
                     For Each node As XmlNode In nodes
                         If CInt(Val(node.SelectSingleNode(field).InnerText)) = values(k) Then
-                            ResultsListBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 15, 6)).InnerText & Eb30.d3Y5(Nothing, 438969696, 2, 0) & _
+                            ResultsListBox.Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 15, 6)).InnerText & Eb30.d3Y5(Nothing, 438969696, 2, 0) & _
                                              node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004897, 7, 4)).InnerText & Eb30.d3Y5(Nothing, 438969696, 0, 0) & _
                                              FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000789, 12, 7)).InnerText))
                         End If
@@ -188,11 +188,11 @@ Partial Public Class OfficeLedgerForm
                     End If
                 End While
                 If found Then
-                    ResultsListBox().Items.Clear()
+                    ResultsListBox.Items.Clear()
                     For Each node As XmlNode In nodes
                         ' Listing compares the input with the rounded number, as the search did.
                         If CInt(Val(node.SelectSingleNode(field).InnerText)) = CDbl(searchValue) Then
-                            ResultsListBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 3, 6)).InnerText & _
+                            ResultsListBox.Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018483, 3, 6)).InnerText & _
                                              Eb30.d3Y5(Nothing, 438969703, 12, 7) & _
                                              node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004909, 15, 8)).InnerText & _
                                              Eb30.d3Y5(Nothing, 438969703, 9, 7) & FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000794, 5, 8)).InnerText))
@@ -226,13 +226,13 @@ Partial Public Class OfficeLedgerForm
 
     Private Sub Clear_Click(ByVal sender As Object, ByVal e As EventArgs)
         ' Index 0 is the fixed first item added by LoadCategories.
-        OfficeComboBox().SelectedIndex = 0
-        BranchTextBox().Clear()
-        ValueTextBox().Clear()
-        OpeningTextBox().Clear()
-        NumberTextBox().Clear()
-        ResultsListBox().Items.Clear()
-        OfficeComboBox().Focus()
+        OfficeComboBox.SelectedIndex = 0
+        BranchTextBox.Clear()
+        ValueTextBox.Clear()
+        OpeningTextBox.Clear()
+        NumberTextBox.Clear()
+        ResultsListBox.Items.Clear()
+        OfficeComboBox.Focus()
     End Sub
 
     Private Sub OfficeLedgerForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -245,26 +245,26 @@ Partial Public Class OfficeLedgerForm
     ''' </summary>
     Private Sub LoadCategories()
         Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003962, 6, 6))
-        OfficeComboBox().Items.Clear()
-        OfficeComboBox().Items.Add(Eb30.d3Y5(Nothing, 438960282, 10, 5))
+        OfficeComboBox.Items.Clear()
+        OfficeComboBox.Items.Add(Eb30.d3Y5(Nothing, 438960282, 10, 5))
         For Each node As XmlNode In nodes
-            OfficeComboBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004902, 12, 3)).InnerText)
+            OfficeComboBox.Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004902, 12, 3)).InnerText)
         Next
-        OfficeComboBox().SelectedIndex = 0
+        OfficeComboBox.SelectedIndex = 0
     End Sub
 
     Private Sub ShowEntries()
         Dim nodes As XmlNodeList = Ledger.Document.SelectNodes(Eb30.d3Y5(Nothing, 439003904, 5, 7))
         ListedCount = 0
-        ResultsListBox().Items.Clear()
-        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438965967, 4, 6) & OfficeComboBox().SelectedItem)
+        ResultsListBox.Items.Clear()
+        ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438965967, 4, 6) & OfficeComboBox.SelectedItem)
 
         For Each node As XmlNode In nodes
             ' An entry is listed when the selected item equals the given string or matches the
             ' entry's own category text.
-            If OfficeComboBox().SelectedItem = Eb30.d3Y5(Nothing, 438960282, 14, 5) Or _
-                node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004907, 11, 1)).InnerText = OfficeComboBox().SelectedItem Then
-                ResultsListBox().Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018480, 15, 5)).InnerText & Eb30.d3Y5(Nothing, 438969698, 0, 2) & node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004899, 12, 6)).InnerText & Eb30.d3Y5(Nothing, 438969697, 1, 1) & FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000786, 2, 0)).InnerText))
+            If OfficeComboBox.SelectedItem = Eb30.d3Y5(Nothing, 438960282, 14, 5) Or _
+                node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004907, 11, 1)).InnerText = OfficeComboBox.SelectedItem Then
+                ResultsListBox.Items.Add(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439018480, 15, 5)).InnerText & Eb30.d3Y5(Nothing, 438969698, 0, 2) & node.SelectSingleNode(Eb30.d3Y5(Nothing, 439004899, 12, 6)).InnerText & Eb30.d3Y5(Nothing, 438969697, 1, 1) & FormatCurrency(node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000786, 2, 0)).InnerText))
                 ListedCount = ListedCount + 1
             End If
         Next
@@ -279,7 +279,7 @@ Partial Public Class OfficeLedgerForm
         ' The budget is read again on every call, so a change saved by SetBudget_Click shows
         ' immediately. With no budget saved yet it reads 0.
         Dim budget As Double = CDbl(budgetParent?.SelectSingleNode(Eb30.d3Y5(Nothing, 439001782, 12, 4))?.InnerText)
-        ResultsListBox().Items.Clear()
+        ResultsListBox.Items.Clear()
         For Each node As XmlNode In nodes
             Dim filterNode As XmlNode = node.SelectSingleNode(Eb30.d3Y5(Nothing, 439000827, 11, 0))
             ' A substring match on one field, so a filter of "1" also matches "10" and "21". One
@@ -303,18 +303,18 @@ Partial Public Class OfficeLedgerForm
         ' Expenses are negative here. For example, income 500 and expenses -200 give a balance of
         ' 300, an expense line of 200 and, with a budget of 1000, 800 remaining.
         balance = income + expenses
-        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967587, 1, 8) & FormatCurrency(income))
-        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967612, 13, 0) & FormatCurrency(Math.Abs(expenses)))
-        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967564, 7, 3) & FormatCurrency(balance))
+        ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438967587, 1, 8) & FormatCurrency(income))
+        ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438967612, 13, 0) & FormatCurrency(Math.Abs(expenses)))
+        ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438967564, 7, 3) & FormatCurrency(balance))
         ' A budget of 0 means none is set, so two fixed lines replace the budget figures.
         If budget = 0 Then
-            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438966944, 5, 7))
-            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438966922, 9, 6))
+            ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438966944, 5, 7))
+            ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438966922, 9, 6))
         ElseIf Not budget = 0 Then
-            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967017, 7, 3) & FormatCurrency(budget))
-            ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438967033, 8, 2) & FormatCurrency(budget + expenses))
+            ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438967017, 7, 3) & FormatCurrency(budget))
+            ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438967033, 8, 2) & FormatCurrency(budget + expenses))
         End If
-        ResultsListBox().Items.Add(Eb30.d3Y5(Nothing, 438966984, 7, 8) & filter)
+        ResultsListBox.Items.Add(Eb30.d3Y5(Nothing, 438966984, 7, 8) & filter)
         ' The positive magnitude is returned so callers can compare it directly with a budget.
         ShowTotals = Math.Abs(expenses)
     End Function

@@ -6,7 +6,6 @@ Partial Public Class TransactionForm
     Private Sub TampilTotalKredit()
         'jurnal umum kredit
         Dim jurnalUmumKredit As String
-        jurnalUmumKredit = String.Empty
         jurnalUmumKredit = "insert into tbljurnalumum(bulan,year,tgl,kode_jurnal,kode_akun,kode_customer,keterangan,kurs,debet,kredit,no_ref) values (" & "'" & CDate(txtDate.Text).ToString("yyyy-MM-dd") & "'" & "," & "'" & CDate(txtDate.Text).ToString("yyyy") & "'" & "," & "'" & CDate(txtDate.Text).ToString("yyyy-MM-dd") & "'" & "," & "'" & CDate(txtDate.Text).ToString("yyMM") & "','" & Val(Ep1c.Text) & "')"
         Dim status As String = CStr(Ⴍ.dabekJurnal(jurnalUmumKredit))
         If Val(status) >= 0 Then
@@ -21,7 +20,6 @@ Partial Public Class TransactionForm
     Private Sub TampilTotalDebet()
         'jurnal umum debet
         Dim jurnalUmumDebet As String
-        jurnalUmumDebet = String.Empty
         jurnalUmumDebet = "insert into tbljurnalumum(bulan,year,tgl,kode_jurnal,kode_akun,kode_customer,keterangan,kurs,debet,kredit,no_ref) values (" & "'" & CDate(txtDate.Text).ToString("yyyy-MM-dd") & "'" & "," & "'" & CDate(txtDate.Text).ToString("yyyy") & "'" & "," & "'" & CDate(txtDate.Text).ToString("yyyy-MM-dd") & "'" & "," & "'" & CDate(txtDate.Text).ToString("yyMM") & "','" & Val(txtExerciseId.Text) & "')"
         Dim status As String = CStr(Ⴍ.dabekJurnal(jurnalUmumDebet))
         If Val(status) >= 0 Then
@@ -39,10 +37,10 @@ Partial Public Class TransactionForm
 
     Private Sub FormKeyUp(sender As Object, e As KeyEventArgs)
         If txtModuleTitle.Focused Then
-            If e.KeyCode = 40 Then
+            If e.KeyCode = Keys.Down Then
                 dgvModules.Focus()
             End If
-            If e.KeyCode = 114 Then
+            If e.KeyCode = Keys.F3 Then
                 accountDialog.LoadAkun = New Object
                 accountDialog.ClearInput()
                 Ⴍ.LoadComboBox(accountDialog.InputcomboboxAkun, "Akun", "kode_akun", "nama_akun", "0")
@@ -50,7 +48,7 @@ Partial Public Class TransactionForm
                     accountDialog.ShowDialog()
                 End If
             End If
-            If e.KeyCode = 112 Then
+            If e.KeyCode = Keys.F1 Then
                 If dgvModules.SelectedRows.Count = 0 Then
                     Exit Sub
                 End If
@@ -64,10 +62,10 @@ Partial Public Class TransactionForm
             End If
         End If
         If txtExerciseTitle.Focused Then
-            If e.KeyCode = 40 Then
+            If e.KeyCode = Keys.Down Then
                 dgvExercises.Focus()
             End If
-            If e.KeyCode = 114 Then
+            If e.KeyCode = Keys.F3 Then
                 accountDialog.LoadAkun = New Object
                 accountDialog.ClearInput()
                 Ⴍ.LoadComboBox(accountDialog.InputcomboboxAkun, "Akun", "kode_akun", "nama_akun", "0")
@@ -75,7 +73,7 @@ Partial Public Class TransactionForm
                     accountDialog.ShowDialog()
                 End If
             End If
-            If e.KeyCode = 112 Then
+            If e.KeyCode = Keys.F1 Then
                 If dgvExercises.SelectedRows.Count = 0 Then
                     Exit Sub
                 End If
@@ -89,7 +87,7 @@ Partial Public Class TransactionForm
             End If
         End If
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{tab}")
         End If
 
@@ -123,7 +121,7 @@ Partial Public Class TransactionForm
     End Sub
 
     Private Sub AngkaKeyPress(sender As Object, e As KeyPressEventArgs)
-        e.Handled = Not (Char.IsDigit(e.KeyChar) Or Asc(e.KeyChar) = 8 Or e.KeyChar = "-" And sender.Text.IndexOf("-") = -1)
+        e.Handled = Not (Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "-" And sender.Text.IndexOf("-") = -1)
     End Sub
 
     Private Sub txtCredit_Enter(sender As Object, e As EventArgs)
@@ -143,12 +141,9 @@ Partial Public Class TransactionForm
     End Sub
 
     Private Sub txtExerciseId_KeyUp(sender As Object, e As KeyEventArgs)
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtExerciseTitle.Focus()
         End If
-    End Sub
-
-    Private Sub NoAction(sender As Object, e As EventArgs)
     End Sub
 
     Private Sub cmbTransactionType_SelectionChangeCommitted(sender As Object, e As EventArgs)
@@ -186,12 +181,12 @@ Partial Public Class TransactionForm
     Private Sub UpdateTransaksi()
         Dim strDate, strDate2 As String
         If txtDate.Text = "" Then
-            MsgBox("Tanggal tidak boleh kosong...", 16, "Validasi.")
+            MsgBox("Tanggal tidak boleh kosong...", MsgBoxStyle.Critical, "Validasi.")
             txtDate.Focus()
             Exit Sub
         End If
         If txtBalance.Text = "NaN" Then
-            MsgBox("Tidak ada saldo...", 16, "Validasi.")
+            MsgBox("Tidak ada saldo...", MsgBoxStyle.Critical, "Validasi.")
             txtBalance.Focus()
             Exit Sub
         End If
@@ -205,17 +200,16 @@ Partial Public Class TransactionForm
                 cmbTransactionType.Text = jenisTransaksi
             ElseIf cmbTransactionType.SelectedIndex = 1 Then
                 jenisTransaksi = "bank_masuk"
-                cmbTransactionType.Text = CStr(jenisTransaksi)
+                cmbTransactionType.Text = jenisTransaksi
             ElseIf cmbTransactionType.SelectedIndex = 2 Then
                 jenisTransaksi = "bank_keluar"
                 cmbTransactionType.Text = jenisTransaksi
             ElseIf cmbTransactionType.SelectedIndex = 3 Then
                 jenisTransaksi = "pemb_pribadi"
                 cmbTransactionType.Text = jenisTransaksi
-                cmbTransactionType.Text = CStr(jenisTransaksi)
             ElseIf cmbTransactionType.SelectedIndex = 4 Then
                 jenisTransaksi = "bank_keluar"
-                cmbTransactionType.Text = CStr(jenisTransaksi)
+                cmbTransactionType.Text = jenisTransaksi
             ElseIf cmbTransactionType.SelectedIndex = 5 Then
                 jenisTransaksi = "jurnal"
                 cmbTransactionType.Text = jenisTransaksi

@@ -1,41 +1,39 @@
 Imports System.ComponentModel
-Imports System.Xml
 Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 
     Private Sub LoadExpenseList()
-        Dim Str = String.Empty
-        Dim Dt As IListSource = New DataTable
-        Dt = CType(M1.Execute("select " + DtExpMasterUid + ",convert(Varchar," + DtExpMasterDate + ",106) as Date ," + DtExpMasterVCNo + "," + DtExpMasterVCType + "," + DtExpMasterLedUid + "," +
+        Dim Dt As DataTable
+        Dt = M1.Execute("select " + DtExpMasterUid + ",convert(Varchar," + DtExpMasterDate + ",106) as Date ," + DtExpMasterVCNo + "," + DtExpMasterVCType + "," + DtExpMasterLedUid + "," +
                    DtExpMasterGross + "," + DtExpMasterNet + "," + DtExpMasterSalUid + "," + DtExpMasterPacking + "," + DtExpMasterSerVatTax + "," + DtExpMasterVatTax + "," +
                    DtExpMasterVatRateType + "," + DtExpMasterDiscount + "," + DtExpMasterAddLess + "," + DtExpMasterTruNo + "," + DtExpMasterTruDate + "," +
                    DtExpMasterTruTime + " from " + DtExpMaster + " where " + DtExpMasterDate + " >'" + CDate(txtExpenseFromDate.Text).ToString("MM/dd/yyyy") + "' " +
-                   "and " + DtExpMasterCurUid & EqualTo & Text + " order by " + DtExpMasterMasterAc), DataTable)
+                   "and " + DtExpMasterCurUid & EqualTo & Text + " order by " + DtExpMasterMasterAc)
         dgvExpenses.Rows.Clear()
         Try
-            If CType(Dt, DataTable).Rows.Count > 0 Then
-                For j As Integer = 0 To CType(Dt, DataTable).Rows.Count - 1
+            If Dt.Rows.Count > 0 Then
+                For j As Integer = 0 To Dt.Rows.Count - 1
                     dgvExpenses.Rows.Add()
                     With dgvExpenses.Rows(j)
-                        .Cells(0).Value = CType(Dt, DataTable).Rows(j).Item(0).ToString
-                        .Cells(1).Value = Format(CType(Dt, DataTable).Rows(j).Item(1), "dd/MMM/yyyy")
-                        .Cells(2).Value = CType(Dt, DataTable).Rows(j).Item(2).ToString
-                        .Cells(3).Value = CType(Dt, DataTable).Rows(j).Item(3).ToString
-                        .Cells(4).Value = CType(Dt, DataTable).Rows(j).Item(4).ToString
-                        .Cells(5).Value = Format(Val(CType(Dt, DataTable).Rows(j).Item(5).ToString), "0.00")
-                        .Cells(6).Value = Format(Val(CType(Dt, DataTable).Rows(j).Item(6).ToString), "0.00")
-                        .Cells(7).Value = Format(Val(CType(Dt, DataTable).Rows(j).Item(7).ToString), "0.00")
-                        .Cells(8).Value = CType(Dt, DataTable).Rows(j).Item(8).ToString
-                        .Cells(9).Value = CType(Dt, DataTable).Rows(j).Item(9).ToString
-                        If CType(Dt, DataTable).Rows(j).Item(11).ToString = "D" Then
+                        .Cells(0).Value = Dt.Rows(j).Item(0).ToString
+                        .Cells(1).Value = Format(Dt.Rows(j).Item(1), "dd/MMM/yyyy")
+                        .Cells(2).Value = Dt.Rows(j).Item(2).ToString
+                        .Cells(3).Value = Dt.Rows(j).Item(3).ToString
+                        .Cells(4).Value = Dt.Rows(j).Item(4).ToString
+                        .Cells(5).Value = Format(Val(Dt.Rows(j).Item(5).ToString), "0.00")
+                        .Cells(6).Value = Format(Val(Dt.Rows(j).Item(6).ToString), "0.00")
+                        .Cells(7).Value = Format(Val(Dt.Rows(j).Item(7).ToString), "0.00")
+                        .Cells(8).Value = Dt.Rows(j).Item(8).ToString
+                        .Cells(9).Value = Dt.Rows(j).Item(9).ToString
+                        If Dt.Rows(j).Item(11).ToString = "D" Then
                             .Cells(10).Value = "Dissapear"
                         Else
-                            .Cells(10).Value = Format(CType(Dt, DataTable).Rows(j).Item(15), "dd/MMM/yyyy")
+                            .Cells(10).Value = Format(Dt.Rows(j).Item(15), "dd/MMM/yyyy")
                         End If
                     End With
                 Next
             End If
-            CType(Dt, DataTable).Dispose()
+            Dt.Dispose()
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Information, "Expenses")
         End Try
@@ -74,10 +72,6 @@ Partial Public Class TransactionForm
     Private Sub DateBox_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
         Date3T.Text = M1.AStart_Date(Date3T.Text)
     End Sub
-    Private Sub EmptyHandler1(ByVal sender As Object, ByVal e As EventArgs)
-
-    End Sub
-
     Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs)
         Me.Close()
     End Sub
@@ -88,12 +82,6 @@ Partial Public Class TransactionForm
         If txtExpenseFromDate.Enabled = False Then Exit Sub
         txtExpenseFromDate.Text = dcDate.Value.ToString("dd/MMM/yyyy")
         txtExpenseFromDate.Text = M1.AStart_Date(txtExpenseFromDate.Text)
-    End Sub
-    Private Sub EmptyHandler2(ByVal sender As Object, ByVal e As EventArgs)
-
-    End Sub
-    Private Sub EmptyHandler3(ByVal sender As Object, ByVal e As EventArgs)
-
     End Sub
     Private Sub DateBox_MaskInputRejected(ByVal sender As Object, ByVal e As MaskInputRejectedEventArgs)
 

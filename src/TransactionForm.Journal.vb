@@ -1,9 +1,3 @@
-Imports Microsoft.VisualBasic.FileIO.FileSystem
-Imports VB = Microsoft.VisualBasic
-Imports System.Drawing.Printing
-Imports System.Data.SqlClient
-
-
 Partial Public Class TransactionForm
     Inherits System.Windows.Forms.Form
 

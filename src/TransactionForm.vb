@@ -54,14 +54,12 @@ Partial Public Class TransactionForm
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub RepeatValue()
-        'OK
         kCounterLn = Database.MaxValue("ÁrvoreDoPrograma")
         ' The next sequence number is one above the current maximum; a maximum of 41 shows 42.
         Me.txtCounter.Text = kCounterLn + 1
     End Sub
 
     Private Sub loadDgVModules()
-        'OK
         dgvModules.ColumnCount = 2
         dgvModules.Columns(0).Name = "ÍndexRegistro"
         dgvModules.Columns(0).Visible = False ' hidden column
@@ -74,8 +72,7 @@ Partial Public Class TransactionForm
 
     Private Sub loadListModule(Optional whereClause As String = "")
 
-        'OK
-        Dim QueryResults As New DataTable
+        Dim QueryResults As DataTable
 
         ' Rows come back sorted by title, so grid order matches the query order.
         QueryResults = Database.GetTable("SELECT * FROM ÁrvoreDoPrograma" & whereClause & " ORDER BY TITULO_MODULO ASC")
@@ -119,7 +116,7 @@ Partial Public Class TransactionForm
     End Sub
 
     Private Sub loadListExercises(Optional whereClause As String = "")
-        Dim QueryResults As New DataTable
+        Dim QueryResults As DataTable
 
         QueryResults = Database.GetTable("SELECT * FROM Exercicios" & whereClause & " ORDER BY TITULO ASC")
         Try
@@ -145,7 +142,6 @@ Partial Public Class TransactionForm
 
     Private Sub cellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
 
-        'OK
         If dgvModules.SelectedRows.Count = 0 Then Exit Sub
         txtModuleTitle.Clear()
         txtModuleId.Clear()
@@ -160,7 +156,6 @@ Partial Public Class TransactionForm
     End Sub
 
     Private Sub DgV_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        'OK
         If e.KeyCode = Keys.Enter Then
             txtModuleTitle.Clear()
             txtModuleId.Clear()
@@ -209,7 +204,6 @@ Partial Public Class TransactionForm
 
     Private Sub txtExercise_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtExercise.GotFocus
 
-        'OK
         If dgvExercises.ColumnCount = 0 Then loadDgVExercises()
         If dgvExercises.RowCount = 0 Then loadListExercises(" ")
         dgvExercises.Visible = True
