@@ -95,19 +95,19 @@ Partial Class Data_Pasien
 
             End If
         Else
-            Dim znsisst As String = txtNama.Text.Trim.ToUpper.Replace("'", "''")
+            Dim nama As String = txtNama.Text.Trim.ToUpper.Replace("'", "''")
             ' LIKE with no % matches the exact name only, so a name that is part of another
             ' patient's name is no duplicate.
-            Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"
-            Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'" & znsisst & "'"
-            Dim cki, pgsl As Integer
-            cki = Db.ReadInteger(queryJumlah)
-            pgsl = Db.ReadInteger(queryMax)
+            Dim queryJumlah As String = "SELECT COUNT(*) From DBPASIEN Where NAMA LIKE'" & nama & "'"
+            Dim queryMax As String = "SELECT MAX (ID_PASIEN) From DBPASIEN Where NAMA LIKE'" & nama & "'"
+            Dim jumlah, idMax As Integer
+            jumlah = Db.ReadInteger(queryJumlah)
+            idMax = Db.ReadInteger(queryMax)
             ' Update is blocked if more than one name matches, or if the highest matching ID is
             ' not this patient's. For example, when editing ID 5, matches on IDs 5 and 9 give a
             ' count of 2 and are rejected, while a lone match on ID 5 passes. A result of 0 means
             ' no match.
-            If cki > 1 OrElse (pgsl <> 0 AndAlso pgsl <> Val(txtIdPasien.Text)) Then
+            If jumlah > 1 OrElse (idMax <> 0 AndAlso idMax <> Val(txtIdPasien.Text)) Then
                 MsgBox("Nama pasien sudah terdaftar", vbCritical, "Peringatan")
                 txtNama.Focus()
             Else

@@ -120,7 +120,7 @@ Public Class TransactionFormTests
             f.txtVoucherNo.Text = t.Item2 : f.txtModuleTitle.Text = "Kas O'Neil" : f.txtDebit.Text = "1500" : f.txtCredit.Text = "100" : f.btnSave.Text = ""
             Dim texts = Ui.Answer(Sub() f.btnSave.PerformClick())
             Assert.Contains("Sukses menambah data kas", texts(0))
-            ' The totals stop at the journal insert: 11 columns, 5 values (TransactionForm.CashBank.vb:25).
+            ' The totals stop at the journal insert: 11 columns, 5 values (TransactionForm.CashBank.vb:23).
             Assert.Contains("INSERT", texts(1).ToUpper())
             ' The description keeps its quote; the balance (1,400) is stored whole.
             Assert.Equal(1, Db.ReadInteger("SELECT COUNT(*) FROM tblBKK WHERE bg = 'ZZtest' AND posisi = '" & t.Item2 & "' AND kode_jurnal = '" & t.Item3 & "' AND ket = 'Kas O''Neil' AND kurs = '1400'"))
@@ -140,7 +140,7 @@ Public Class TransactionFormTests
 
     <Fact>
     Public Sub SaveOnTheNewPathStopsAtAHiddenMember()
-        ' TransactionForm.SaveNew.vb:38: the statement runs through a hidden member of the data object.
+        ' TransactionForm.SaveNew.vb:37: the statement runs through a hidden member of the data object.
         f.txtBalance.Text = "5"
         Assert.Single(Ui.Answer(Sub() f.btnSave.PerformClick()))
         Assert.Equal("SIMPAN", f.btnSave.Text)
@@ -157,7 +157,7 @@ Public Class TransactionFormTests
 
     <Fact>
     Public Sub ExpenseListStopsAtSqlServerOnlyText()
-        ' TransactionForm.Expenses.vb:9: convert(Varchar, ..., 106) runs on SQL Server only.
+        ' TransactionForm.Expenses.vb:7: convert(Varchar, ..., 106) runs on SQL Server only.
         Assert.ThrowsAny(Of Exception)(Sub() f.dcDate.Value = New Date(2026, 3, 4))
         Assert.Equal("04/Mar/2026", f.txtExpenseFromDate.Text)
     End Sub
